@@ -1,0 +1,43 @@
+Imports VELDATO.Comm
+Imports MySql.Data.MySqlClient
+Imports CefSharp
+Imports System.Drawing.Printing
+Imports CefSharp.WinForms
+Imports Newtonsoft.Json.Linq
+Imports Newtonsoft.Json
+Imports System.Data.SqlClient
+Imports System.Web
+Imports Telerik.Web.UI
+Imports System.Drawing.Drawing2D
+Imports Telerik.WinControls.UI
+Imports Telerik.WinControls
+Imports System.Management
+Imports System.IO.Ports
+Imports System.Data.OleDb
+Imports VELDATO.Utils
+Imports System.Security.Cryptography
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class 來客資料分析表
+    Inherits System.Windows.Forms.Form
+
+    'Windows Form 設計工具所需的
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents Label37 As Label
+    Friend WithEvents 月份分析1_dgv As DataGridView
+    ''' <summary>
+    ''' Both of these are Button controls despite the _tb suffix, so they raise Click rather than
+    ''' any TextBox event.
+    ''' </summary>
+    Friend WithEvents 存檔_tb As Button
+    Friend WithEvents 重新讀取_tb As Button
+    Friend WithEvents Chart3 As DataVisualization.Charting.Chart
+    Friend WithEvents Chart4 As DataVisualization.Charting.Chart
+
+    ''' <summary>
+    ''' ReadOnly lets these DataSet fields be assigned only in a declaration or a constructor of
+    ''' this class. Other methods can fill their tables but cannot replace the DataSet objects.
+    ''' </summary>
+    Private ReadOnly ds, ds1, ds2, ds3, ds4, ds5 As DataSet
+End Class
