@@ -8,6 +8,7 @@ Public Class LoginForm1
             使用者_cb.Items.Add(dr("UserName"))
         End While
         conn.Close()
+        If 使用者_cb.Items.Count > 0 Then 使用者_cb.SelectedIndex = 0
     End Sub
 
     Private Sub 登入_bt_Click(sender As Object, e As EventArgs) Handles 登入_bt.Click
