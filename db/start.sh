@@ -40,11 +40,11 @@ if ! answers "$MDB_PORT"; then
 fi
 
 # SQL Server stand-in
+if [ ! -f "$SA_BIN" ] || [ -n "$(find "$SA" -maxdepth 1 \( -name '*.vb' -o -name '*.vbproj' \) -newer "$SA_BIN")" ]; then
+  dotnet build "$SA/SqlServerStandIn.vbproj" -c Release -nologo -v q >"$RUN/standin-build.log" 2>&1 \
+    || { cat "$RUN/standin-build.log" >&2; exit 1; }
+fi
 if ! answers "$SA_PORT"; then
-  if [ ! -f "$SA_BIN" ] || [ -n "$(find "$SA" -maxdepth 1 \( -name '*.vb' -o -name '*.vbproj' \) -newer "$SA_BIN")" ]; then
-    dotnet build "$SA/SqlServerStandIn.vbproj" -c Release -nologo -v q >"$RUN/standin-build.log" 2>&1 \
-      || { cat "$RUN/standin-build.log" >&2; exit 1; }
-  fi
   nohup dotnet "$SA_BIN" --port "$SA_PORT" >"$RUN/standin.log" 2>&1 &
   echo $! >"$RUN/standin.pid"
   wait_port "$SA_PORT" "SQL Server stand-in"

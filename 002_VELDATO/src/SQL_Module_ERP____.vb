@@ -137,7 +137,7 @@ Module SQL_業務系統
                 FROM        客戶交易明細表 LEFT OUTER JOIN
                             產品類別表 ON 客戶交易明細表.品名 = 產品類別表.品名 LEFT OUTER JOIN
                             診所員工 ON 客戶交易明細表.客戶名稱 = 診所員工.診所員工
-                WHERE      (客戶交易明細表.銷售日期 LIKE N'" & SQL文字(業績獎金計算表.月份_cb.Text) & "%') AND (診所員工.診所員工 IS NULL)
+                WHERE      (客戶交易明細表.銷售日期 LIKE N'" & SQL文字(業績獎金計算表_新.月份_cb.Text) & "%') AND (診所員工.診所員工 IS NULL)
                 ORDER BY    客戶交易明細表.銷售日期, 產品類別表.類別"
         CmdSet_For_DGV()
     End Sub
@@ -166,7 +166,7 @@ Module SQL_業務系統
         ' CInt throws on text that is not a whole number, including an empty combo box. Months
         ' above 11212 match staff on the first three characters of each staff column; other months
         ' use characters 4 to 8.
-        Select Case CInt(業績獎金計算表.月份_cb.Text)
+        Select Case CInt(業績獎金計算表_新.月份_cb.Text)
             Case Is > 11212
                 SQL1 = "SELECT  診所員工.診所員工 AS 人員, 診所員工.時薪, 資料延伸用.數值 AS 一般產品業績, 資料延伸用.數值 AS 美療排程, 資料延伸用.數值 AS 美療操作, 
                             資料延伸用.數值 AS 排程業績, 資料延伸用.數值 AS 操作業績, 資料延伸用.數值 AS 手術排程,  資料延伸用.數值 AS 手術操作, 資料延伸用.數值 AS [植髮/電波業績], 
@@ -180,7 +180,7 @@ Module SQL_業務系統
                                 (SELECT     流水號, 銷售日期, 客戶編號, 客戶名稱, 生日, 品項, 品名, 單價, 數量, 折比, 折讓, 業績, 備註, 
                                                               批價備註, 醫師, 排程人員, 操作人員, 產品銷售, 收款人員, 其他備註
                                   FROM      客戶交易明細表
-                                  WHERE    (銷售日期 LIKE N'" & SQL文字(業績獎金計算表.月份_cb.Text) & "%')) AS QQQ ON 診所員工.診所員工 = LEFT(QQQ.產品銷售, 3) OR
+                                  WHERE    (銷售日期 LIKE N'" & SQL文字(業績獎金計算表_新.月份_cb.Text) & "%')) AS QQQ ON 診所員工.診所員工 = LEFT(QQQ.產品銷售, 3) OR
                             診所員工.診所員工 = LEFT(QQQ.操作人員, 3) OR 診所員工.診所員工 = LEFT(QQQ.排程人員, 3)
                 GROUP BY    診所員工.診所員工, 診所員工.時薪, 資料延伸用.數值
                 ORDER BY    診所員工.時薪 DESC, 人員"
@@ -197,7 +197,7 @@ Module SQL_業務系統
                                 (SELECT     流水號, 銷售日期, 客戶編號, 客戶名稱, 生日, 品項, 品名, 單價, 數量, 折比, 折讓, 業績, 備註, 
                                                               批價備註, 醫師, 排程人員, 操作人員, 產品銷售, 收款人員, 其他備註
                                   FROM      客戶交易明細表
-                                  WHERE    (銷售日期 LIKE N'" & SQL文字(業績獎金計算表.月份_cb.Text) & "%')) AS QQQ ON 診所員工.診所員工 = SUBSTRING(QQQ.產品銷售, 4, 5) OR
+                                  WHERE    (銷售日期 LIKE N'" & SQL文字(業績獎金計算表_新.月份_cb.Text) & "%')) AS QQQ ON 診所員工.診所員工 = SUBSTRING(QQQ.產品銷售, 4, 5) OR
                             診所員工.診所員工 = SUBSTRING(QQQ.操作人員, 4, 5) OR 診所員工.診所員工 = SUBSTRING(QQQ.排程人員, 4, 5)
                 GROUP BY    診所員工.診所員工, 診所員工.時薪, 資料延伸用.數值
                 ORDER BY    診所員工.時薪 DESC, 人員"
@@ -261,7 +261,7 @@ Module SQL_業務系統
         ConnOpen_ERP()
         ' Exact month match. Neither the insert nor the update below checks for an existing row,
         ' and the update changes every row whose 日期 matches.
-        SQL1 = "SELECT 日期, 實收業績, 償還業績, 總業績 FROM 業績彙總 WHERE 日期 LIKE N'" & SQL文字(業績獎金計算表.月份_cb.Text) & "'"
+        SQL1 = "SELECT 日期, 實收業績, 償還業績, 總業績 FROM 業績彙總 WHERE 日期 LIKE N'" & SQL文字(業績獎金計算表_新.月份_cb.Text) & "'"
         CmdSet_For_dr()
     End Sub
 
