@@ -1,7 +1,8 @@
 ' Stand-in for Microsoft SQL Server, which cannot be had on these machines: the work is handed to
 ' MariaDB. This file turns the T-SQL that the programs and the db/*.sql files send into MariaDB's
 ' dialect (sql_mode MSSQL,NO_BACKSLASH_ESCAPES), statement by statement. Text inside string
-' literals is never changed, except where a literal is a value: 'True'/'False' for a bit column,
+' literals is never changed, except where a literal is a value: 'True'/'False' for a bit column, a
+' date text for a datetime column,
 ' a spaced time such as '05 : 00 : 00' compared with a time.
 Imports System.Text.RegularExpressions
 
@@ -581,20 +582,33 @@ Friend Module Rewriter
         Return schema.ColumnKind(c.Table, c.Column, tables)
     End Function
 
-    ' bitcol = 'True' / SET bitcol = N'False' -> 1 / 0
+    ' bitcol = 'True' / SET bitcol = N'False' -> 1 / 0; datecol = '01/05/2024 14:30:00' -> '2024-01-05 14:30:00.000'
     Private Sub BitLiteral(t As List(Of Tok), i As Integer, schema As ISchema, tables As HashSet(Of String))
-        Dim v = t(i).Value.Trim()
-        If Not (v.Equals("True", StringComparison.OrdinalIgnoreCase) OrElse v.Equals("False", StringComparison.OrdinalIgnoreCase)) Then Return
         Dim p = Sig(t, i, -1), nx = Sig(t, i, 1)
         Dim col = -1
-        If p >= 0 AndAlso t(p).Is_("=", "<>", "!=") Then col = Sig(t, p, -1)
-        If col < 0 AndAlso nx >= 0 AndAlso t(nx).Is_("=", "<>", "!=") Then col = Sig(t, nx, 1)
-        If col >= 0 AndAlso KindAt(t, col, schema, tables) = "bit" Then
-            t(i).Text = If(v.Equals("True", StringComparison.OrdinalIgnoreCase), "1", "0")
+        If p >= 0 AndAlso t(p).Is_("=", "<>", "!=", "<", ">", "<=", ">=") Then col = Sig(t, p, -1)
+        If col < 0 AndAlso nx >= 0 AndAlso t(nx).Is_("=", "<>", "!=", "<", ">", "<=", ">=") Then col = Sig(t, nx, 1)
+        If col >= 0 Then ValueLiteral(t(i), KindAt(t, col, schema, tables))
+    End Sub
+
+    ' A string given as the value of a bit or datetime column, read as SQL Server reads it (us_english:
+    ' month first; '' is 1900-01-01), written as MariaDB reads it.
+    Private Sub ValueLiteral(x As Tok, kind As String)
+        Dim v = x.Value.Trim()
+        If kind = "bit" AndAlso (v.Equals("True", StringComparison.OrdinalIgnoreCase) OrElse v.Equals("False", StringComparison.OrdinalIgnoreCase)) Then
+            x.Text = If(v.Equals("True", StringComparison.OrdinalIgnoreCase), "1", "0")
+        ElseIf kind = "time" Then
+            Dim d As DateTime
+            If v = "" Then
+                x.Text = "'1900-01-01 00:00:00'"
+            ElseIf DateTime.TryParse(v, Globalization.CultureInfo.GetCultureInfo("en-US"), Globalization.DateTimeStyles.None, d) OrElse
+                   DateTime.TryParse(v, Globalization.CultureInfo.GetCultureInfo("zh-TW"), Globalization.DateTimeStyles.None, d) Then
+                x.Text = "'" & d.ToString("yyyy-MM-dd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture) & "'"
+            End If
         End If
     End Sub
 
-    ' INSERT INTO t (a, bitcol) VALUES (x, 'True') -> ... VALUES (x, 1)
+    ' INSERT INTO t (a, bitcol, datecol) VALUES (x, 'True', '') -> ... VALUES (x, 1, '1900-01-01 00:00:00')
     Private Sub InsertBits(t As List(Of Tok), first As Integer, schema As ISchema, tables As HashSet(Of String))
         Dim o = -1
         For j = first To t.Count - 1
@@ -621,12 +635,8 @@ Friend Module Rewriter
             starts.AddRange(Commas(t, row))
             For Each s In starts
                 Dim val = Sig(t, s, 1), after = Sig(t, val, 1)
-                If k < cols.Count AndAlso t(val).Kind = TK.Str AndAlso (IsP(t, after, ",") OrElse IsP(t, after, ")")) Then
-                    Dim sv = t(val).Value.Trim()
-                    If (sv.Equals("True", StringComparison.OrdinalIgnoreCase) OrElse sv.Equals("False", StringComparison.OrdinalIgnoreCase)) AndAlso
-                       schema IsNot Nothing AndAlso schema.ColumnKind(t(tbl).Value, cols(k), tables) = "bit" Then
-                        t(val).Text = If(sv.Equals("True", StringComparison.OrdinalIgnoreCase), "1", "0")
-                    End If
+                If k < cols.Count AndAlso t(val).Kind = TK.Str AndAlso (IsP(t, after, ",") OrElse IsP(t, after, ")")) AndAlso schema IsNot Nothing Then
+                    ValueLiteral(t(val), schema.ColumnKind(t(tbl).Value, cols(k), tables))
                 End If
                 k += 1
             Next

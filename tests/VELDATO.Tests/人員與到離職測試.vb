@@ -85,7 +85,7 @@ Public Class 人員與到離職測試
         Assert.Equal("1", 表.DeptId_tb.Text)
     End Sub
 
-    <Fact(Skip:="Waits on the SQL Server stand-in: it stores date text that SQL Server reads as mdy ('01/05/2024 14:30:00', as the grid shows a date under Mono's invariant culture), and '', as a zero date.")>
+    <Fact>
     Public Sub 人員資料表_修改保存編輯()
         人員(910, False)
         登入()
