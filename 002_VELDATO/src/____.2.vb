@@ -86,13 +86,13 @@ Public Class 加班申請
         For i = 0 To 月清單_DGV.Rows.Count - 1
             If 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期日" Then
                 月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
-            ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期日" Then
+            ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期六" Then
                 月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
             End If
         Next
 
-        ' This runs after the Sunday loop, so a row with any overtime state ends up yellow even on
-        ' a Sunday.
+        ' This runs after the weekend loop, so a row with any overtime state ends up yellow even on
+        ' a weekend.
         For i = 0 To 月清單_DGV.Rows.Count - 1
             ' A DBNull cell gives "" from ToString, so it counts as no state.
             If 月清單_DGV.Rows(i).Cells("加班狀態").Value.ToString <> "" Then
@@ -174,6 +174,7 @@ Public Class 加班申請
         資料指定圖庫_tb.Text = 月清單_DGV.Item("圖片資料庫", e.RowIndex).Value.ToString
         圖片流水號_tb.Text = 月清單_DGV.Item("圖片編號", e.RowIndex).Value.ToString
         請假類別_cb.Text = 月清單_DGV.Item("加班狀態", e.RowIndex).Value.ToString
+        生效 = 月清單_DGV.Item("是否生效", e.RowIndex).Value.ToString
 
         If 資料指定圖庫_tb.Text <> "" And 圖片流水號_tb.Text <> "" Then
 
@@ -380,17 +381,17 @@ Public Class 加班申請
     End Sub
 
     ''' <summary>
-    ''' All rows are restyled on every row paint. A "補上班" row is set white before the Sunday check,
+    ''' All rows are restyled on every row paint. A "補上班" row is set white before the weekend check,
     ''' and yellow is applied last.
     ''' </summary>
     Private Sub 月清單_DGV_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 月清單_DGV.RowPostPaint
 
         For i = 0 To 月清單_DGV.Rows.Count - 1
-            If Microsoft.VisualBasic.Left(月清單_DGV.Rows(i).Cells("請假類別").Value.ToString, 3) = "補上班" Then
+            If Microsoft.VisualBasic.Left(月清單_DGV.Rows(i).Cells("加班狀態").Value.ToString, 3) = "補上班" Then
                 月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.White
             ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期日" Then
                 月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
-            ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期日" Then
+            ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期六" Then
                 月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
             End If
         Next
