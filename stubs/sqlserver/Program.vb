@@ -285,7 +285,7 @@ Friend Class Engine
                     c.Type = ColType.Dec
                     c.Scale = CByte(Math.Min(dc.NumericScale.GetValueOrDefault(), 30))
                     c.Precision = CByte(Math.Max(Math.Min(dc.NumericPrecision.GetValueOrDefault(38), 38), c.Scale + 1))
-                    If Not rows.All(Function(row) row(ix) Is Nothing OrElse Math.Abs(Convert.ToDecimal(row(ix))) < CDec(Math.Pow(10, c.Precision - c.Scale))) Then c.Precision = 38
+                    If Not rows.All(Function(row) row(ix) Is Nothing OrElse Math.Abs(Convert.ToDouble(row(ix))) < Math.Pow(10, c.Precision - c.Scale)) Then c.Precision = 38
                 End If
             ElseIf t Is GetType(Double) Then
                 c.Type = ColType.Float : c.Size = 8
