@@ -16,8 +16,8 @@ Public Class 考勤打卡主機
 
 
     Private Sub 讀秒_Tick(sender As Object, e As EventArgs) Handles 讀秒.Tick
-        ' Label2's text is the countdown state and the clock advances one second per tick without
-        ' rereading system time; any other label text halts both.
+        ' Label2's text is the countdown state and the clock advances one second per tick until the
+        ' redraw sets it to the system time again; any other label text halts both.
         If Label2.Text = "5 S" Then
             Label2.Text = "4 S"
             時間_DTP.Value = 時間_DTP.Value.AddSeconds(1)
@@ -43,6 +43,7 @@ Public Class 考勤打卡主機
     End Sub
 
     Private Sub 重讀_bt_Click(sender As Object, e As EventArgs) Handles 重讀_bt.Click
+        日期_DTP.Value = Now : 時間_DTP.Value = 日期_DTP.Value
         QRCode_pb.Image = Nothing
 
         QRCode_pb.Image = New Bitmap(QRCode_pb.Width, QRCode_pb.Height)
