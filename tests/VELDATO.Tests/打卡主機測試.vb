@@ -111,7 +111,8 @@ Public Class 打卡主機測試
                 g.DrawImage(pb.Image, 0, 0)
             End Using
             Dim result = New ZXing.BarcodeReader().Decode(shown)
-            Assert.NotNull(result)
+            ' The code needs the 500 x 500 box the designer gives; a form font with other metrics scales the box.
+            Assert.True(result IsNot Nothing, "no QR code read from the " & pb.Width & " x " & pb.Height & " picture box")
             Return result.Text
         End Using
     End Function
