@@ -15,7 +15,7 @@ Partial Public Class 來客資料分析表
         ' Each ratio is the month's value divided by the best-month figure, times 100, then
         ' floored by Int. For example, 37 visitors against a best of 120 gives 37 / 120 * 100 =
         ' 30.83, stored as 30. Revenue of 45000 against a best of 60000 gives exactly 75.
-        For i = 0 To 月份_cb.Items.Count - 1
+        For i = 0 To 月份分析_dgv.Rows.Count - 1
             月份分析_dgv("總來客比", i).Value = Int(月份分析_dgv("總來客數", i).Value / Val(最高紀錄_tb.Text) * 100)
             月份分析_dgv("業績比例", i).Value = Int(月份分析_dgv("實收業績", i).Value / Val(實收最高_tb.Text) * 100)
             ' The two ratio cells are written just above and read here in the same pass. The

@@ -147,11 +147,16 @@ Partial Public Class 來客資料分析表
     End Sub
 
     ''' <summary>
-    ''' Every total is added onto the text box's current text, so the boxes must start empty. Order
+    ''' Every total is added onto the text box's current text, so the boxes are emptied first. Order
     ''' matters: each 實人 value is derived from the 實月 total before 實月 is replaced by its average.
     ''' Example: three months of 新客 10, 20, 30 give 新_tb 60 / 3 = 20.
     ''' </summary>
     Private Sub SET_彙總計算()
+
+        For Each tb As TextBox In {新_tb, 舊_tb, 平_tb, 實月_tb, 新107_tb, 舊107_tb, 平107, 實月107, 實人107_tb, 新108_tb, 舊108_tb, 平108, 實月108, 實人108_tb,
+                                   新109_tb, 舊109_tb, 平109, 實月109, 實人109_tb, 新110_tb, 舊110_tb, 平110, 實月110, 實人110_tb}
+            tb.Text = ""
+        Next
 
         累計客數_tb.Text = 人員3_dgv.Rows.Count
         月份數_tb.Text = 月份分析_dgv.Rows.Count
@@ -226,25 +231,25 @@ Partial Public Class 來客資料分析表
         新107_tb.Text = Format(Val(新107_tb.Text) / 人數_1, "#,##0")
         舊107_tb.Text = Format(Val(舊107_tb.Text) / 人數_1, "#,##0")
         平107.Text = Format(Val(平107.Text) / 人數_1, "#,##0")
-        實人107_tb.Text = Format(Val(實月107.Text) / 實人107_tb.Text, "#,##0")
+        實人107_tb.Text = Format(Val(實月107.Text) / Val(實人107_tb.Text), "#,##0")
         實月107.Text = Format(Val(實月107.Text) / 人數_1, "#,##0")
 
         新108_tb.Text = Format(Val(新108_tb.Text) / 人數_2, "#,##0")
         舊108_tb.Text = Format(Val(舊108_tb.Text) / 人數_2, "#,##0")
         平108.Text = Format(Val(平108.Text) / 人數_2, "#,##0")
-        實人108_tb.Text = Format(Val(實月108.Text) / 實人108_tb.Text, "#,##0")
+        實人108_tb.Text = Format(Val(實月108.Text) / Val(實人108_tb.Text), "#,##0")
         實月108.Text = Format(Val(實月108.Text) / 人數_2, "#,##0")
 
         新109_tb.Text = Format(Val(新109_tb.Text) / 人數_3, "#,##0")
         舊109_tb.Text = Format(Val(舊109_tb.Text) / 人數_3, "#,##0")
         平109.Text = Format(Val(平109.Text) / 人數_3, "#,##0")
-        實人109_tb.Text = Format(Val(實月109.Text) / 實人109_tb.Text, "#,##0")
+        實人109_tb.Text = Format(Val(實月109.Text) / Val(實人109_tb.Text), "#,##0")
         實月109.Text = Format(Val(實月109.Text) / 人數_3, "#,##0")
 
         新110_tb.Text = Format(Val(新110_tb.Text) / 人數_4, "#,##0")
         舊110_tb.Text = Format(Val(舊110_tb.Text) / 人數_4, "#,##0")
         平110.Text = Format(Val(平110.Text) / 人數_4, "#,##0")
-        實人110_tb.Text = Format(Val(實月110.Text) / 實人110_tb.Text, "#,##0")
+        實人110_tb.Text = Format(Val(實月110.Text) / Val(實人110_tb.Text), "#,##0")
         實月110.Text = Format(Val(實月110.Text) / 人數_4, "#,##0")
 
     End Sub
@@ -253,7 +258,7 @@ Partial Public Class 來客資料分析表
 
 #Region "primary program"
 
-    Private Sub 來客資料分析表_Load(sender As Object, e As EventArgs)
+    Private Sub 來客資料分析表_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.MdiParent = GRAMS_SYS
         Me.WindowState = FormWindowState.Maximized
@@ -294,7 +299,7 @@ Partial Public Class 來客資料分析表
 
     End Sub
 
-    Private Sub 存檔_tb_Click(sender As Object, e As EventArgs)
+    Private Sub 存檔_tb_Click(sender As Object, e As EventArgs) Handles 存檔_tb.Click
 
         ' Deletion runs once, before the per-row inserts. PA–PA6 are assigned from the current row
         ' immediately before each SQL_來客資料_新增 call. Only these seven columns are written, not
@@ -319,7 +324,7 @@ Partial Public Class 來客資料分析表
 
     End Sub
 
-    Private Sub 重新讀取_tb_Click(sender As Object, e As EventArgs)
+    Private Sub 重新讀取_tb_Click(sender As Object, e As EventArgs) Handles 重新讀取_tb.Click
 
         月份分析_dgv.DataSource = Nothing
         ds1.Clear()

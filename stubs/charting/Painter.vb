@@ -1,7 +1,8 @@
 ' Part of the stand-in for System.Windows.Forms.DataVisualization.Charting (see Chart.vb): the plain
 ' painting. Titles go on top, a legend (the series shown in it) on the right, and each chart area gets an
 ' equal band below. Lines, points and columns put the categories (X) along the bottom; bars put them up the
-' left side, the first point lowest, as the real chart does. Text X values are placed at 1, 2, 3 …
+' left side, the first point lowest, as the real chart does. Text X values are placed at 1, 2, 3 …; a point whose
+' Y value is not a finite number is an empty point, left out of the value range and not drawn.
 Namespace System.Windows.Forms.DataVisualization.Charting
 
     Friend Module ChartPainter
@@ -63,7 +64,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             If Double.IsNaN(xMin) Then xMin = If(indexed OrElse points.Count = 0, 0, points.Min(Function(p) p.XValue) - 1)
             If Double.IsNaN(xMax) Then xMax = If(indexed OrElse points.Count = 0, count + 1, points.Max(Function(p) p.XValue) + 1)
             If xMax <= xMin Then xMax = xMin + 1
-            Dim ys = points.Select(Function(p) p.YValues(0)).ToList()
+            Dim ys = points.Where(Function(p) Not IsEmpty(p)).Select(Function(p) p.YValues(0)).ToList()
             Dim yMin = ca.AxisY.Minimum, yMax = ca.AxisY.Maximum
             Dim yStep As Double
             If Double.IsNaN(yMin) OrElse Double.IsNaN(yMax) Then
@@ -159,7 +160,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Using pen As New Pen(color, 2), brush As New SolidBrush(color)
                     Select Case s.ChartType
                         Case SeriesChartType.Line
-                            Dim pts = Enumerable.Range(0, s.Points.Count).Select(Function(k) If(horizontal,
+                            Dim pts = Enumerable.Range(0, s.Points.Count).Where(Function(k) Not IsEmpty(s.Points(k))).Select(Function(k) If(horizontal,
                                 New PointF(valPix(s.Points(k).YValues(0)), catPix(pos(s, k))),
                                 New PointF(catPix(pos(s, k)), valPix(s.Points(k).YValues(0))))).ToArray()
                             If pts.Length > 1 Then g.DrawLines(pen, pts)
@@ -168,6 +169,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                             Next
                         Case SeriesChartType.Point
                             For k = 0 To s.Points.Count - 1
+                                If IsEmpty(s.Points(k)) Then Continue For
                                 Dim p = If(horizontal, New PointF(valPix(s.Points(k).YValues(0)), catPix(pos(s, k))),
                                     New PointF(catPix(pos(s, k)), valPix(s.Points(k).YValues(0))))
                                 g.FillEllipse(brush, p.X - 3, p.Y - 3, 6, 6)
@@ -176,6 +178,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                             ' Bars and columns: one slot of 0.8 category per point, shared by the bar series.
                             Dim thick = CSng(Math.Max(1, unit * 0.8 / barCount))
                             For k = 0 To s.Points.Count - 1
+                                If IsEmpty(s.Points(k)) Then Continue For
                                 Dim c = catPix(pos(s, k)) + If(horizontal, 1, -1) * CSng(unit * 0.4) + If(horizontal, -1, 1) * thick * barIndex
                                 Dim a = valPix(0), b = valPix(s.Points(k).YValues(0))
                                 If horizontal Then
@@ -199,6 +202,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             g.DrawString(text, font, Brushes.Black, 0, 0, New StringFormat() With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center})
             g.Restore(state)
         End Sub
+
+        Private Function IsEmpty(p As DataPoint) As Boolean
+            Return Double.IsNaN(p.YValues(0)) OrElse Double.IsInfinity(p.YValues(0))
+        End Function
 
         Private Function LabelOf(p As DataPoint) As String
             Return If(p.AxisLabel <> "", p.AxisLabel, FormatValue(p.XValue))
