@@ -184,9 +184,9 @@ Friend Class Engine
         Dim stmts = Rewriter.SplitStatements(Rewriter.Lex(sql))
         If stmts.Count = 0 Then w.Done(0, 0, 0) : Return
         For Each st In stmts
-            Dim text As String = Nothing
+            Dim text As String = Nothing, bitNames As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
             Try
-                text = Rewriter.Rewrite(st, params, Me)
+                text = Rewriter.Rewrite(st, params, Me, bitNames)
                 If text Is Nothing Then w.Done(0, 0, 0) : Continue For
                 Dim first = st.First(Function(x) x.Kind <> TK.Ws AndAlso x.Kind <> TK.Comment)
                 If first.Is_("USE") Then
@@ -199,7 +199,7 @@ Friend Class Engine
                     w.Done(0, 0, 0)
                     Continue For
                 End If
-                Execute(text, w)
+                Execute(text, w, bitNames)
                 If first.Is_("CREATE", "ALTER", "DROP") Then Schemas.Clear()
             Catch ex As Exception
                 Dim num = If(TypeOf ex Is MySqlException, DirectCast(ex, MySqlException).Number, 0)
@@ -223,7 +223,7 @@ Friend Class Engine
         End Select
     End Function
 
-    Private Sub Execute(text As String, w As TdsWriter)
+    Private Sub Execute(text As String, w As TdsWriter, bitNames As HashSet(Of String))
         Dim verb = text.TrimStart().Split({" "c, vbLf(0), vbTab(0), "("c}, 2)(0).ToUpperInvariant()
         Dim curCmd = If(verb = "INSERT", &HC3, If(verb = "DELETE", &HC4, If(verb = "UPDATE", &HC5, &HC1)))
         Using cmd As New MySqlCommand(text, conn)
@@ -242,7 +242,7 @@ Friend Class Engine
                             Next
                             rows.Add(vals)
                         End While
-                        Dim cols = Describe(schema, rows)
+                        Dim cols = Describe(schema, rows, bitNames)
                         w.ColMetadata(cols)
                         For Each r In rows : w.Row(cols, r) : Next
                         w.Done(Tds.DONE_COUNT, &HC1, rows.Count)
@@ -256,7 +256,7 @@ Friend Class Engine
     End Sub
 
     ''' <summary>TDS column types from MariaDB's column metadata (and the buffered values).</summary>
-    Private Shared Function Describe(schema As IReadOnlyList(Of DbColumn), rows As List(Of Object())) As List(Of ColInfo)
+    Private Shared Function Describe(schema As IReadOnlyList(Of DbColumn), rows As List(Of Object()), bitNames As HashSet(Of String)) As List(Of ColInfo)
         Dim r As New List(Of ColInfo)
         For i = 0 To schema.Count - 1
             Dim dc = schema(i), t = dc.DataType
@@ -266,7 +266,7 @@ Friend Class Engine
             Dim ix = i
             Dim fitsInt = Function() rows.All(Function(row) row(ix) Is Nothing OrElse
                 (Convert.ToDecimal(row(ix)) >= Integer.MinValue AndAlso Convert.ToDecimal(row(ix)) <= Integer.MaxValue AndAlso Convert.ToDecimal(row(ix)) = Decimal.Truncate(Convert.ToDecimal(row(ix)))))
-            If t Is GetType(Boolean) OrElse (t Is GetType(ULong) AndAlso pt = MySqlDbType.Bit AndAlso dc.ColumnSize.GetValueOrDefault(1) <= 1) Then
+            If t Is GetType(Boolean) OrElse (t Is GetType(ULong) AndAlso pt = MySqlDbType.Bit AndAlso dc.ColumnSize.GetValueOrDefault(1) <= 1) OrElse bitNames.Contains(c.Name) Then
                 c.Type = ColType.Bit
             ElseIf t Is GetType(Byte()) Then
                 c.Type = ColType.VarBinary

@@ -225,7 +225,8 @@ Friend Module Rewriter
     ' ---------------------------------------------------------------- the rewrite
     ''' <summary>MariaDB text for one statement, or Nothing when the statement has no MariaDB
     ''' counterpart and is to be answered as done (DBCC, ALTER DATABASE, SET options).</summary>
-    Function Rewrite(stmt As List(Of Tok), params As Dictionary(Of String, Object), schema As ISchema) As String
+    ''' <param name="bitNames">gets the output columns that SQL Server types as bit where MariaDB gives an int</param>
+    Function Rewrite(stmt As List(Of Tok), params As Dictionary(Of String, Object), schema As ISchema, Optional bitNames As HashSet(Of String) = Nothing) As String
         Dim t = Prepare(stmt, params)
         Dim first = Sig(t, -1, 1)
         If first < 0 Then Return Nothing
@@ -248,7 +249,14 @@ Friend Module Rewriter
             If x.Kind = TK.Word Then
                 Dim u = x.Orig.ToUpperInvariant()
                 Select Case u
-                    Case "ISNULL" : If CallOpen(t, i) > 0 Then x.Text = "IFNULL"
+                    Case "ISNULL"
+                        Dim o = CallOpen(t, i)
+                        If o > 0 Then
+                            x.Text = "IFNULL"
+                            ' ISNULL keeps the type of its first argument: ISNULL(bitcol, 0) AS a is a bit column
+                            Dim cs = Commas(t, o), [as] = Sig(t, Close(t, o), 1)
+                            If bitNames IsNot Nothing AndAlso cs.Count = 1 AndAlso KindAt(t, Sig(t, cs(0), -1), schema, tables) = "bit" AndAlso [as] > 0 AndAlso t([as]).Is_("AS") Then bitNames.Add(t(Sig(t, [as], 1)).Value)
+                        End If
                     Case "GETDATE" : If CallOpen(t, i) > 0 Then x.Text = "NOW"
                     Case "CHARINDEX" : If CallOpen(t, i) > 0 Then x.Text = "LOCATE"
                     Case "SCOPE_IDENTITY" : If CallOpen(t, i) > 0 Then x.Text = "LAST_INSERT_ID"
