@@ -331,6 +331,7 @@ Public Class 核准與設定測試
         Dim 表 = F.選擇人員
         Assert.Equal({請假員}, 表.人員1_dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("姓名").Value.ToString))
         Dim g = 表.人員_dgv
+        Assert.IsType(Of DataGridViewCheckBoxColumn)(g.Columns("選擇"))
         Assert.True(g.Rows.Cast(Of DataGridViewRow).All(Function(r) Not Convert.ToBoolean(r.Cells("選擇").Value)))
         g.Item("選擇", RowOf(g, "姓名", 主管)).Value = True
         g.Item("選擇", RowOf(g, "姓名", 薪資員)).Value = True
