@@ -21,6 +21,7 @@ Public Class LoginForm1
             使用者_cb.Items.Add(dr("UserName").ToString)
         End While
         conn.Close()
+        If 使用者_cb.Items.Count > 0 Then 使用者_cb.SelectedIndex = 0
 
         ' This computer's first disk, read as 系統綁定電腦資訊 registers it.
         PA2 = "" : PA3 = "" : PA4 = ""
