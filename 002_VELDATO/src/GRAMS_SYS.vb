@@ -59,6 +59,7 @@ Public Class GRAMS_SYS
     End Sub
 
     Private Sub 業績獎金計算表_新_ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 業績獎金計算表_新_ToolStripMenuItem.Click
+        業績獎金計算表_新.MdiParent = Me
         業績獎金計算表_新.Show()
     End Sub
 

@@ -519,14 +519,14 @@ Partial Public Class 業績獎金計算表_新
         Me.合計_dgv.Location = New System.Drawing.Point(12, 770)
         Me.合計_dgv.Name = "合計_dgv"
         Me.合計_dgv.RowTemplate.Height = 24
-        Me.合計_dgv.Size = New System.Drawing.Size(1228, 60)
+        Me.合計_dgv.Size = New System.Drawing.Size(1228, 75)
         '
         '業績獎金計算表_新
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(1252, 840)
+        Me.ClientSize = New System.Drawing.Size(1252, 857)
         Me.Controls.Add(Me.月份_cb)
         Me.Controls.Add(Me.Label15)
         Me.Controls.Add(Me.銷售額_lb)

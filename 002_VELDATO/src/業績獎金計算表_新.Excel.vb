@@ -5,10 +5,10 @@ Partial Public Class 業績獎金計算表_新
         Return xlBook.Worksheets(1)
     End Function
 
-    ' Prints the slips written on the sheet (Worksheet.PrintOut, called late-bound).
+    ' Prints the sheet the caller filled (the slips, or the transaction list) before it reports
+    ' 列印完成.
     Private Sub BB(xlApp As Microsoft.Office.Interop.Excel.Application, xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
-        Dim 工作表 As Object = xlSheet
-        工作表.PrintOut()
+        xlSheet.PrintOut()
     End Sub
 
 End Class

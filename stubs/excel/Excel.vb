@@ -4,7 +4,8 @@
 ' through its ProgId. It keeps workbooks, sheets and cell values, and since no window shows them, it writes
 ' every sheet of the program to a UTF-8 CSV file each time the program is shown (Visible = True) or its
 ' window state changes: into the folder named by the environment variable EXCEL_STANDIN_DIR, else into
-' ExcelStandIn under the temp folder, as <workbook>_<sheet>.csv (e.g. Book1_Sheet1.csv).
+' ExcelStandIn under the temp folder, as <workbook>_<sheet>.csv (e.g. Book1_Sheet1.csv). There is no printer:
+' Worksheet.PrintOut writes the printed sheet to <workbook>_<sheet>_PrintOut.csv in the same folder.
 ' Only the members the program calls are here.
 
 Namespace Microsoft.Office.Interop.Excel
@@ -223,6 +224,12 @@ Namespace Microsoft.Office.Interop.Excel
 
         Public Sub [Select]()
             book.Activate(Me)
+        End Sub
+
+        ' Prints the sheet: writes its used area to <workbook>_<sheet>_PrintOut.csv.
+        Public Sub PrintOut()
+            Directory.CreateDirectory(Application.CsvFolder)
+            IO.File.WriteAllText(Path.Combine(Application.CsvFolder, book.Name & "_" & Name & "_PrintOut.csv"), ToCsv(), New UTF8Encoding(False))
         End Sub
 
         Private Function ToRange(cell As Object) As Range
