@@ -47,7 +47,6 @@ Public Class 加班審核
         特假日期_tb.Text = 月清單_DGV.Item("日期", e.RowIndex).Value.ToString
         審核人1_tb.Text = 月清單_DGV.Item("核准人1", e.RowIndex).Value.ToString
         事由_tb.Text = 月清單_DGV.Item("事由紀錄", e.RowIndex).Value.ToString
-        請假類別_cb.Text = 月清單_DGV.Item("加班狀態", e.RowIndex).Value.ToString
         審核人2_tb.Text = 月清單_DGV.Item("核准人2", e.RowIndex).Value.ToString
         ' These hidden boxes keep the row's approval dates; the first-level date is reused when
         ' the second level approves.

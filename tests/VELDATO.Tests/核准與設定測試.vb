@@ -170,7 +170,7 @@ Public Class 核准與設定測試
         Dim 表 = F.加班審核
         Assert.Equal("admin", 表.審核人_tb.Text)
         ClickCell(表.月清單_DGV, 0, 加班列("2026/04/06"))
-        Assert.Equal({"930", 請假員, "2026/04/06", "盤點", "加班(已超最晚下診)"}, {表.員工編號_tb.Text, 表.申請人_tb.Text, 表.特假日期_tb.Text, 表.事由_tb.Text, 表.請假類別_cb.Text})
+        Assert.Equal({"930", 請假員, "2026/04/06", "盤點"}, {表.員工編號_tb.Text, 表.申請人_tb.Text, 表.特假日期_tb.Text, 表.事由_tb.Text})
         Assert.Equal({"admin", ""}, {表.審核人1_tb.Text, 表.審核人2_tb.Text})
         Assert.Equal(New Drawing.Size(9, 4), 表.PictureBox1.Image.Size)
         Assert.Same(表.PictureBox1.Image, 放大(表.PictureBox1))
