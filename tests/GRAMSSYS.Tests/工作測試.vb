@@ -49,13 +49,6 @@ Public Class 工作測試
         Assert.True(RowOf(F.人員資料表.人員清單_dgv, "UserName", "測試員") >= 0)
     End Sub
 
-    Private Function 平日列(grid As DataGridView) As Integer
-        For Each r As DataGridViewRow In grid.Rows
-            If r.Cells("星期").Value.ToString <> "星期六" AndAlso r.Cells("星期").Value.ToString <> "星期日" Then Return r.Index
-        Next
-        Return -1
-    End Function
-
     <Fact>
     Public Sub 休假申請_選人_點平日_申請()
         登入("admin", "1234")

@@ -3,17 +3,35 @@ Friend Module FormDriver
     '-- Runs act; every MsgBox that opens meanwhile is answered with result, and its text is returned.
     Friend Function Answering(act As Action, Optional result As DialogResult = DialogResult.OK) As List(Of String)
         Dim texts As New List(Of String)
+        WhileRunning(act,
+            Sub(f)
+                If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
+                    texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                    f.DialogResult = result
+                    f.Close()
+                End If
+            End Sub)
+        Return texts
+    End Function
+
+    '-- Runs act; the first visible form of type name 視窗 that it opens is handed to look, then closed. Returns whether it opened.
+    Friend Function Watching(act As Action, 視窗 As String, look As Action(Of Form)) As Boolean
+        Dim seen = False
+        WhileRunning(act,
+            Sub(f)
+                If f.GetType().Name = 視窗 AndAlso f.Visible AndAlso Not seen Then
+                    seen = True
+                    look(f)
+                    If f.Visible Then f.Close()
+                End If
+            End Sub)
+        Return seen
+    End Function
+
+    '-- Runs act while a timer, pumped by any modal loop that act enters, hands each open form to handle.
+    Private Sub WhileRunning(act As Action, handle As Action(Of Form))
         Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick,
-            Sub()
-                For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                    If f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" Then
-                        texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                        f.DialogResult = result
-                        f.Close()
-                    End If
-                Next
-            End Sub
+        AddHandler t.Tick, Sub() Application.OpenForms.Cast(Of Form).ToList().ForEach(handle)
         t.Start()
         Try
             act()
@@ -21,7 +39,15 @@ Friend Module FormDriver
             t.Stop()
             t.Dispose()
         End Try
-        Return texts
+    End Sub
+
+    '-- The first row of a month grid that is not a Saturday or Sunday.
+    Friend Function 平日列(grid As DataGridView) As Integer
+        For Each r As DataGridViewRow In grid.Rows
+            Dim 星期 = r.Cells("星期").Value.ToString
+            If 星期 <> "星期六" AndAlso 星期 <> "星期日" Then Return r.Index
+        Next
+        Return -1
     End Function
 
     '-- Disposes every default form instance of a program (its My.Forms object), so the next use makes a new one.

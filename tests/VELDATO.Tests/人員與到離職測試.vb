@@ -47,13 +47,6 @@ Public Class 人員與到離職測試
         Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(column).Value)).ToList()
     End Function
 
-    Private Shared Function 平日列(grid As DataGridView) As Integer
-        For Each r As DataGridViewRow In grid.Rows
-            If r.Cells("星期").Value.ToString <> "星期六" AndAlso r.Cells("星期").Value.ToString <> "星期日" Then Return r.Index
-        Next
-        Return -1
-    End Function
-
     <Fact>
     Public Sub 人員資料表_篩選_重讀_點選()
         人員(910, False)

@@ -75,38 +75,6 @@ Public Class 加班休假申請測試
             Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
     End Sub
 
-    '-- Runs act; the modal form named 視窗 that it opens is handed to look, then closed. Returns whether it opened.
-    Private Shared Function 對話框(act As Action, 視窗 As String, look As Action(Of Form)) As Boolean
-        Dim seen = False
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick,
-            Sub()
-                For Each 窗 In Application.OpenForms.Cast(Of Form).ToList()
-                    If 窗.GetType().Name = 視窗 AndAlso 窗.Visible AndAlso Not seen Then
-                        seen = True
-                        look(窗)
-                        If 窗.Visible Then 窗.Close()
-                    End If
-                Next
-            End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return seen
-    End Function
-
-    Private Shared Function 平日列(grid As DataGridView) As Integer
-        For Each r As DataGridViewRow In grid.Rows
-            Dim 星期 = r.Cells("星期").Value.ToString
-            If 星期 <> "星期六" AndAlso 星期 <> "星期日" Then Return r.Index
-        Next
-        Return -1
-    End Function
-
     Private Shared Sub 繪製(grid As DataGridView)
         Using b As New Drawing.Bitmap(grid.Width, grid.Height)
             grid.DrawToBitmap(b, New Drawing.Rectangle(0, 0, grid.Width, grid.Height))
@@ -170,7 +138,7 @@ Public Class 加班休假申請測試
         ClickCell(格, 0, 列)
         Dim 檔 = PNG(12, 7, Drawing.Color.Red)
         表.FolderBrowserDialog1.SelectedPath = 暫存
-        Assert.True(對話框(Sub() 表.讀取料夾路徑_bt.PerformClick(), "DialogForm",
+        Assert.True(Watching(Sub() 表.讀取料夾路徑_bt.PerformClick(), "DialogForm",
                         Sub(w) w.Controls.OfType(Of Button).Single(Function(b) b.Text = "OK").PerformClick()))
         Assert.Equal(暫存, 表.FolderBrowserDialog1.SelectedPath)
         拖入(表.檔案名稱_tb, 檔)
@@ -191,7 +159,7 @@ Public Class 加班休假申請測試
         Assert.Equal(流水號, 表.圖片流水號_tb.Text)
         Assert.Equal(New Drawing.Size(12, 7), 表.PictureBox1.Image.Size)
         Dim 放大 As Drawing.Image = Nothing
-        Assert.True(對話框(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(表.PictureBox1, {EventArgs.Empty}),
+        Assert.True(Watching(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(表.PictureBox1, {EventArgs.Empty}),
                         "圖片放大視窗", Sub(w) 放大 = CType(w.Controls(0), PictureBox).Image))
         Assert.Same(表.PictureBox1.Image, 放大)
 
@@ -202,7 +170,7 @@ Public Class 加班休假申請測試
         Assert.Equal(流水號, Query(考勤, "SELECT 圖片編號 FROM 加班申請單 WHERE 員工編號 = 920 AND 日期 = @p0", 日期).Rows(0)(0).ToString)
         Assert.Equal(IO.File.ReadAllBytes(檔2), 圖(圖庫, "加班圖片庫", 流水號))
         ClickCell(格, 0, 列)
-        Assert.True(對話框(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(表.PictureBox1, {EventArgs.Empty}),
+        Assert.True(Watching(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(表.PictureBox1, {EventArgs.Empty}),
                         "圖片放大視窗", Sub(w) 放大 = CType(w.Controls(0), PictureBox).Image))
         Assert.Equal(New Drawing.Size(5, 9), 放大.Size)
 
@@ -337,7 +305,7 @@ Public Class 加班休假申請測試
         Assert.Equal(New Drawing.Point(位置.X - 5, 位置.Y + 20), 表.視窗2_pl.Location)
         Dim 檔 = PNG(9, 3, Drawing.Color.Orange)
         表.FolderBrowserDialog1.SelectedPath = 暫存
-        Assert.True(對話框(Sub() 表.讀取料夾路徑_bt.PerformClick(), "DialogForm",
+        Assert.True(Watching(Sub() 表.讀取料夾路徑_bt.PerformClick(), "DialogForm",
                         Sub(w) w.Controls.OfType(Of Button).Single(Function(b) b.Text = "OK").PerformClick()))
         拖入(表.檔案名稱_tb, 檔)
         Assert.Equal({"圖片導入完成"}, Answering(Sub() 表.確定導入_bt.PerformClick()))
@@ -357,7 +325,7 @@ Public Class 加班休假申請測試
         ClickCell(格, 0, 列)
         Assert.Equal(New Drawing.Size(9, 3), 表.PictureBox1.Image.Size)
         Dim 放大 As Drawing.Image = Nothing
-        Assert.True(對話框(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(表.PictureBox1, {EventArgs.Empty}),
+        Assert.True(Watching(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(表.PictureBox1, {EventArgs.Empty}),
                         "圖片放大視窗", Sub(w) 放大 = CType(w.Controls(0), PictureBox).Image))
         Assert.Same(表.PictureBox1.Image, 放大)
 

@@ -48,24 +48,9 @@ Public Class 核准與設定測試
 
     '-- Clicks the picture box as a user does; returns the image the enlarging window showed, and closes that window.
     Private Shared Function 放大(box As PictureBox) As Drawing.Image
-        Dim shown As Drawing.Image = Nothing, opened = False
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick,
-            Sub()
-                For Each w In Application.OpenForms.Cast(Of Form).ToList()
-                    If TypeOf w Is Global.VELDATO.圖片放大視窗 AndAlso w.Visible Then
-                        opened = True
-                        shown = DirectCast(w, Global.VELDATO.圖片放大視窗).PictureBox1.Image
-                        w.Close()
-                    End If
-                Next
-            End Sub
-        t.Start()
-        Try
-            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {EventArgs.Empty})
-        Finally
-            t.Stop() : t.Dispose()
-        End Try
+        Dim shown As Drawing.Image = Nothing
+        Dim opened = Watching(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {EventArgs.Empty}),
+                              "圖片放大視窗", Sub(w) shown = DirectCast(w, Global.VELDATO.圖片放大視窗).PictureBox1.Image)
         Assert.True(opened, "圖片放大視窗 did not open")
         Return shown
     End Function
