@@ -109,15 +109,17 @@ Partial Public Class 來客資料分析表
     ' value into the bound row as it is (.NET turns a picture into the field's Byte()) and sets no new widths
     ' when a FillWeight changes. So the picture columns are put where the query has them, as the column
     ' numbers of the callers count them, a picture written into the grid is kept as its bytes, and the grid
-    ' lays its columns out again once the caller has set their weights.
+    ' lays its columns out again once the caller has set their weights. DataSource = Nothing leaves the
+    ' picture columns of an earlier binding in front of the new bound ones, so all of them are taken out
+    ' before each is put back.
     Private Sub 月份分析_dgv_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles 月份分析_dgv.DataBindingComplete
         If Not TypeOf 月份分析_dgv.DataSource Is DataTable Then Exit Sub
         Dim t As DataTable = 月份分析_dgv.DataSource
         For Each c As DataColumn In t.Columns
-            If c.DataType Is GetType(Byte()) Then
-                If 月份分析_dgv.Columns.Contains(c.ColumnName) Then 月份分析_dgv.Columns.Remove(c.ColumnName)
-                月份分析_dgv.Columns.Insert(c.Ordinal, New DataGridViewImageColumn With {.Name = c.ColumnName, .DataPropertyName = c.ColumnName})
-            End If
+            If c.DataType Is GetType(Byte()) AndAlso 月份分析_dgv.Columns.Contains(c.ColumnName) Then 月份分析_dgv.Columns.Remove(c.ColumnName)
+        Next
+        For Each c As DataColumn In t.Columns
+            If c.DataType Is GetType(Byte()) Then 月份分析_dgv.Columns.Insert(c.Ordinal, New DataGridViewImageColumn With {.Name = c.ColumnName, .DataPropertyName = c.ColumnName})
         Next
         RemoveHandler t.ColumnChanging, AddressOf 圖片存為位元組
         AddHandler t.ColumnChanging, AddressOf 圖片存為位元組

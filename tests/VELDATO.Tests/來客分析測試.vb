@@ -84,8 +84,16 @@ Public Class 來客分析測試
         Return f.月份分析_dgv.Rows(i)
     End Function
 
+    ' The grid shows the query's columns in its order, so the form's column numbers hide the four ratios.
+    Private Shared Sub 檢查欄位(f As Global.VELDATO.來客資料分析表)
+        Dim 欄 = f.月份分析_dgv.Columns.Cast(Of DataGridViewColumn).OrderBy(Function(c) c.DisplayIndex).ToList()
+        Assert.Equal(CType(f.月份分析_dgv.DataSource, DataTable).Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName), 欄.Select(Function(c) c.Name))
+        Assert.Equal({"新客比", "舊客比", "總來客比", "業績比例"}, 欄.Where(Function(c) Not c.Visible).Select(Function(c) c.Name))
+    End Sub
+
     ' The figures of every 110 month as the form shows them, and what the pictures and ratios rest on.
     Private Shared Sub 檢查月份(f As Global.VELDATO.來客資料分析表)
+        檢查欄位(f)
         Assert.Equal(-1, RowOf(f.月份分析_dgv, "月份", "11012"))
         Dim rows = f.月份分析_dgv.Rows.Cast(Of DataGridViewRow)
         Dim 最高 = rows.Max(Function(r) CInt(r.Cells("總來客數").Value))
@@ -181,6 +189,7 @@ Public Class 來客分析測試
         Assert.Equal(2, CInt(列(f, "11003").Cells("新客").Value))
         Assert.Equal(1, CInt(列(f, "11002").Cells("新客").Value))
         Assert.Equal(3, CInt(列(f, "11001").Cells("總來客數").Value))
+        檢查欄位(f)
     End Sub
 
     <Fact>
