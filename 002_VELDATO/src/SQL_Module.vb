@@ -31,20 +31,30 @@ Module SQL_Module
         conn.Open()
     End Sub
 
-    Friend Sub CmdSet_For_DGV()
+    ' 參數 gives each @name of SQL1 followed by its value ("@PA", PA, ...); Nothing goes as NULL.
+    Friend Sub CmdSet_For_DGV(ParamArray 參數() As Object)
         da = New SqlDataAdapter(SQL1, conn)
+        加入參數(da.SelectCommand, 參數)
     End Sub
 
     ' Runs SQL1 (a SELECT, or an INSERT/UPDATE/DELETE) and leaves its reader in dr.
-    Friend Sub CmdSet_For_dr()
+    Friend Sub CmdSet_For_dr(ParamArray 參數() As Object)
         Dim cmd As New SqlCommand(SQL1, conn)
+        加入參數(cmd, 參數)
         dr = cmd.ExecuteReader()
     End Sub
 
     ' As CmdSet_For_dr, with @binary_file holding the bytes of the file at PA49.
-    Friend Sub CmdSet_For_dr_pic()
+    Friend Sub CmdSet_For_dr_pic(ParamArray 參數() As Object)
         Dim cmd As New SqlCommand(SQL1, conn)
         cmd.Parameters.Add("@binary_file", SqlDbType.VarBinary, -1).Value = IO.File.ReadAllBytes(PA49)
+        加入參數(cmd, 參數)
         dr = cmd.ExecuteReader()
+    End Sub
+
+    Private Sub 加入參數(cmd As SqlCommand, 參數() As Object)
+        For i = 0 To 參數.Length - 2 Step 2
+            cmd.Parameters.AddWithValue(CStr(參數(i)), If(參數(i + 1), DBNull.Value))
+        Next
     End Sub
 End Module
