@@ -93,8 +93,8 @@ Module SQL_考勤系統
 
     Friend Sub SQL_考勤明細表_讀取編號()
         ConnOpen()
-        SQL1 = "SELECT DIN FROM ras_Users WHERE (UserName LIKE N'" & Replace(gUserName, "'", "''") & "')"
-        CmdSet_For_dr()
+        SQL1 = "SELECT DIN FROM ras_Users WHERE (UserName = @UserName)"
+        CmdSet_For_dr("@UserName", gUserName)
     End Sub
 
     Friend Sub SQL_讀取日期()

@@ -126,6 +126,7 @@ Public Class 休假申請
             If dr.Read Then
                 員工編號_tb.Text = dr("DIN")
             End If
+            conn.Close()
             Set_考勤明細()
         End If
         '---------------------------------------------------------------------------

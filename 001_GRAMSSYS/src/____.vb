@@ -61,12 +61,12 @@ Public Class 加班審核
             DTP1_tb.Text = 月清單_DGV.Item("核准日期1", e.RowIndex).Value.ToString
             DTP2_tb.Text = 月清單_DGV.Item("核准日期2", e.RowIndex).Value.ToString
 
-            ' An empty first approver means this reviewer gives the first approval; otherwise this
-            ' reviewer becomes the second approver.
+            ' An empty first approver means this reviewer gives the first approval; otherwise another
+            ' reviewer becomes the second approver, and the first approver only signs level 1 again.
             If 審核人1_tb.Text = "" Then
                 審核人1_tb.Text = gUserName
                 審核人2_tb.Text = ""
-            Else
+            ElseIf 審核人1_tb.Text <> gUserName Then
                 審核人2_tb.Text = gUserName
             End If
         End If

@@ -15,7 +15,7 @@ Public Class 人員資料表
         人員清單_dgv.AllowUserToAddRows = False  ' 是否可新增列  
         '----------------------------------------------------
         SQL_Module.ConnOpen()
-        SQL1 = "SELECT     UID, DIN, PIN, UserName, Sex, Password, PasswordQuestion, PasswordAnswer, IsApproved, IsLockedOut, 
+        SQL1 = "SELECT     UID, DIN, UserName, Sex, IsApproved, IsLockedOut, 
                            CreateDate, LastLoginDate, DeptId, AttId, RuleId, WeekendId, LastUpdatedUID, LastUpdatedDate, Comment
                 FROM       ras_Users
                 ORDER BY   UID"

@@ -40,6 +40,31 @@ Public Class 工作測試
         Assert.True(Global.GRAMS_SYS.全域變數.CC(16))
     End Sub
 
+    '-- 名稱中的 _ 只是字元: 測試_長 不得用 測試B長 的密碼登入, 測試_員 不得讀到 測試A員 的權限
+    <Fact>
+    Public Sub 登入_名稱中的底線只比對自己()
+        Const 清除 = "DELETE FROM ras_Users WHERE DIN BETWEEN 902 AND 905; DELETE FROM ras_Enroll WHERE DIN BETWEEN 902 AND 905; " &
+                     "DELETE FROM 使用者權限管理表 WHERE DIN BETWEEN 902 AND 905"
+        Query(考勤, 清除)
+        Try
+            Query(考勤, "INSERT INTO ras_Users (DIN, UserName, IsLockedOut) VALUES (902, N'測試_員', 0), (903, N'測試A員', 0), (904, N'測試_長', 0), (905, N'測試B長', 0)")
+            Query(考勤, "INSERT INTO ras_Enroll (DIN, BackupNumber, Password) VALUES (902, 10, '55'), (905, 10, '66')")
+            Dim 權限 = Enumerable.Range(1, 18).Select(Function(i) "CC" & i.ToString("00"))
+            Query(考勤, "INSERT INTO 使用者權限管理表 (DIN, " & String.Join(", ", 權限) & ") VALUES (903" & String.Concat(權限.Select(Function(c) If(c = "CC16", ", 1", ", 0"))) & ")")
+            登入("測試_長", "66")
+            Assert.Equal({"帳號或密碼錯誤"}, Answering(Sub() F.LoginForm1.登入_bt.PerformClick()))
+
+            Global.GRAMS_SYS.全域變數.CC(16) = False
+            F.LoginForm1.使用者_cb.SelectedItem = "測試_員"
+            F.LoginForm1.密碼_tb.Text = "55"
+            F.LoginForm1.登入_bt.PerformClick()
+            Assert.Equal("測試_員", Global.GRAMS_SYS.全域變數.gUserName)
+            Assert.False(Global.GRAMS_SYS.全域變數.CC(16))
+        Finally
+            Query(考勤, 清除)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub 人員資料表_列出考勤使用者()
         登入("admin", "1234")
@@ -47,6 +72,9 @@ Public Class 工作測試
         F.GRAMS_SYS.人員資料表_ToolStripMenuItem.PerformClick()
         Assert.Same(F.GRAMS_SYS, F.人員資料表.MdiParent)
         Assert.True(RowOf(F.人員資料表.人員清單_dgv, "UserName", "測試員") >= 0)
+        For Each 欄 In {"PIN", "Password", "PasswordQuestion", "PasswordAnswer"}
+            Assert.False(F.人員資料表.人員清單_dgv.Columns.Contains(欄), 欄)
+        Next
     End Sub
 
     <Fact>
