@@ -71,9 +71,9 @@ Public Class 人員資料表
             LastUpdatedUID_tb.Text = 人員清單_dgv.Item("LastUpdatedUID", e.RowIndex).Value.ToString
             LastUpdatedDate_tb.Text = 人員清單_dgv.Item("LastUpdatedDate", e.RowIndex).Value.ToString
             Comment_tb.Text = 人員清單_dgv.Item("Comment", e.RowIndex).Value.ToString
-            CreateDate_tb.Text = CreateDate_tb.Text.Replace(" 上午 ", " ").Replace(" 下午 ", " ")
-            LastLoginDate_tb.Text = LastLoginDate_tb.Text.Replace(" 上午 ", " ").Replace(" 下午 ", " ")
-            LastUpdatedDate_tb.Text = LastUpdatedDate_tb.Text.Replace(" 上午 ", " ").Replace(" 下午 ", " ")
+            If IsDate(CreateDate_tb.Text) Then CreateDate_tb.Text = Format(CDate(CreateDate_tb.Text), "yyyy/MM/dd HH:mm:ss")
+            If IsDate(LastLoginDate_tb.Text) Then LastLoginDate_tb.Text = Format(CDate(LastLoginDate_tb.Text), "yyyy/MM/dd HH:mm:ss")
+            If IsDate(LastUpdatedDate_tb.Text) Then LastUpdatedDate_tb.Text = Format(CDate(LastUpdatedDate_tb.Text), "yyyy/MM/dd HH:mm:ss")
         End If
     End Sub
 

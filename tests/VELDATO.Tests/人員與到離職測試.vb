@@ -101,6 +101,23 @@ Public Class 人員與到離職測試
     End Sub
 
     <Fact>
+    Public Sub 人員資料表_修改_中文日期的下午時間不變()
+        Dim 原 = System.Threading.Thread.CurrentThread.CurrentCulture
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("zh-TW")
+        Try
+            人員(910, False)
+            登入()
+            F.GRAMS_SYS.人員資料表_ToolStripMenuItem.PerformClick()
+            ClickCell(F.人員資料表.人員清單_dgv, 3, RowOf(F.人員資料表.人員清單_dgv, "DIN", "910"))
+            Assert.Empty(Answering(Sub() F.人員資料表.修改_bt.PerformClick()))
+            Dim 列 = Query(考勤, "SELECT CreateDate, LastLoginDate, LastUpdatedDate FROM ras_Users WHERE DIN = 910").Rows(0)
+            Assert.Equal({New DateTime(2024, 1, 5, 14, 30, 0), New DateTime(2024, 3, 1, 9, 15, 0), New DateTime(2024, 3, 2, 18, 45, 0)}, 列.ItemArray.Cast(Of DateTime))
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = 原
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub 人員資料表_新增使用者_號碼已用則拒絕()
         登入()
         F.GRAMS_SYS.人員資料表_ToolStripMenuItem.PerformClick()
