@@ -400,10 +400,10 @@ Module SQL_業務系統
         SQL1 = "SELECT     客戶交易明細表.品名, 產品類別表.類別, 產品類別表.新類別
                 FROM       客戶交易明細表 FULL OUTER JOIN
                            產品類別表 ON 客戶交易明細表.品名 = 產品類別表.品名
-                WHERE     (客戶交易明細表.品名 LIKE N'%" & SQL文字(業務系統資庫管理.品名2_tb.Text) & "%')
+                WHERE     (客戶交易明細表.品名 LIKE N'%' + @品名 + N'%')
                 GROUP BY   客戶交易明細表.品名, 產品類別表.類別, 產品類別表.新類別
                 ORDER BY   客戶交易明細表.品名"
-        CmdSet_For_DGV()
+        CmdSet_For_DGV("@品名", 業務系統資庫管理.品名2_tb.Text)
     End Sub
 
     Friend Sub SQL_產品類別表()
@@ -588,10 +588,9 @@ Module SQL_業務系統
 
     Friend Sub SQL_客戶交易明細表_品名修改()
         ConnOpen_ERP()
-        ' The trailing % renames every product whose name starts with the text. An empty 品名2_tb
-        ' therefore renames every row in the table.
-        SQL1 = "UPDATE  客戶交易明細表   SET   品名 = N'" & SQL文字(業務系統資庫管理.品名3_tb.Text) & "' WHERE 品名 LIKE N'" & SQL文字(業務系統資庫管理.品名2_tb.Text) & "%'"
-        CmdSet_For_dr()
+        ' Renames only the rows whose 品名 is exactly the text of 品名2_tb.
+        SQL1 = "UPDATE  客戶交易明細表   SET   品名 = @新品名 WHERE 品名 = @品名"
+        CmdSet_For_dr("@新品名", 業務系統資庫管理.品名3_tb.Text, "@品名", 業務系統資庫管理.品名2_tb.Text)
     End Sub
 #End Region
 
