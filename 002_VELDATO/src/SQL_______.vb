@@ -21,8 +21,8 @@ Module SQL_登入與主程式
         ConnOpen()
         SQL1 = "SELECT ras_Enroll.Password
                 FROM   ras_Enroll INNER JOIN ras_Users ON ras_Enroll.DIN = ras_Users.DIN
-                WHERE (ras_Enroll.BackupNumber = 10) AND (ras_Users.UserName LIKE N'" & 引號跳脫(PA) & "')"
-        CmdSet_For_dr()
+                WHERE (ras_Enroll.BackupNumber = 10) AND (ras_Users.UserName = @UserName)"
+        CmdSet_For_dr("@UserName", PA)
     End Sub
 
     Friend Sub SQL_使用者權限讀取()
@@ -30,8 +30,8 @@ Module SQL_登入與主程式
         SQL1 = "SELECT  使用者權限管理表.DIN " & 登入權限 & "
                     FROM    使用者權限管理表 INNER JOIN
                             ras_Users ON 使用者權限管理表.DIN = ras_Users.DIN
-                    WHERE  (ras_Users.UserName LIKE N'" & 引號跳脫(PA) & "')"
-        CmdSet_For_dr()
+                    WHERE  (ras_Users.UserName = @UserName)"
+        CmdSet_For_dr("@UserName", PA)
     End Sub
 
     Friend Sub SQL_電腦綁定()
