@@ -11,6 +11,7 @@ Partial Public Class 來客資料分析表
         '如果是最後一行, 就不需要再畫框了, 就剩下DataGridView的邊邊了!
         If e.RowIndex = 月份分析_dgv.Rows.Count - 1 Then
             ' Leaving here also keeps the next-row lookup below within range.
+            lineColor.Dispose()
             Exit Sub
         End If
 
@@ -25,6 +26,7 @@ Partial Public Class 來客資料分析表
 
             e.Graphics.DrawLine(lineColor, xleft, yBottom, xRight, yBottom)
         End If
+        lineColor.Dispose()
 
     End Sub
 
