@@ -9,7 +9,7 @@ Module DGV進度條
     Public Class DataGridViewProgressCell
         Inherits DataGridViewImageCell
         Public Sub New()
-            ValueType = Type.[GetType]("Integer")
+            ValueType = GetType(Integer)
         End Sub
 
         Protected Overrides Function GetFormattedValue(value As Object, rowIndex As Integer, ByRef cellStyle As System.Windows.Forms.DataGridViewCellStyle, valueTypeConverter As System.ComponentModel.TypeConverter, formattedValueTypeConverter As System.ComponentModel.TypeConverter, context As System.Windows.Forms.DataGridViewDataErrorContexts) As Object
@@ -26,21 +26,25 @@ Module DGV進度條
             MyBase.Paint(g, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts)
 
             If percentage > 0.0 And percentage < 分段1 Then
-                g.FillRectangle(New SolidBrush(Color.LightBlue), cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 8)), cellBounds.Height - 8)
+                g.FillRectangle(Brushes.LightBlue, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 8)), cellBounds.Height - 8)
                 g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
             ElseIf percentage > 分段2 And percentage < 分段3 Then
-                g.FillRectangle(New SolidBrush(Color.LightGreen), cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 8)), cellBounds.Height - 8)
+                g.FillRectangle(Brushes.LightGreen, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 8)), cellBounds.Height - 8)
                 g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
             ElseIf percentage > 分段4 Then
-                g.FillRectangle(New SolidBrush(Color.LightPink), cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 8)), cellBounds.Height - 8)
+                g.FillRectangle(Brushes.LightPink, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 8)), cellBounds.Height - 8)
                 g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
             Else
                 If Me.DataGridView.CurrentCell IsNot Nothing AndAlso Me.DataGridView.CurrentCell.RowIndex = rowIndex Then
-                    g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, New SolidBrush(cellStyle.SelectionForeColor), cellBounds.X + 6, CSng(cellBounds.Y) + 2)
+                    Using selectionBrush As New SolidBrush(cellStyle.SelectionForeColor)
+                        g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, selectionBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
+                    End Using
                 Else
                     g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
                 End If
             End If
+            backColorBrush.Dispose()
+            foreColorBrush.Dispose()
         End Sub
     End Class
 End Module
