@@ -157,22 +157,23 @@ Module SQL_LINE_溫控
 
     Friend Sub SQL_LINE_新增使用者資料(ByVal 姓名 As String, ByVal 通知語言 As String, ByVal Line As Boolean, ByVal WhatsApp As Boolean, ByVal Message As Boolean, ByVal 電話號碼1 As String, ByVal 電話號碼2 As String, ByVal 電話號碼3 As String, ByVal UserID As String)
         ConnOpen_LINE_SQL()
-        ' 帳號 is fixed to 'WS' and token to empty for every row added here.
+        ' 帳號 is this company's LINE_公司名稱, the account SQL_LINE_使用者管理表_清單載入 lists, and token
+        ' is empty for every row added here.
         SQL1 = "INSERT INTO LINE_使用者權限管理表 (姓名, 帳號, token, CC200, CC201, CC202, CC203, CC204, CC205, CC206, CC207, CC208, CC209, CC210, 
                             CC211, CC212, CC213, CC214, CC215, CC216, CC217, CC218, CC219, CC220, CC221, CC222, CC223, CC224, CC225, 
                             CC226, CC227, CC228, CC229, CC230, CC231, CC232, CC233, CC234, CC235, CC236, CC237, CC238, CC239, CC240, 
                             CC241, CC242, CC243, CC244, CC245, CC246, CC247, CC248, CC249, CC250, CC251, CC252, CC253, CC254, CC255, 
                             CC256, CC257, CC258, CC259, CC260, 通知語言, Line, WhatsApp, Message, 電話號碼1, 電話號碼2, 電話號碼3, 
                             UserID) 
-                VALUES (N'" & SQL_字串轉義(姓名) & "', N'WS', N'','" & linecc(0) & "','" & linecc(1) & "','" & linecc(2) & "','" & linecc(3) & "','" & linecc(4) & "','" & linecc(5) & "','" & linecc(6) & "','" & linecc(7) & "','" & linecc(8) & "','" & linecc(9) & "','" & linecc(10) & "','" & linecc(11) & "','" & linecc(12) & "','" & linecc(13) & "','" & linecc(14) & "','" & linecc(15) & "','" & linecc(16) & "','" & linecc(17) & "','" & linecc(18) & "','" & linecc(19) & "','" & linecc(20) & "','" & linecc(21) & "','" & linecc(22) & "','" & linecc(23) & "','" & linecc(24) & "','" & linecc(25) & "','" & linecc(26) & "','" & linecc(27) & "','" & linecc(28) & "','" & linecc(29) & "','" & linecc(30) & "','" & linecc(31) & "','" & linecc(32) & "','" & linecc(33) & "','" & linecc(34) & "','" & linecc(35) & "','" & linecc(36) & "','" & linecc(37) & "','" & linecc(38) & "','" & linecc(39) & "','" & linecc(40) & "','" & linecc(41) & "','" & linecc(42) & "','" & linecc(43) & "','" & linecc(44) & "','" & linecc(45) & "','" & linecc(46) & "','" & linecc(47) & "','" & linecc(48) & "','" & linecc(49) & "','" & linecc(50) & "','" & linecc(51) & "','" & linecc(52) & "','" & linecc(53) & "','" & linecc(54) & "','" & linecc(55) & "','" & linecc(56) & "','" & linecc(57) & "','" & linecc(58) & "','" & linecc(59) & "','" & linecc(60) & "',N'" & SQL_字串轉義(通知語言) & "',N'" & Line & "',N'" & WhatsApp & "',N'" & Message & "',N'" & SQL_字串轉義(電話號碼1) & "',N'" & SQL_字串轉義(電話號碼2) & "',N'" & SQL_字串轉義(電話號碼3) & "',N'" & SQL_字串轉義(UserID) & "')"
-        CmdSet_For_dr()
+                VALUES (N'" & SQL_字串轉義(姓名) & "', @帳號, N'','" & linecc(0) & "','" & linecc(1) & "','" & linecc(2) & "','" & linecc(3) & "','" & linecc(4) & "','" & linecc(5) & "','" & linecc(6) & "','" & linecc(7) & "','" & linecc(8) & "','" & linecc(9) & "','" & linecc(10) & "','" & linecc(11) & "','" & linecc(12) & "','" & linecc(13) & "','" & linecc(14) & "','" & linecc(15) & "','" & linecc(16) & "','" & linecc(17) & "','" & linecc(18) & "','" & linecc(19) & "','" & linecc(20) & "','" & linecc(21) & "','" & linecc(22) & "','" & linecc(23) & "','" & linecc(24) & "','" & linecc(25) & "','" & linecc(26) & "','" & linecc(27) & "','" & linecc(28) & "','" & linecc(29) & "','" & linecc(30) & "','" & linecc(31) & "','" & linecc(32) & "','" & linecc(33) & "','" & linecc(34) & "','" & linecc(35) & "','" & linecc(36) & "','" & linecc(37) & "','" & linecc(38) & "','" & linecc(39) & "','" & linecc(40) & "','" & linecc(41) & "','" & linecc(42) & "','" & linecc(43) & "','" & linecc(44) & "','" & linecc(45) & "','" & linecc(46) & "','" & linecc(47) & "','" & linecc(48) & "','" & linecc(49) & "','" & linecc(50) & "','" & linecc(51) & "','" & linecc(52) & "','" & linecc(53) & "','" & linecc(54) & "','" & linecc(55) & "','" & linecc(56) & "','" & linecc(57) & "','" & linecc(58) & "','" & linecc(59) & "','" & linecc(60) & "',N'" & SQL_字串轉義(通知語言) & "',N'" & Line & "',N'" & WhatsApp & "',N'" & Message & "',N'" & SQL_字串轉義(電話號碼1) & "',N'" & SQL_字串轉義(電話號碼2) & "',N'" & SQL_字串轉義(電話號碼3) & "',N'" & SQL_字串轉義(UserID) & "')"
+        CmdSet_For_dr("@帳號", LINE_公司名稱)
     End Sub
 
     Friend Sub SQL_LINE_使用者資料刪除(ByVal 帳號 As String, ByVal 姓名 As String, ByVal token As String)
         ConnOpen_LINE_SQL()
-        ' All three values must match. LIKE lets wildcards in them widen the delete.
-        SQL1 = "DELETE FROM LINE_使用者權限管理表 WHERE (帳號 LIKE N'" & SQL_字串轉義(帳號) & "' AND 姓名 LIKE N'" & SQL_字串轉義(姓名) & "' AND token LIKE N'" & SQL_字串轉義(token) & "')"
-        CmdSet_For_dr()
+        ' All three values must match exactly.
+        SQL1 = "DELETE FROM LINE_使用者權限管理表 WHERE (帳號 = @帳號 AND 姓名 = @姓名 AND token = @token)"
+        CmdSet_For_dr("@帳號", 帳號, "@姓名", 姓名, "@token", token)
     End Sub
 
     Friend Sub SQL_LINE_新增發送通知()
@@ -263,7 +264,7 @@ Module SQL_LINE_溫控
             LINE_通知內容清單_dgv = ds_通知內容.Tables(0)
             conn.Close()
 
-            If LINE_需通知清單_dgv.Rows.Count = 0 Then Exit For
+            If LINE_通知內容清單_dgv.Rows.Count = 0 Then Exit For
             通知語言 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
             資料分析 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
             通知變數1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
@@ -301,8 +302,6 @@ Module SQL_LINE_溫控
                 If UserID = "" Then
                     ' Do nothing
                 Else
-                    ' Opening the request stream in PostData is outside its Try, so a failure
-                    ' there propagates here and stops the remaining recipients.
                     PostData(UserID, 通知文字, LINE_機器人代號)
                 End If
             End If
@@ -334,13 +333,13 @@ Module SQL_LINE_溫控
         request.ContentLength = Encoding.UTF8.GetByteCount(jsonData)
 
         ' 发送POST数据
-        Using writer As New StreamWriter(request.GetRequestStream())
-            writer.Write(jsonData)
-            writer.Flush()
-        End Using
-
-        ' 获取响应
         Try
+            Using writer As New StreamWriter(request.GetRequestStream())
+                writer.Write(jsonData)
+                writer.Flush()
+            End Using
+
+            ' 获取响应
             Dim response As HttpWebResponse = request.GetResponse()
             Using reader As New StreamReader(response.GetResponseStream())
                 Dim responseText As String = reader.ReadToEnd()
@@ -353,11 +352,12 @@ Module SQL_LINE_溫控
             Else
                 ' Only the numeric status code is logged; the response body is not read.
                 Console.WriteLine("錯誤: " & CInt(httpResponse.StatusCode))
+                httpResponse.Close()
             End If
         End Try
     End Sub
     Public Function SQL_LINE_隨機碼() As Object
-        Dim random As New Random
+        Static random As New Random
         Dim 亂數 As String
         亂數 = Str(Date.Now.Year).Trim.PadLeft(4, "0") + Str(Date.Now.Month).Trim.PadLeft(2, "0") + Str(Date.Now.Day).Trim.PadLeft(2, "0") + Str(Date.Now.Hour).Trim.PadLeft(2, "0") + Str(Date.Now.Minute).Trim.PadLeft(2, "0") + Str(Date.Now.Second).Trim.PadLeft(2, "0") + Str(random.Next(1000)).Trim.PadLeft(4, "0")
         Return 亂數
@@ -405,14 +405,14 @@ Module SQL_LINE_溫控
             LINE_通知內容清單_dgv = ds_通知內容.Tables(0)
             conn.Close()
 
-            If LINE_需通知清單_dgv.Rows.Count = 0 Then Exit For
+            If LINE_通知內容清單_dgv.Rows.Count = 0 Then Exit For
             通知語言 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
             資料分析 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
             通知變數1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
             通知變數2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
             通知變數3 = LINE_通知內容清單_dgv.Rows(0).Item(4).ToString
-            ' PA202 is module-level and not reset per recipient, so an unmatched pattern leaves
-            ' whatever text it held before.
+            ' An unmatched pattern queues the default text, as LINE_新通知模塊 sends it.
+            PA202 = "這是一則來自智能小幫手的通知訊息"
             If 資料分析 = "A" Then
                 PA202 = 通知變數1
             ElseIf 資料分析 = "X" Then
@@ -433,9 +433,8 @@ Module SQL_LINE_溫控
                 PA202 = 通知變數1 & 通知標題 & 通知變數2 & 通知變數 & 通知變數3
             End If
 
-            ' Index 1 follows the column order of SQL_LINE_搜尋符合通知對象. Reordering that SELECT
-            ' changes what is stored as PA204.
-            PA204 = LINE_需通知清單_dgv.Rows(i)(1).ToString
+            ' PA204 is the recipient's own 通知語言.
+            PA204 = LINE_需通知清單_dgv.Rows(i)("通知語言").ToString
             If 發送Line = True Then
                 ' Each queued row gets its own LINE_公司名稱-prefixed code, regenerated before every
                 ' insert.
