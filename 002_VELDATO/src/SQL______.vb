@@ -88,14 +88,14 @@ Module SQL_休假與加班
     Friend Sub SQL_國定假日申請()
         ConnOpen()
         SQL1 = "INSERT INTO 人事請假單 (員工編號, 日期, 請假類別, 事由, 是否生效) 
-                SELECT N'" & PA & "',N'" & 國定假日設定.請假日期_tb.Text & "',N'" & 國定假日設定.請假類別_cb.Text & "','" & 國定假日設定.TextBox5.Text & "','申請中'"
-        CmdSet_For_dr()
+                SELECT @員工編號, @日期, @請假類別, @事由,'申請中'"
+        CmdSet_For_dr("@員工編號", PA, "@日期", 國定假日設定.請假日期_tb.Text, "@請假類別", 國定假日設定.請假類別_cb.Text, "@事由", 國定假日設定.TextBox5.Text)
     End Sub
     Friend Sub SQL_國定假日核准()
         ConnOpen()
-        SQL1 = "UPDATE 人事請假單 SET 核准人 = N'系統設定', 核准日期 = N'" & DTP & "', 是否生效 = N'已核准' 
-                WHERE (員工編號 LIKE N'" & PA & "') AND (日期 LIKE N'" & 國定假日設定.請假日期_tb.Text & "%')"
-        CmdSet_For_dr()
+        SQL1 = "UPDATE 人事請假單 SET 核准人 = N'系統設定', 核准日期 = @核准日期, 是否生效 = N'已核准' 
+                WHERE (員工編號 LIKE @員工編號) AND (日期 LIKE @日期 + N'%')"
+        CmdSet_For_dr("@核准日期", DTP, "@員工編號", PA, "@日期", 國定假日設定.請假日期_tb.Text)
     End Sub
     Friend Sub SQL_下診時間設設定()
         ConnOpen()
@@ -125,29 +125,31 @@ Module SQL_休假與加班
     End Sub
     Friend Sub SQL_加班申請刪除()
         ConnOpen()
-        SQL1 = "DELETE FROM  加班申請單  WHERE 日期 LIKE N'" & 加班申請.特假日期_tb.Text & "' AND 員工編號 = " & 加班申請.員工編號_tb.Text & ""
-        CmdSet_For_dr()
+        SQL1 = "DELETE FROM  加班申請單  WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        CmdSet_For_dr("@日期", 加班申請.特假日期_tb.Text, "@員工編號", 加班申請.員工編號_tb.Text)
     End Sub
     Friend Sub SQL_加班申請新增()
         ConnOpen()
         SQL1 = "INSERT INTO 加班申請單  (員工編號, 日期, 加班狀態, 事由紀錄, 是否生效, 核准人1, 核准人2, 圖片資料庫, 圖片編號)
-                VALUES (N'" & 加班申請.員工編號_tb.Text & "',N'" & 加班申請.特假日期_tb.Text & "',
-                        N'" & 加班申請.請假類別_cb.Text & "' , N'" & 加班申請.事由_tb.Text & "','申請中', N'', N'', N'" & 加班申請.資料指定圖庫_tb.Text & "', 
-                        N'" & 加班申請.圖片流水號_tb.Text & "')"
-        CmdSet_For_dr()
+                VALUES (@員工編號, @日期,
+                        @加班狀態 , @事由紀錄,'申請中', N'', N'', @圖片資料庫, 
+                        @圖片編號)"
+        CmdSet_For_dr("@員工編號", 加班申請.員工編號_tb.Text, "@日期", 加班申請.特假日期_tb.Text, "@加班狀態", 加班申請.請假類別_cb.Text,
+                      "@事由紀錄", 加班申請.事由_tb.Text, "@圖片資料庫", 加班申請.資料指定圖庫_tb.Text, "@圖片編號", 加班申請.圖片流水號_tb.Text)
     End Sub
     Friend Sub SQL_加班申請修改()
         ConnOpen()
-        SQL1 = "UPDATE 加班申請單 SET 加班狀態 = N'" & 加班申請.請假類別_cb.Text & "', 事由紀錄 = N'" & 加班申請.事由_tb.Text & "', 圖片資料庫 = N'" & 加班申請.資料指定圖庫_tb.Text & "', 
-                                      圖片編號 = N'" & 加班申請.圖片流水號_tb.Text & "'
-                WHERE  日期 LIKE N'" & 加班申請.特假日期_tb.Text & "' AND 員工編號 = " & 加班申請.員工編號_tb.Text & ""
-        CmdSet_For_dr()
+        SQL1 = "UPDATE 加班申請單 SET 加班狀態 = @加班狀態, 事由紀錄 = @事由紀錄, 圖片資料庫 = @圖片資料庫, 
+                                      圖片編號 = @圖片編號
+                WHERE  日期 LIKE @日期 AND 員工編號 = @員工編號"
+        CmdSet_For_dr("@加班狀態", 加班申請.請假類別_cb.Text, "@事由紀錄", 加班申請.事由_tb.Text, "@圖片資料庫", 加班申請.資料指定圖庫_tb.Text,
+                      "@圖片編號", 加班申請.圖片流水號_tb.Text, "@日期", 加班申請.特假日期_tb.Text, "@員工編號", 加班申請.員工編號_tb.Text)
     End Sub
     Friend Sub SQL_加班申請查詢()
         ConnOpen()
         SQL1 = "SELECT  員工編號, 日期  FROM  加班申請單
-                WHERE  (員工編號 LIKE N'" & 加班申請.員工編號_tb.Text & "' AND 日期 LIKE N'" & 加班申請.特假日期_tb.Text & "')"
-        CmdSet_For_dr()
+                WHERE  (員工編號 LIKE @員工編號 AND 日期 LIKE @日期)"
+        CmdSet_For_dr("@員工編號", 加班申請.員工編號_tb.Text, "@日期", 加班申請.特假日期_tb.Text)
     End Sub
     Friend Sub SQL_加班申請明細()
         ConnOpen()
@@ -157,11 +159,11 @@ Module SQL_休假與加班
                 FROM        加班申請單 INNER JOIN
                             萬年曆 ON 加班申請單.日期 = 萬年曆.日期 LEFT OUTER JOIN
                             ras_Users ON 加班申請單.員工編號 = ras_Users.DIN
-                WHERE       (加班申請單.核准人1 NOT LIKE N'" & gUserName & "') AND (加班申請單.是否生效 LIKE N'申請中') AND
+                WHERE       (加班申請單.核准人1 NOT LIKE @核准人1) AND (加班申請單.是否生效 LIKE N'申請中') AND
                             ((加班申請單.核准人1 NOT LIKE N'未准%') OR
                             (加班申請單.核准人2 NOT LIKE N'未准%'))
                 ORDER BY 加班申請單.日期, 加班申請單.員工編號"
-        CmdSet_For_DGV()
+        CmdSet_For_DGV("@核准人1", gUserName)
     End Sub
     Friend Sub SQL_加班申請清單()
         ConnOpen()
@@ -177,17 +179,19 @@ Module SQL_休假與加班
     End Sub
     Friend Sub SQL_加班審核核准()
         ConnOpen()
-        SQL1 = "UPDATE  加班申請單 SET  核准人1 = N'" & 加班審核.審核人1_tb.Text & "',  核准人2 = N'" & 加班審核.審核人2_tb.Text & "', 是否生效 = N'" & PA & "', 
-                                        核准日期1 = N'" & PA1 & "', 核准日期2 = N'" & PA2 & "'
-                WHERE 日期 LIKE N'" & 加班審核.特假日期_tb.Text & "' AND 員工編號 = " & 加班審核.員工編號_tb.Text & ""
-        CmdSet_For_dr()
+        SQL1 = "UPDATE  加班申請單 SET  核准人1 = @核准人1,  核准人2 = @核准人2, 是否生效 = @是否生效, 
+                                        核准日期1 = @核准日期1, 核准日期2 = @核准日期2
+                WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        CmdSet_For_dr("@核准人1", 加班審核.審核人1_tb.Text, "@核准人2", 加班審核.審核人2_tb.Text, "@是否生效", PA, "@核准日期1", PA1, "@核准日期2", PA2,
+                      "@日期", 加班審核.特假日期_tb.Text, "@員工編號", 加班審核.員工編號_tb.Text)
     End Sub
     Friend Sub SQL_加班審核未准()
         ConnOpen()
-        SQL1 = "UPDATE  加班申請單 SET  核准人1 = N'未准-" & 加班審核.審核人1_tb.Text & "',  核准人2 = N'未准-" & 加班審核.審核人2_tb.Text & "', 是否生效 = N'未核准', 
-                                        核准日期1 = N'" & Format(Today(), "yyyy/MM/dd") & "', 核准日期2 = N''
-                WHERE 日期 LIKE N'" & 加班審核.特假日期_tb.Text & "' AND 員工編號 = " & 加班審核.員工編號_tb.Text & ""
-        CmdSet_For_dr()
+        SQL1 = "UPDATE  加班申請單 SET  核准人1 = @核准人1,  核准人2 = @核准人2, 是否生效 = N'未核准', 
+                                        核准日期1 = @核准日期1, 核准日期2 = N''
+                WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        CmdSet_For_dr("@核准人1", "未准-" & 加班審核.審核人1_tb.Text, "@核准人2", "未准-" & 加班審核.審核人2_tb.Text, "@核准日期1", Format(Today(), "yyyy/MM/dd"),
+                      "@日期", 加班審核.特假日期_tb.Text, "@員工編號", 加班審核.員工編號_tb.Text)
     End Sub
     Friend Sub SQL_休假申請明細()
         ConnOpen()
@@ -197,9 +201,9 @@ Module SQL_休假與加班
     Friend Sub SQL_休假申請明細_刪除()
         ConnOpen()
         SQL1 = "DELETE 人事請假單 
-                WHERE (員工編號 LIKE N'" & 休假歷史紀錄.員工編號_tb.Text & "' AND 
-                       日期 LIKE N'" & 休假歷史紀錄.請假日期_tb.Text & "' AND 請假類別 LIKE N'" & 休假歷史紀錄.請假類別_cb.Text & "')"
-        CmdSet_For_dr()
+                WHERE (員工編號 = @員工編號 AND 
+                       日期 = @日期 AND 請假類別 = @請假類別)"
+        CmdSet_For_dr("@員工編號", 休假歷史紀錄.員工編號_tb.Text, "@日期", 休假歷史紀錄.請假日期_tb.Text, "@請假類別", 休假歷史紀錄.請假類別_cb.Text)
     End Sub
 
     Friend Sub SQL_查詢最後一筆圖片編號()
@@ -214,13 +218,13 @@ Module SQL_休假與加班
     End Sub
     Friend Sub SQL_修改加班圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "UPDATE 加班圖片庫 SET 圖片 = @binary_file WHERE 流水號 LIKE N'" & 加班申請.圖片流水號_tb.Text & "'"
-        CmdSet_For_dr_pic()
+        SQL1 = "UPDATE 加班圖片庫 SET 圖片 = @binary_file WHERE 流水號 LIKE @流水號"
+        CmdSet_For_dr_pic("@流水號", 加班申請.圖片流水號_tb.Text)
     End Sub
     Friend Sub SQL_新增加班圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "INSERT INTO 加班圖片庫 (流水號, 圖片) SELECT N'" & 加班申請.圖片流水號_tb.Text & "', @binary_file"
-        CmdSet_For_dr_pic()
+        SQL1 = "INSERT INTO 加班圖片庫 (流水號, 圖片) SELECT @流水號, @binary_file"
+        CmdSet_For_dr_pic("@流水號", 加班申請.圖片流水號_tb.Text)
     End Sub
     Friend Sub SQL_加班圖()
         ConnOpen_圖庫SQL()
@@ -239,12 +243,12 @@ Module SQL_休假與加班
     End Sub
     Friend Sub SQL_修改請假圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "UPDATE 請假圖片庫 SET 圖片 = @binary_file WHERE 流水號 LIKE N'" & 休假申請.圖片流水號_tb.Text & "'"
-        CmdSet_For_dr_pic()
+        SQL1 = "UPDATE 請假圖片庫 SET 圖片 = @binary_file WHERE 流水號 LIKE @流水號"
+        CmdSet_For_dr_pic("@流水號", 休假申請.圖片流水號_tb.Text)
     End Sub
     Friend Sub SQL_新增請假圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "INSERT INTO 請假圖片庫 (流水號, 圖片) SELECT N'" & 休假申請.圖片流水號_tb.Text & "', @binary_file"
-        CmdSet_For_dr_pic()
+        SQL1 = "INSERT INTO 請假圖片庫 (流水號, 圖片) SELECT @流水號, @binary_file"
+        CmdSet_For_dr_pic("@流水號", 休假申請.圖片流水號_tb.Text)
     End Sub
 End Module

@@ -181,6 +181,20 @@ Public Class 加班休假申請測試
     End Sub
 
     <Fact>
+    Public Sub 加班申請_事由有撇號()
+        開啟("加班員920", "pw920", "加班申請")
+        Dim 格 = F.加班申請.月清單_DGV
+        Dim 列 = 平日列(格)
+        ' The first save inserts the request, the second updates it.
+        For Each 事由 In {"O'Neil 代班", "O'Neil 代班後盤點"}
+            ClickCell(格, 0, 列)
+            F.加班申請.事由_tb.Text = 事由
+            Assert.Equal({"儲存完成"}, Answering(Sub() F.加班申請.申請_bt.PerformClick()))
+            Assert.Equal(事由, Query(考勤, "SELECT 事由紀錄 FROM 加班申請單 WHERE 員工編號 = 920 AND 日期 = @p0", 格.Item("日期", 列).Value.ToString).Rows(0)(0))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub 加班申請_拒絕空白日期_沒有圖片_已簽核()
         開啟("加班員920", "pw920", "加班申請")
         Dim 表 = F.加班申請

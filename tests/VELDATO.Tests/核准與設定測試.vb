@@ -200,6 +200,24 @@ Public Class 核准與設定測試
         Assert.Equal(-1, 加班列("2026/04/08"))
     End Sub
 
+    <Fact>
+    Public Sub 加班審核_審核人名字有撇號()
+        加班單("2026/04/09")
+        加班單("2026/04/10")
+        Query(考勤, "INSERT INTO ras_Users (UID, DIN, PIN, UserName, IsApproved, IsLockedOut) VALUES (933, 933, 933, @p0, 1, 0); " &
+                    "INSERT INTO 使用者權限管理表 (DIN, 姓名, CC16, CC18, 月薪, 時薪, 到職日) VALUES (933, @p0, 1, 0, 0, 0, N''); " &
+                    "INSERT INTO ras_Enroll (DIN, BackupNumber, Password) VALUES (933, 10, N'933')", "O'Neil")
+        登入("O'Neil", "933")
+        F.GRAMS_SYS.加班審核_ToolStripMenuItem.PerformClick()
+        Dim 表 = F.加班審核
+        ClickCell(表.月清單_DGV, 0, 加班列("2026/04/09"))
+        Assert.Equal({"審核完成"}, Answering(Sub() 表.加班核准_bt.PerformClick()))
+        ClickCell(表.月清單_DGV, 0, 加班列("2026/04/10"))
+        Assert.Equal({"審核完成"}, Answering(Sub() 表.加班未准_bt.PerformClick()))
+        Assert.Equal({"O'Neil", "申請中"}, 列("SELECT 核准人1, 是否生效 FROM 加班申請單 WHERE 員工編號 = 930 AND 日期 = @p0", "2026/04/09"))
+        Assert.Equal({"未准-O'Neil", "未核准"}, 列("SELECT 核准人1, 是否生效 FROM 加班申請單 WHERE 員工編號 = 930 AND 日期 = @p0", "2026/04/10"))
+    End Sub
+
     ' ---------------------------------------------------------------- 醫生班表設定
 
     Private Function 門診列(日期 As String) As Integer
