@@ -159,6 +159,8 @@ Public Class 加班申請
 
         員工編號_tb.Text = 人員_dgv.Item("編號", e.RowIndex).Value.ToString
         申請人_tb.Text = 人員_dgv.Item("姓名", e.RowIndex).Value.ToString
+        ' The day and its status belong to the person picked before, so a day is picked again.
+        特假日期_tb.Text = ""
 
         Set_加班明細()
 
@@ -375,6 +377,7 @@ Public Class 加班申請
 
         PA1 = 年份_cb.Text
         PA2 = 月份_cb.Text
+        特假日期_tb.Text = ""
         讀取人員資料表()
         Set_加班明細()
 

@@ -96,6 +96,11 @@ Public Class 休假申請
         Next
 
         特假日期_tb.Text = 月清單_DGV("日期", 0).Value.ToString
+        事由_tb.Text = 月清單_DGV("事由", 0).Value.ToString
+        生效 = 月清單_DGV("是否生效", 0).Value.ToString
+        請休假時數_cb.Text = 月清單_DGV("申請時數", 0).Value.ToString
+        資料指定圖庫_tb.Text = 月清單_DGV("圖片資料庫", 0).Value.ToString
+        圖片流水號_tb.Text = 月清單_DGV("圖片編號", 0).Value.ToString
 
         ' This must run after 特假日期_tb is set to the first row's date, because that date is passed
         ' as PA1.
@@ -266,8 +271,8 @@ Public Class 休假申請
             Exit Sub
         End If
 
-        ' Requests marked 已核准 or 未核准 cannot be changed or deleted. 生效 is filled only by a click in
-        ' the month grid, so it is empty until one is clicked.
+        ' Requests marked 已核准 or 未核准 cannot be changed or deleted. 生效 is the status of the day in
+        ' 特假日期_tb: the clicked one, or the first of the month after the list is read.
         If 生效 = "已核准" Or 生效 = "未核准" Then
             MsgBox("已簽核的資料不能再做修改")
             Exit Sub

@@ -115,6 +115,7 @@ Public Class 到離職管理
         End If
         員工編號_tb.Text = 人員_dgv.Item("編號", e.RowIndex).Value.ToString
         申請人_tb.Text = 人員_dgv.Item("姓名", e.RowIndex).Value.ToString
+        特假日期_tb.Text = ""
         Call Set_考勤明細()
     End Sub
 
@@ -134,8 +135,8 @@ Public Class 到離職管理
             Exit Sub
         End If
 
-        ' 生效 holds the status of the last clicked calendar row and is not cleared when staff or
-        ' month changes; both 已核准 and 未核准 block the save.
+        ' 生效 holds the status of the last clicked calendar row; a change of staff or month clears the
+        ' date, so a row is clicked again. Both 已核准 and 未核准 block the save.
         If 生效 = "已核准" Or 生效 = "未核准" Then
             MsgBox("已簽核的資料不能再做修改")
             Exit Sub
@@ -152,6 +153,7 @@ Public Class 到離職管理
     Private Sub 月份_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 月份_cb.SelectedIndexChanged
         PA1 = 年份_cb.Text
         PA2 = 月份_cb.Text
+        特假日期_tb.Text = ""
 
         Call 讀取人員資料表()
 

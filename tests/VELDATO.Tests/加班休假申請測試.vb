@@ -263,6 +263,13 @@ Public Class 加班休假申請測試
         Assert.Equal({"附圖", "申請中"}, 單.Rows(0).ItemArray.Take(2).Select(Function(v) v.ToString))
         存入圖片.Add({單.Rows(0)(2).ToString, "加班圖片庫", 單.Rows(0)(3).ToString})
         Assert.Equal(IO.File.ReadAllBytes(檔), 圖(單.Rows(0)(2).ToString, "加班圖片庫", 單.Rows(0)(3).ToString))
+
+        ' Another person's signed request on the day picked last is not changed: a day is picked again.
+        Query(考勤, "INSERT INTO 加班申請單 (員工編號, 日期, 加班狀態, 事由紀錄, 是否生效, 核准人1, 核准人2, 圖片資料庫, 圖片編號) " &
+                    "VALUES (920, @p0, @p1, '920 的', '已核准', 'admin', 'admin', '', '')", 本月 & "06", "加班(未超最晚下診)")
+        ClickCell(表.人員_dgv, 1, RowOf(表.人員_dgv, "姓名", "加班員920"))
+        Assert.Equal({"日期不能為空白"}, Answering(Sub() 表.申請_bt.PerformClick()))
+        Assert.Equal("920 的", Query(考勤, "SELECT 事由紀錄 FROM 加班申請單 WHERE 員工編號 = 920 AND 日期 = @p0", 本月 & "06").Rows(0)(0))
     End Sub
 
     <Fact>
@@ -414,5 +421,14 @@ Public Class 加班休假申請測試
         Assert.Equal({"附圖", "申請中", "1.0"}, 單.Rows(0).ItemArray.Take(3).Select(Function(v) v.ToString))
         存入圖片.Add({單.Rows(0)(3).ToString, "請假圖片庫", 單.Rows(0)(4).ToString})
         Assert.Equal(IO.File.ReadAllBytes(檔), 圖(單.Rows(0)(3).ToString, "請假圖片庫", 單.Rows(0)(4).ToString))
+
+        ' Another person's list starts at the 1st with that day's request: a signed one stays locked.
+        Query(考勤, "INSERT INTO 人事請假單 (員工編號, 日期, 請假類別, 事由, 是否生效, 圖片資料庫, 圖片編號, 申請時數, 申請時間) " &
+                    "VALUES (922, @p0, '特休', '旅遊', '已核准', '', '', '8.0', @p0)", 本月 & "01")
+        ClickCell(表.人員_dgv, 1, RowOf(表.人員_dgv, "姓名", "休假員922"))
+        Assert.Equal({本月 & "01", "旅遊", "", ""}, {表.特假日期_tb.Text, 表.事由_tb.Text, 表.資料指定圖庫_tb.Text, 表.圖片流水號_tb.Text})
+        表.請休假時數_cb.Text = "4.0"
+        Assert.Equal({"已簽核的資料不能再做修改"}, Answering(Sub() 表.申請_bt.PerformClick()))
+        Assert.Equal("8.0", Query(考勤, "SELECT 申請時數 FROM 人事請假單 WHERE 員工編號 = 922 AND 日期 = @p0", 本月 & "01").Rows(0)(0))
     End Sub
 End Class
