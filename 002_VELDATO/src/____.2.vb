@@ -120,6 +120,7 @@ Public Class 加班申請
         Else
             MsgBox("圖片資料庫已滿，請找系統管理員!!")
             Me.Close()
+            Exit Sub
         End If
 
         年份_下拉表單資料載入()
@@ -283,8 +284,11 @@ Public Class 加班申請
 
                 MsgBox("圖片導入完成")
 
-                ' Image.FromFile keeps the file locked while PictureBox1 shows the image.
-                Dim oImage As Image = Image.FromFile(檔案路徑2_tb.Text)
+                ' A copy is shown, so the file is not kept locked.
+                Dim oImage As Image
+                Using 檔 As Image = Image.FromFile(檔案路徑2_tb.Text)
+                    oImage = New Bitmap(檔)
+                End Using
                 PictureBox1.Image = oImage
                 PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
             End If

@@ -142,6 +142,7 @@ Public Class 休假申請
             ' The form cannot open without a default image library.
             MsgBox("圖片資料庫已滿，請找系統管理員!!")
             Me.Close()
+            Exit Sub
         End If
 
         年份_下拉表單資料載入()
@@ -330,8 +331,10 @@ Public Class 休假申請
                 MsgBox("圖片導入完成")
 
                 Dim i_img As Image
-                ' Image.FromFile keeps the file open for as long as the image exists.
-                i_img = Image.FromFile(檔案路徑2_tb.Text)
+                ' A copy is shown, so the file is not kept open.
+                Using 檔 As Image = Image.FromFile(檔案路徑2_tb.Text)
+                    i_img = New Bitmap(檔)
+                End Using
                 PictureBox1.Image = i_img
                 PictureBox1.SizeMode = PictureBoxSizeMode.Zoom     '等比例縮放
             End If
