@@ -228,13 +228,13 @@ Module SQL_休假與加班
     End Sub
     Friend Sub SQL_加班圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "SELECT 圖片 FROM 加班圖片庫 WHERE 流水號 LIKE '" & PA2 & "'"
-        CmdSet_For_dr()
+        SQL1 = "SELECT 圖片 FROM 加班圖片庫 WHERE 流水號 LIKE @流水號"
+        CmdSet_For_dr("@流水號", PA2)
     End Sub
     Friend Sub SQL_請假圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "SELECT 圖片 FROM 請假圖片庫 WHERE 流水號 LIKE '" & PA2 & "'"
-        CmdSet_For_dr()
+        SQL1 = "SELECT 圖片 FROM 請假圖片庫 WHERE 流水號 LIKE @流水號"
+        CmdSet_For_dr("@流水號", PA2)
     End Sub
     Friend Sub SQL_簽名圖()
         ConnOpen_圖庫SQL()
