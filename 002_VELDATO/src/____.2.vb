@@ -120,6 +120,7 @@ Public Class 加班申請
         Else
             MsgBox("圖片資料庫已滿，請找系統管理員!!")
             Me.Close()
+            Exit Sub
         End If
 
         年份_下拉表單資料載入()
@@ -159,6 +160,8 @@ Public Class 加班申請
 
         員工編號_tb.Text = 人員_dgv.Item("編號", e.RowIndex).Value.ToString
         申請人_tb.Text = 人員_dgv.Item("姓名", e.RowIndex).Value.ToString
+        ' The day and its status belong to the person picked before, so a day is picked again.
+        特假日期_tb.Text = ""
 
         Set_加班明細()
 
@@ -281,8 +284,11 @@ Public Class 加班申請
 
                 MsgBox("圖片導入完成")
 
-                ' Image.FromFile keeps the file locked while PictureBox1 shows the image.
-                Dim oImage As Image = Image.FromFile(檔案路徑2_tb.Text)
+                ' A copy is shown, so the file is not kept locked.
+                Dim oImage As Image
+                Using 檔 As Image = Image.FromFile(檔案路徑2_tb.Text)
+                    oImage = New Bitmap(檔)
+                End Using
                 PictureBox1.Image = oImage
                 PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
             End If
@@ -375,6 +381,7 @@ Public Class 加班申請
 
         PA1 = 年份_cb.Text
         PA2 = 月份_cb.Text
+        特假日期_tb.Text = ""
         讀取人員資料表()
         Set_加班明細()
 
