@@ -18,24 +18,26 @@ Module SQL_休假與加班
                 FROM        加班申請單 INNER JOIN
                             萬年曆 ON 加班申請單.日期 = 萬年曆.日期 LEFT OUTER JOIN
                             ras_Users ON 加班申請單.員工編號 = ras_Users.DIN
-                WHERE       (加班申請單.核准人1 NOT LIKE N'" & gUserName & "') AND (加班申請單.是否生效 LIKE N'申請中') AND
+                WHERE       (加班申請單.核准人1 <> @核准人1) AND (加班申請單.是否生效 LIKE N'申請中') AND
                             ((加班申請單.核准人1 NOT LIKE N'未准%') OR
                             (加班申請單.核准人2 NOT LIKE N'未准%'))
                 ORDER BY 加班申請單.日期, 加班申請單.員工編號"
-        CmdSet_For_DGV()
+        CmdSet_For_DGV("@核准人1", gUserName)
     End Sub
     Friend Sub SQL_加班審核核准()
         ConnOpen()
-        SQL1 = "UPDATE  加班申請單 SET  核准人1 = N'" & 加班審核.審核人1_tb.Text & "',  核准人2 = N'" & 加班審核.審核人2_tb.Text & "', 是否生效 = N'" & PA & "', 
-                                        核准日期1 = N'" & PA1 & "', 核准日期2 = N'" & PA2 & "'
-                WHERE 日期 LIKE N'" & 加班審核.特假日期_tb.Text & "' AND 員工編號 = " & 加班審核.員工編號_tb.Text & ""
-        CmdSet_For_dr()
+        SQL1 = "UPDATE  加班申請單 SET  核准人1 = @核准人1,  核准人2 = @核准人2, 是否生效 = @是否生效, 
+                                        核准日期1 = @核准日期1, 核准日期2 = @核准日期2
+                WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        CmdSet_For_dr("@核准人1", 加班審核.審核人1_tb.Text, "@核准人2", 加班審核.審核人2_tb.Text, "@是否生效", PA, "@核准日期1", PA1, "@核准日期2", PA2,
+                      "@日期", 加班審核.特假日期_tb.Text, "@員工編號", 加班審核.員工編號_tb.Text)
     End Sub
     Friend Sub SQL_加班審核未准()
         ConnOpen()
-        SQL1 = "UPDATE  加班申請單 SET  核准人1 = N'未准-" & 加班審核.審核人1_tb.Text & "',  核准人2 = N'未准-" & 加班審核.審核人2_tb.Text & "', 是否生效 = N'未核准', 
-                                        核准日期1 = N'" & Format(Today(), "yyyy/MM/dd") & "', 核准日期2 = N''
-                WHERE 日期 LIKE N'" & 加班審核.特假日期_tb.Text & "' AND 員工編號 = " & 加班審核.員工編號_tb.Text & ""
-        CmdSet_For_dr()
+        SQL1 = "UPDATE  加班申請單 SET  核准人1 = @核准人1,  核准人2 = @核准人2, 是否生效 = N'未核准', 
+                                        核准日期1 = @核准日期1, 核准日期2 = N''
+                WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        CmdSet_For_dr("@核准人1", "未准-" & 加班審核.審核人1_tb.Text, "@核准人2", "未准-" & 加班審核.審核人2_tb.Text, "@核准日期1", Format(Today(), "yyyy/MM/dd"),
+                      "@日期", 加班審核.特假日期_tb.Text, "@員工編號", 加班審核.員工編號_tb.Text)
     End Sub
 End Module

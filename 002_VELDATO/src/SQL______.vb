@@ -159,7 +159,7 @@ Module SQL_休假與加班
                 FROM        加班申請單 INNER JOIN
                             萬年曆 ON 加班申請單.日期 = 萬年曆.日期 LEFT OUTER JOIN
                             ras_Users ON 加班申請單.員工編號 = ras_Users.DIN
-                WHERE       (加班申請單.核准人1 NOT LIKE @核准人1) AND (加班申請單.是否生效 LIKE N'申請中') AND
+                WHERE       (加班申請單.核准人1 <> @核准人1) AND (加班申請單.是否生效 LIKE N'申請中') AND
                             ((加班申請單.核准人1 NOT LIKE N'未准%') OR
                             (加班申請單.核准人2 NOT LIKE N'未准%'))
                 ORDER BY 加班申請單.日期, 加班申請單.員工編號"
