@@ -191,15 +191,15 @@ Module SQL_LINE
                                        UserID As String
                                        )
         ConnOpen_LINE_SQL()
-        ' 帳號 is always 'WS' and token is empty. The Boolean arguments are concatenated as
-        ' 'True'/'False'.
+        ' 帳號 is this company's LINE_公司名稱, the account SQL_LINE_使用者管理表_清單載入 lists, and token
+        ' is empty. The Boolean arguments are concatenated as 'True'/'False'.
         SQL1 = "INSERT INTO LINE_使用者權限管理表 (姓名, 帳號, token, CC200, CC201, CC202, CC203, CC204, CC205, CC206, CC207, CC208, CC209, CC210, 
                             CC211, CC212, CC213, CC214, CC215, CC216, CC217, CC218, CC219, CC220, CC221, CC222, CC223, CC224, CC225, 
                             CC226, CC227, CC228, CC229, CC230, CC231, CC232, CC233, CC234, CC235, CC236, CC237, CC238, CC239, CC240, 
                             CC241, CC242, CC243, CC244, CC245, CC246, CC247, CC248, CC249, CC250, CC251, CC252, CC253, CC254, CC255, 
                             CC256, CC257, CC258, CC259, CC260, 通知語言, Line, WhatsApp, Message, 電話號碼1, 電話號碼2, 電話號碼3, 
                             UserID) 
-                VALUES (N'" & SQL_文字(姓名) & "', N'WS', N'','" & linecc(0) & "','" & linecc(1) & "','" & linecc(2) & "','" & linecc(3) & "','" & linecc(4) & "','" & linecc(5) & "','" _
+                VALUES (N'" & SQL_文字(姓名) & "', @帳號, N'','" & linecc(0) & "','" & linecc(1) & "','" & linecc(2) & "','" & linecc(3) & "','" & linecc(4) & "','" & linecc(5) & "','" _
                                                             & linecc(6) & "','" & linecc(7) & "','" & linecc(8) & "','" & linecc(9) & "','" & linecc(10) & "','" & linecc(11) & "','" & linecc(12) & "','" _
                                                             & linecc(13) & "','" & linecc(14) & "','" & linecc(15) & "','" & linecc(16) & "','" & linecc(17) & "','" _
                                                             & linecc(18) & "','" & linecc(19) & "','" & linecc(20) & "','" & linecc(21) & "','" & linecc(22) & "','" _
@@ -212,14 +212,14 @@ Module SQL_LINE
                                                             & linecc(53) & "','" & linecc(54) & "','" & linecc(55) & "','" & linecc(56) & "','" & linecc(57) & "','" _
                                                             & linecc(58) & "','" & linecc(59) & "','" & linecc(60) & "',N'" _
                                                             & SQL_文字(通知語言) & "',N'" & Line & "',N'" & WhatsApp & "',N'" & Message & "',N'" & SQL_文字(電話號碼1) & "',N'" & SQL_文字(電話號碼2) & "',N'" & SQL_文字(電話號碼3) & "',N'" & SQL_文字(UserID) & "')"
-        CmdSet_For_dr()
+        CmdSet_For_dr("@帳號", LINE_公司名稱)
     End Sub
 
     Friend Sub SQL_LINE_使用者資料刪除(帳號 As String, 姓名 As String, token As String)
         ConnOpen_LINE_SQL()
-        ' A row is deleted only when account, name and token all match.
-        SQL1 = "DELETE FROM LINE_使用者權限管理表 WHERE (帳號 LIKE N'" & SQL_文字(帳號) & "' AND 姓名 LIKE N'" & SQL_文字(姓名) & "' AND token LIKE N'" & SQL_文字(token) & "')"
-        CmdSet_For_dr()
+        ' A row is deleted only when account, name and token all match exactly.
+        SQL1 = "DELETE FROM LINE_使用者權限管理表 WHERE (帳號 = @帳號 AND 姓名 = @姓名 AND token = @token)"
+        CmdSet_For_dr("@帳號", 帳號, "@姓名", 姓名, "@token", token)
     End Sub
 
     Public PA201 As String
@@ -385,14 +385,12 @@ Module SQL_LINE
         ' bytes sent match this count.
         request.ContentLength = System.Text.Encoding.UTF8.GetByteCount(json)
 
-        ' The request is written outside the Try, so a failure to connect propagates to the
-        ' caller.
-        Using streamWriter As New StreamWriter(request.GetRequestStream())
-            streamWriter.Write(json)
-            streamWriter.Flush()
-        End Using
-
         Try
+            Using streamWriter As New StreamWriter(request.GetRequestStream())
+                streamWriter.Write(json)
+                streamWriter.Flush()
+            End Using
+
             Dim response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
             Using streamReader As New StreamReader(response.GetResponseStream())
                 Dim responseText As String = streamReader.ReadToEnd()
@@ -400,14 +398,18 @@ Module SQL_LINE
             End Using
         Catch ex As WebException
             Dim errorResponse As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
-            Console.WriteLine("錯誤: " & CInt(errorResponse.StatusCode))
+            If errorResponse Is Nothing Then
+                Console.WriteLine("錯誤: " & ex.Message)
+            Else
+                Console.WriteLine("錯誤: " & CInt(errorResponse.StatusCode))
+                errorResponse.Close()
+            End If
         End Try
     End Sub
 
     Public Function SQL_LINE_隨機碼()
-        ' A new Random is seeded from the clock on each call, so calls close together can return
-        ' the same number. Two codes made within the same second may then be identical.
-        Dim rand As New Random()
+        ' One Random for all calls, so codes made within the same second still differ.
+        Static rand As New Random()
         Dim DateText As String
 
         ' Str() puts a leading space before positive numbers, hence each Trim. Result: 14
