@@ -55,59 +55,64 @@ Module SQL_系統設定
     '=========================================================================(休假申請核准修改)(請假類別選擇)
     Friend Sub SQL_核准修改()   '(核准修改)
         Call ConnOpen()
-        SQL1 = "UPDATE  人事請假單  SET   核准人= N'" & gUserName & "',核准日期= N'" & DTP & "',是否生效= N'" & PA & "'
-                Where 日期 Like N'" & 休假核准.請假日期_tb.Text & "' AND 員工編號 = " & 休假核准.員工編號_tb.Text & ""
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE  人事請假單  SET   核准人= @核准人,核准日期= @核准日期,是否生效= @是否生效
+                Where 日期 Like @日期 AND 員工編號 = @員工編號"
+        Call CmdSet_For_dr("@核准人", gUserName, "@核准日期", DTP, "@是否生效", PA, "@日期", 休假核准.請假日期_tb.Text, "@員工編號", 休假核准.員工編號_tb.Text)
     End Sub
 
     Friend Sub SQL_核准修改_班表變動() '核准後，在班表變動中，應使用該時段明細內容
         Call ConnOpen()
-        SQL1 = "UPDATE   排班資料表  SET " & SQL2 & " WHERE 姓名 LIKE N'" & 休假核准.申請人_tb.Text & "' AND 日期 LIKE N'" & 休假核准.請假日期_tb.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE   排班資料表  SET " & SQL2 & " WHERE 姓名 = @姓名 AND 日期 LIKE @日期"
+        Call CmdSet_For_dr("@姓名", 休假核准.申請人_tb.Text, "@日期", 休假核准.請假日期_tb.Text)
     End Sub
 
     Friend Sub SQL_請假申請讀取()   '(請假申請讀取)
         Call ConnOpen()
-        SQL1 = "SELECT 員工編號 FROM 人事請假單 WHERE 日期 LIKE N'" & 休假申請.特假日期_tb.Text & "' AND 員工編號 = " & 休假申請.員工編號_tb.Text & ""
-        Call CmdSet_For_dr()
+        SQL1 = "SELECT 員工編號 FROM 人事請假單 WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        Call CmdSet_For_dr("@日期", 休假申請.特假日期_tb.Text, "@員工編號", 休假申請.員工編號_tb.Text)
     End Sub
     Friend Sub SQL_請假申請修改()   '(請假申請修改)
         Call ConnOpen()
-        SQL1 = "UPDATE  人事請假單  SET   請假類別= N'" & 休假申請.請假類別_cb.Text & "',事由= N'" & 休假申請.事由_tb.Text & "', 
-                        圖片資料庫 = N'" & 休假申請.資料指定圖庫_tb.Text & "', 圖片編號 = N'" & 休假申請.圖片流水號_tb.Text & "', 
-                        申請時數 = N'" & 休假申請.請休假時數_cb.Text & "'
-                Where   日期 Like N'" & 休假申請.特假日期_tb.Text & "' AND 員工編號 = " & 休假申請.員工編號_tb.Text & ""
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE  人事請假單  SET   請假類別= @請假類別,事由= @事由, 
+                        圖片資料庫 = @圖片資料庫, 圖片編號 = @圖片編號, 
+                        申請時數 = @申請時數
+                Where   日期 Like @日期 AND 員工編號 = @員工編號"
+        Call CmdSet_For_dr("@請假類別", 休假申請.請假類別_cb.Text, "@事由", 休假申請.事由_tb.Text, "@圖片資料庫", 休假申請.資料指定圖庫_tb.Text,
+                           "@圖片編號", 休假申請.圖片流水號_tb.Text, "@申請時數", 休假申請.請休假時數_cb.Text,
+                           "@日期", 休假申請.特假日期_tb.Text, "@員工編號", 休假申請.員工編號_tb.Text)
     End Sub
 
     Friend Sub SQL_請假申請新增() '(請假申請新增)
         Call ConnOpen()
         SQL1 = "INSERT INTO 人事請假單  ( 員工編號, 日期, 請假類別,事由,是否生效, 圖片資料庫, 圖片編號, 申請時數, 申請時間)
-                VALUES (N'" & 休假申請.員工編號_tb.Text & "',N'" & 休假申請.特假日期_tb.Text & "',
-                        N'" & 休假申請.請假類別_cb.Text & "' , N'" & 休假申請.事由_tb.Text & "','申請中', 
-                        N'" & 休假申請.資料指定圖庫_tb.Text & "', N'" & 休假申請.圖片流水號_tb.Text & "', 
-                        N'" & 休假申請.請休假時數_cb.Text & "', N'" & Format(Today, "yyyy/MM/dd") & "')"
-        Call CmdSet_For_dr()
+                VALUES (@員工編號,@日期,
+                        @請假類別 , @事由,'申請中', 
+                        @圖片資料庫, @圖片編號, 
+                        @申請時數, @申請時間)"
+        Call CmdSet_For_dr("@員工編號", 休假申請.員工編號_tb.Text, "@日期", 休假申請.特假日期_tb.Text, "@請假類別", 休假申請.請假類別_cb.Text,
+                           "@事由", 休假申請.事由_tb.Text, "@圖片資料庫", 休假申請.資料指定圖庫_tb.Text, "@圖片編號", 休假申請.圖片流水號_tb.Text,
+                           "@申請時數", 休假申請.請休假時數_cb.Text, "@申請時間", Format(Today, "yyyy/MM/dd"))
     End Sub
 
     Friend Sub SQL_申請刪除()  '  (請假申請刪除)
         Call ConnOpen()
-        SQL1 = "DELETE FROM  人事請假單  WHERE 日期 LIKE N'" & 休假申請.特假日期_tb.Text & "' AND 員工編號 = " & 休假申請.員工編號_tb.Text & ""
-        Call CmdSet_For_dr()
+        SQL1 = "DELETE FROM  人事請假單  WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        Call CmdSet_For_dr("@日期", 休假申請.特假日期_tb.Text, "@員工編號", 休假申請.員工編號_tb.Text)
     End Sub
 
     Friend Sub SQL_申請新增1() '(請假申請新增)
         Call ConnOpen()
         SQL1 = "INSERT INTO 人事請假單  (員工編號, 日期, 請假類別,事由,是否生效)
-                VALUES (N'" & 到離職管理.員工編號_tb.Text & "',N'" & 到離職管理.特假日期_tb.Text & "',
-                 N'" & 到離職管理.請假類別_cb.Text & "' , N'" & 到離職管理.事由_tb.Text & "','申請中')"
-        Call CmdSet_For_dr()
+                VALUES (@員工編號,@日期,
+                 @請假類別 , @事由,'申請中')"
+        Call CmdSet_For_dr("@員工編號", 到離職管理.員工編號_tb.Text, "@日期", 到離職管理.特假日期_tb.Text,
+                           "@請假類別", 到離職管理.請假類別_cb.Text, "@事由", 到離職管理.事由_tb.Text)
     End Sub
 
     Friend Sub SQL_申請刪除1()  '  (離職者人事測試、申請底刪除)
         Call ConnOpen()
-        SQL1 = "DELETE FROM  人事請假單  WHERE 日期 LIKE N'" & 到離職管理.特假日期_tb.Text & "' AND 員工編號 = " & 到離職管理.員工編號_tb.Text & ""
-        Call CmdSet_For_dr()
+        SQL1 = "DELETE FROM  人事請假單  WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        Call CmdSet_For_dr("@日期", 到離職管理.特假日期_tb.Text, "@員工編號", 到離職管理.員工編號_tb.Text)
     End Sub
 
     '=========================================================================(系統設定)

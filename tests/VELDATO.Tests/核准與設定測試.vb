@@ -131,6 +131,30 @@ Public Class 核准與設定測試
         Assert.Equal(-1, 請假列("2026/03/05"))
     End Sub
 
+    <Fact>
+    Public Sub 休假核准_姓名有撇號或底線()
+        ' The schedule row is found by the name as written: an apostrophe is part of it, an underscore matches no other letter.
+        Dim 名 = {"O_Neil933", "O'Neil933"}
+        Dim 班表 = Function(n As String) 列("SELECT 顏色1, 顏色2 FROM 排班資料表 WHERE 姓名 = @p0 AND 日期 = N'2026/03/06'", n)
+        Query(考勤, "DELETE FROM 排班資料表 WHERE 姓名 IN (@p0, @p1)", 名(0), 名(1))
+        For i = 0 To 1
+            Query(考勤, "INSERT INTO ras_Users (UID, DIN, PIN, UserName, IsApproved, IsLockedOut) VALUES (@p0, @p0, @p0, @p1, 1, 0)", 933 + i, 名(i))
+            Query(考勤, "INSERT INTO 人事請假單 (員工編號, 日期, 請假類別, 事由, 是否生效, 申請時數) VALUES (@p0, N'2026/03/06', N'特休', N'家事', N'申請中', N'8.0')", 933 + i)
+            Query(考勤, "INSERT INTO 排班資料表 (日期, 姓名, 顏色1, 顏色2) VALUES (N'2026/03/06', @p0, N'1', N'1')", 名(i))
+        Next
+        登入("admin", "1234")
+        F.GRAMS_SYS.休假核准_ToolStripMenuItem.PerformClick()
+        Dim 表 = F.休假核准
+        ClickCell(表.月清單_DGV, 0, RowOf(表.月清單_DGV, "姓名", 名(0)))
+        Assert.Equal({"修改完成"}, Answering(Sub() 表.休假核准_bt.PerformClick()))
+        Assert.Equal({"0", "0"}, 班表(名(0)))
+        Assert.Equal({"1", "1"}, 班表(名(1)))
+        ClickCell(表.月清單_DGV, 0, RowOf(表.月清單_DGV, "姓名", 名(1)))
+        Assert.Equal({"修改完成"}, Answering(Sub() 表.休假核准_bt.PerformClick()))
+        Assert.Equal({"0", "0"}, 班表(名(1)))
+        Assert.Equal({"已核准"}, 列("SELECT 是否生效 FROM 人事請假單 WHERE 員工編號 = 934"))
+    End Sub
+
     ' ---------------------------------------------------------------- 加班審核
 
     Private Sub 加班單(日期 As String, Optional 圖片 As String = "", Optional 狀態 As String = "加班(未超最晚下診)")
