@@ -130,26 +130,26 @@ Module SQL_系統設定
     End Sub
     Friend Sub SQL_業務明細()   '(顯示業務銷售明細)
         Call ConnOpen_ERP()
-        SQL1 = "SELECT  適應症號 AS 建議治療, 症狀, 備註  FROM  業務銷售明細表  WHERE  (流水號 LIKE N'" & 業務銷售控制表.流水號_bt.Text & "') 
+        SQL1 = "SELECT  適應症號 AS 建議治療, 症狀, 備註  FROM  業務銷售明細表  WHERE  (流水號 LIKE @流水號) 
                 GROUP BY 症狀, 適應症號, 備註 ORDER BY 症狀, 適應症號"
-        Call CmdSet_For_DGV()
+        Call CmdSet_For_DGV("@流水號", 業務銷售控制表.流水號_bt.Text)
     End Sub
     Friend Sub SQL_保養品明細()   '(顯示建議產品明細)
         Call ConnOpen_ERP()
-        SQL1 = "SELECT  產品 AS 建議產品, 品牌, 備註  FROM  業務銷售產品表  WHERE  (流水號 LIKE N'" & 業務銷售控制表.流水號_bt.Text & "') 
+        SQL1 = "SELECT  產品 AS 建議產品, 品牌, 備註  FROM  業務銷售產品表  WHERE  (流水號 LIKE @流水號) 
                 GROUP BY 品牌, 產品, 備註 ORDER BY 品牌, 產品"
-        Call CmdSet_For_DGV()
+        Call CmdSet_For_DGV("@流水號", 業務銷售控制表.流水號_bt.Text)
     End Sub
     Friend Sub SQL_業務控制指定銷售()  '  (業務銷售人員指定設定)
         Call ConnOpen_ERP()
-        SQL1 = "SELECT  銷售人員 FROM  業務銷售控制表 WHERE 流水號 LIKE N'" & 業務銷售控制表.流水號_bt.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "SELECT  銷售人員 FROM  業務銷售控制表 WHERE 流水號 LIKE @流水號"
+        Call CmdSet_For_dr("@流水號", 業務銷售控制表.流水號_bt.Text)
         If dr.Read Then
             If dr.Item("銷售人員").ToString = "" Then
                 Call ConnOpen_ERP()
-                SQL1 = "UPDATE  業務銷售控制表 SET 銷售人員 = N'" & 業務銷售控制表.銷售人員_tb.Text & "', 銷售指定 = N'" & Format(Today, "yyyy/MM/dd") & "' 
-                        WHERE 流水號 LIKE N'" & 業務銷售控制表.流水號_bt.Text & "'"
-                Call CmdSet_For_dr()
+                SQL1 = "UPDATE  業務銷售控制表 SET 銷售人員 = @銷售人員, 銷售指定 = @銷售指定 
+                        WHERE 流水號 LIKE @流水號"
+                Call CmdSet_For_dr("@銷售人員", 業務銷售控制表.銷售人員_tb.Text, "@銷售指定", Format(Today, "yyyy/MM/dd"), "@流水號", 業務銷售控制表.流水號_bt.Text)
             Else
                 MsgBox("已有指定的銷售人員，如要修改請洽主管!!")
             End If
@@ -157,25 +157,25 @@ Module SQL_系統設定
     End Sub
     Friend Sub SQL_業務控制指定銷售完成()  '  (業務銷售人員指定設定、成功案例)
         Call ConnOpen_ERP()
-        SQL1 = "SELECT  銷售人員 FROM  業務銷售控制表 WHERE 流水號 LIKE N'" & 業務銷售控制表.流水號_bt.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "SELECT  銷售人員 FROM  業務銷售控制表 WHERE 流水號 LIKE @流水號"
+        Call CmdSet_For_dr("@流水號", 業務銷售控制表.流水號_bt.Text)
         If dr.Read Then
             If dr.Item("銷售人員").ToString = "" Then
                 Call ConnOpen_ERP()
-                SQL1 = "UPDATE  業務銷售控制表 SET 銷售人員 = N'" & 業務銷售控制表.銷售人員_tb.Text & "', 銷售指定 = N'" & Format(Today, "yyyy/MM/dd") & "' 
-                        WHERE 流水號 LIKE N'" & 業務銷售控制表.流水號_bt.Text & "'"
-                Call CmdSet_For_dr()
+                SQL1 = "UPDATE  業務銷售控制表 SET 銷售人員 = @銷售人員, 銷售指定 = @銷售指定 
+                        WHERE 流水號 LIKE @流水號"
+                Call CmdSet_For_dr("@銷售人員", 業務銷售控制表.銷售人員_tb.Text, "@銷售指定", Format(Today, "yyyy/MM/dd"), "@流水號", 業務銷售控制表.流水號_bt.Text)
             End If
             Call ConnOpen_ERP()
-            SQL1 = "UPDATE  業務銷售控制表 SET 銷售狀態 = N'" & PA1 & "', 銷售成功 = N'" & PA2 & "' WHERE 流水號 LIKE N'" & 業務銷售控制表.流水號_bt.Text & "'"
-            Call CmdSet_For_dr()
+            SQL1 = "UPDATE  業務銷售控制表 SET 銷售狀態 = @銷售狀態, 銷售成功 = @銷售成功 WHERE 流水號 LIKE @流水號"
+            Call CmdSet_For_dr("@銷售狀態", PA1, "@銷售成功", PA2, "@流水號", 業務銷售控制表.流水號_bt.Text)
         End If
     End Sub
 
     Friend Sub SQL_業務控制備註存檔()  '  (業務銷售備註存檔)
         Call ConnOpen_ERP()
-        SQL1 = "UPDATE  業務銷售控制表 SET 備註 = N'" & 業務銷售控制表.備註_tb.Text & "' WHERE 流水號 LIKE N'" & 業務銷售控制表.流水號_bt.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE  業務銷售控制表 SET 備註 = @備註 WHERE 流水號 LIKE @流水號"
+        Call CmdSet_For_dr("@備註", 業務銷售控制表.備註_tb.Text, "@流水號", 業務銷售控制表.流水號_bt.Text)
     End Sub
 
     '=========================================================================(適應症設定)
@@ -186,8 +186,8 @@ Module SQL_系統設定
     End Sub
     Friend Sub SQL_適應症主清單2()   '(顯示所有存檔資料)
         Call ConnOpen_ERP()
-        SQL1 = "SELECT  治療建議  FROM  適應症  WHERE 適應症 LIKE N'" & 適應症選擇.病症_cb.Text & "'  ORDER BY   治療建議"
-        Call CmdSet_For_dr()
+        SQL1 = "SELECT  治療建議  FROM  適應症  WHERE 適應症 = @適應症  ORDER BY   治療建議"
+        Call CmdSet_For_dr("@適應症", 適應症選擇.病症_cb.Text)
     End Sub
     Friend Sub SQL_適應症設定()   '(顯示所有存檔資料)
         Call ConnOpen_ERP()
@@ -211,8 +211,8 @@ Module SQL_系統設定
     End Sub
     Friend Sub SQL_保養品主清單2()   '(顯示所有存檔資料)
         Call ConnOpen_ERP()
-        SQL1 = "SELECT  產品  FROM  適應產品  WHERE 品牌 LIKE N'" & 適應症選擇.品牌_cb.Text & "'  ORDER BY   產品"
-        Call CmdSet_For_dr()
+        SQL1 = "SELECT  產品  FROM  適應產品  WHERE 品牌 = @品牌  ORDER BY   產品"
+        Call CmdSet_For_dr("@品牌", 適應症選擇.品牌_cb.Text)
     End Sub
     Friend Sub SQL_查詢最後一筆適應症()   '(顯示最後一筆的編號)
         Call ConnOpen_ERP()
@@ -222,25 +222,25 @@ Module SQL_系統設定
 
     Friend Sub SQL_適應症流水()   '(查詢適應症的流水號)
         Call ConnOpen_ERP()
-        SQL1 = "SELECT 流水號 FROM 適應症 WHERE 適應症 LIKE N'" & 適應症選擇.病症_cb.Text & "' AND  治療建議 LIKE N'" & 適應症選擇.療程_cb.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "SELECT 流水號 FROM 適應症 WHERE 適應症 = @適應症 AND  治療建議 = @治療建議"
+        Call CmdSet_For_dr("@適應症", 適應症選擇.病症_cb.Text, "@治療建議", 適應症選擇.療程_cb.Text)
     End Sub
 
     Friend Sub SQL_保養品流水()   '(查詢保養品的流水號)
         Call ConnOpen_ERP()
-        SQL1 = "SELECT 流水號 FROM 適應產品 WHERE 品牌 LIKE N'" & 適應症選擇.品牌_cb.Text & "' AND  產品 LIKE N'" & 適應症選擇.保養品_cb.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "SELECT 流水號 FROM 適應產品 WHERE 品牌 = @品牌 AND  產品 = @產品"
+        Call CmdSet_For_dr("@品牌", 適應症選擇.品牌_cb.Text, "@產品", 適應症選擇.保養品_cb.Text)
     End Sub
 
     Friend Sub SQL_適應症刪除1()   '(適應症刪除)
         Call ConnOpen_ERP()
-        SQL1 = "DELETE 適應症 WHERE 適應症 LIKE N'" & 適應症選擇.病症_cb.Text & "' AND  治療建議 LIKE N'" & 適應症選擇.療程_cb.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "DELETE 適應症 WHERE 適應症 = @適應症 AND  治療建議 = @治療建議"
+        Call CmdSet_For_dr("@適應症", 適應症選擇.病症_cb.Text, "@治療建議", 適應症選擇.療程_cb.Text)
     End Sub
     Friend Sub SQL_適應症刪除2()   '(保養品刪除)
         Call ConnOpen_ERP()
-        SQL1 = "DELETE 適應產品 WHERE 品牌 LIKE N'" & 適應症選擇.品牌_cb.Text & "' AND  產品 LIKE N'" & 適應症選擇.保養品_cb.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "DELETE 適應產品 WHERE 品牌 = @品牌 AND  產品 = @產品"
+        Call CmdSet_For_dr("@品牌", 適應症選擇.品牌_cb.Text, "@產品", 適應症選擇.保養品_cb.Text)
     End Sub
 
     Friend Sub SQL_適應症流水1()   '(顯示最後一筆的編號)
@@ -257,13 +257,13 @@ Module SQL_系統設定
 
     Friend Sub SQL_適應症新增1()    '(適應症新增)
         Call ConnOpen_ERP()
-        SQL1 = "INSERT INTO  適應症 (流水號, 適應症, 治療建議)  VALUES (N'" & PA & "', N'" & 適應症選擇.病症_cb.Text & "',N'" & 適應症選擇.療程_cb.Text & "')"
-        Call CmdSet_For_dr()
+        SQL1 = "INSERT INTO  適應症 (流水號, 適應症, 治療建議)  VALUES (@流水號, @適應症,@治療建議)"
+        Call CmdSet_For_dr("@流水號", PA, "@適應症", 適應症選擇.病症_cb.Text, "@治療建議", 適應症選擇.療程_cb.Text)
     End Sub
     Friend Sub SQL_保養品新增1()    '(保養品新增)
         Call ConnOpen_ERP()
-        SQL1 = "INSERT INTO  適應產品 (流水號, 品牌, 產品)  VALUES (N'" & PA & "', N'" & 適應症選擇.品牌_cb.Text & "',N'" & 適應症選擇.保養品_cb.Text & "')"
-        Call CmdSet_For_dr()
+        SQL1 = "INSERT INTO  適應產品 (流水號, 品牌, 產品)  VALUES (@流水號, @品牌,@產品)"
+        Call CmdSet_For_dr("@流水號", PA, "@品牌", 適應症選擇.品牌_cb.Text, "@產品", 適應症選擇.保養品_cb.Text)
     End Sub
 
     '=========================================================================(系統設定)
@@ -271,27 +271,32 @@ Module SQL_系統設定
         Call ConnOpen()
         SQL1 = "INSERT INTO  時段設定 (ID, 時段, 時段1, 時段2, 時段3, 時段4, 時段5, 時段6, 時段7, 時段8,
                                                      上午上班, 下午上班, 加班上班, 一段休息,  二段休息)
-                                         VALUES (N'" & 系統設定.ID_tb.Text & "',N'" & 系統設定.時段_tb.Text & "',N'" & 系統設定.時段1_tb.Text & "',
-                                              N'" & 系統設定.時段2_tb.Text & "',N'" & 系統設定.時段3_tb.Text & "',N'" & 系統設定.時段4_tb.Text & "',
-                                              N'" & 系統設定.時段5_tb.Text & "',N'" & 系統設定.時段6_tb.Text & "',N'" & 系統設定.時段7_tb.Text & "',
-                                              N'" & 系統設定.時段8_tb.Text & "',N'" & 系統設定.上午上班_tb.Text & "',N'" & 系統設定.下午上班_tb.Text & "',
-                                              N'" & 系統設定.加班上班_tb.Text & "', N'" & 系統設定.一段休息_tb.Text & "',N'" & 系統設定.二段休息_tb.Text & "')"
-        Call CmdSet_For_dr()
+                                         VALUES (@ID,@時段,@時段1,
+                                              @時段2,@時段3,@時段4,
+                                              @時段5,@時段6,@時段7,
+                                              @時段8,@上午上班,@下午上班,
+                                              @加班上班, @一段休息,@二段休息)"
+        Call CmdSet_For_dr("@ID", 系統設定.ID_tb.Text, "@時段", 系統設定.時段_tb.Text, "@時段1", 系統設定.時段1_tb.Text,
+                           "@時段2", 系統設定.時段2_tb.Text, "@時段3", 系統設定.時段3_tb.Text, "@時段4", 系統設定.時段4_tb.Text,
+                           "@時段5", 系統設定.時段5_tb.Text, "@時段6", 系統設定.時段6_tb.Text, "@時段7", 系統設定.時段7_tb.Text,
+                           "@時段8", 系統設定.時段8_tb.Text, "@上午上班", 系統設定.上午上班_tb.Text, "@下午上班", 系統設定.下午上班_tb.Text,
+                           "@加班上班", 系統設定.加班上班_tb.Text, "@一段休息", 系統設定.一段休息_tb.Text, "@二段休息", 系統設定.二段休息_tb.Text)
     End Sub
 
     Friend Sub SQL_時段修改()   '(時段設定修改)
         Call ConnOpen()
-        SQL1 = "UPDATE  時段設定   SET   ID = N'" & PA & "', 時段1 = N'" & PA2 & "' ,  時段2 = N'" & PA3 & "' , 時段3 = N'" & PA4 & "', 時段4 = N'" & PA5 & "',
-                                         時段5 = N'" & PA6 & "', 時段6 = N'" & PA7 & "' , 時段7 =  N'" & PA8 & "',時段8 = N'" & PA9 & "',
-                                         上午上班 = N'" & PA10 & "',下午上班 = N'" & PA11 & "',加班上班 = N'" & PA12 & "',一段休息 = N'" & PA13 & "',二段休息 = N'" & PA14 & "'
-                WHERE 時段 LIKE N'" & 系統設定.時段_tb.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE  時段設定   SET   ID = @ID, 時段1 = @時段1 ,  時段2 = @時段2 , 時段3 = @時段3, 時段4 = @時段4,
+                                         時段5 = @時段5, 時段6 = @時段6 , 時段7 =  @時段7,時段8 = @時段8,
+                                         上午上班 = @上午上班,下午上班 = @下午上班,加班上班 = @加班上班,一段休息 = @一段休息,二段休息 = @二段休息
+                WHERE 時段 = @時段"
+        Call CmdSet_For_dr("@ID", PA, "@時段1", PA2, "@時段2", PA3, "@時段3", PA4, "@時段4", PA5, "@時段5", PA6, "@時段6", PA7, "@時段7", PA8, "@時段8", PA9,
+                           "@上午上班", PA10, "@下午上班", PA11, "@加班上班", PA12, "@一段休息", PA13, "@二段休息", PA14, "@時段", 系統設定.時段_tb.Text)
     End Sub
 
     Friend Sub SQL_時段刪除()   '(系統設定刪除)
         Call ConnOpen()
-        SQL1 = "DELETE FROM  時段設定  WHERE 時段 LIKE N'" & 系統設定.時段_tb.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "DELETE FROM  時段設定  WHERE 時段 = @時段"
+        Call CmdSet_For_dr("@時段", 系統設定.時段_tb.Text)
     End Sub
 
     '----------------------------------------------------------------------------------------(工作設定)
@@ -309,14 +314,14 @@ Module SQL_系統設定
 
     Friend Sub SQL_工作修改()  '(工作職務修改)
         Call ConnOpen()
-        SQL1 = "UPDATE 工作職務 SET 職務 = N'" & PA & "' WHERE 職務 LIKE N'" & 系統設定.職務_tb.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE 工作職務 SET 職務 = @新職務 WHERE 職務 = @職務"
+        Call CmdSet_For_dr("@新職務", PA, "@職務", 系統設定.職務_tb.Text)
     End Sub
 
     Friend Sub SQL_工作刪除()   '(系統設定刪除)
         Call ConnOpen()
-        SQL1 = "DELETE FROM 工作職務   WHERE 職務 LIKE N'" & 系統設定.職務_tb.Text & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "DELETE FROM 工作職務   WHERE 職務 = @職務"
+        Call CmdSet_For_dr("@職務", 系統設定.職務_tb.Text)
     End Sub
     '----------------------------------------------------------------------------------------(年份清單)
     Friend Sub SQL_年份清單()  '(顯示所有年份)
@@ -381,17 +386,17 @@ Module SQL_系統設定
 
     Friend Sub SQL_版本號管理修改()  '(版本號管理修改)
         Call ConnOpen()
-        SQL1 = "UPDATE 版本號管理 SET 系統認證版本號 = N'" & 系統設定.版本號_tb.Text & "' WHERE (系統認證版本號 = N'" & Right(系統設定.資料庫版本號_lb.Text, 10) & "')"
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE 版本號管理 SET 系統認證版本號 = @版本號 WHERE (系統認證版本號 = @資料庫版本號)"
+        Call CmdSet_For_dr("@版本號", 系統設定.版本號_tb.Text, "@資料庫版本號", Right(系統設定.資料庫版本號_lb.Text, 10))
     End Sub
     Friend Sub SQL_系統使用者密碼顯示()   '(顯示使用者密碼)
         Call ConnOpen()
         SQL1 = "SELECT      ras_Enroll.Password
                 FROM        ras_Enroll INNER JOIN ras_Users ON ras_Enroll.DIN = ras_Users.DIN LEFT OUTER JOIN
                             使用者權限管理表 ON ras_Users.DIN = 使用者權限管理表.DIN
-                WHERE      (ras_Enroll.BackupNumber = 10) AND (ras_Users.UserName LIKE N'" & 系統使用者管理.姓名_tb.Text & "')
+                WHERE      (ras_Enroll.BackupNumber = 10) AND (ras_Users.UserName = @UserName)
                 ORDER BY    ras_Users.UserName"
-        Call CmdSet_For_dr()
+        Call CmdSet_For_dr("@UserName", 系統使用者管理.姓名_tb.Text)
     End Sub
     Friend Sub SQL_系統使用者管理清單()   '(顯示員工清單)
         Call ConnOpen()
@@ -406,13 +411,13 @@ Module SQL_系統設定
     Friend Sub SQL_系統使用者權限新增()   '(使用者權限新增)
         Call ConnOpen()
         SQL1 = "INSERT INTO 使用者權限管理表 (DIN, CC01, CC02, CC03, CC04, CC05, CC06, CC07, CC08, CC09, CC10, CC11, CC12, CC13, CC14, CC15, CC16, CC17, CC18, CC19, CC20, CC21, CC22, CC23, 
-                                              CC24, CC25, CC26, CC27, CC28, CC29) VALUES ('" & 系統使用者管理.編號_tb.Text & "', N'" & 系統使用者管理.CheckBox1.Checked & "', N'" & 系統使用者管理.CheckBox2.Checked & "', N'" & 系統使用者管理.CheckBox3.Checked & "', N'" & 系統使用者管理.CheckBox4.Checked & "', N'" & 系統使用者管理.CheckBox5.Checked & "', N'" & 系統使用者管理.CheckBox6.Checked & "', N'" & 系統使用者管理.CheckBox7.Checked & "', N'" & 系統使用者管理.CheckBox8.Checked & "', N'" & 系統使用者管理.CheckBox9.Checked & "', N'" & 系統使用者管理.CheckBox10.Checked & "', N'" & 系統使用者管理.CheckBox11.Checked & "', N'" & 系統使用者管理.CheckBox12.Checked & "', N'" & 系統使用者管理.CheckBox13.Checked & "', N'" & 系統使用者管理.CheckBox14.Checked & "', N'" & 系統使用者管理.CheckBox15.Checked & "', N'" & 系統使用者管理.CheckBox16.Checked & "', N'" & 系統使用者管理.CheckBox17.Checked & "', N'" & 系統使用者管理.CheckBox18.Checked & "', N'" & 系統使用者管理.CheckBox19.Checked & "', N'" & 系統使用者管理.CheckBox20.Checked & "', N'" & 系統使用者管理.CheckBox21.Checked & "', N'" & 系統使用者管理.CheckBox22.Checked & "', N'" & 系統使用者管理.CheckBox23.Checked & "', N'" & 系統使用者管理.CheckBox24.Checked & "', N'" & 系統使用者管理.CheckBox25.Checked & "', N'" & 系統使用者管理.CheckBox26.Checked & "', N'" & 系統使用者管理.CheckBox27.Checked & "', N'" & 系統使用者管理.CheckBox28.Checked & "', N'" & 系統使用者管理.CheckBox29.Checked & "')"
-        Call CmdSet_For_dr()
+                                              CC24, CC25, CC26, CC27, CC28, CC29) VALUES (@DIN, N'" & 系統使用者管理.CheckBox1.Checked & "', N'" & 系統使用者管理.CheckBox2.Checked & "', N'" & 系統使用者管理.CheckBox3.Checked & "', N'" & 系統使用者管理.CheckBox4.Checked & "', N'" & 系統使用者管理.CheckBox5.Checked & "', N'" & 系統使用者管理.CheckBox6.Checked & "', N'" & 系統使用者管理.CheckBox7.Checked & "', N'" & 系統使用者管理.CheckBox8.Checked & "', N'" & 系統使用者管理.CheckBox9.Checked & "', N'" & 系統使用者管理.CheckBox10.Checked & "', N'" & 系統使用者管理.CheckBox11.Checked & "', N'" & 系統使用者管理.CheckBox12.Checked & "', N'" & 系統使用者管理.CheckBox13.Checked & "', N'" & 系統使用者管理.CheckBox14.Checked & "', N'" & 系統使用者管理.CheckBox15.Checked & "', N'" & 系統使用者管理.CheckBox16.Checked & "', N'" & 系統使用者管理.CheckBox17.Checked & "', N'" & 系統使用者管理.CheckBox18.Checked & "', N'" & 系統使用者管理.CheckBox19.Checked & "', N'" & 系統使用者管理.CheckBox20.Checked & "', N'" & 系統使用者管理.CheckBox21.Checked & "', N'" & 系統使用者管理.CheckBox22.Checked & "', N'" & 系統使用者管理.CheckBox23.Checked & "', N'" & 系統使用者管理.CheckBox24.Checked & "', N'" & 系統使用者管理.CheckBox25.Checked & "', N'" & 系統使用者管理.CheckBox26.Checked & "', N'" & 系統使用者管理.CheckBox27.Checked & "', N'" & 系統使用者管理.CheckBox28.Checked & "', N'" & 系統使用者管理.CheckBox29.Checked & "')"
+        Call CmdSet_For_dr("@DIN", 系統使用者管理.編號_tb.Text)
     End Sub
     Friend Sub SQL_系統使用者權限修改()   '(使用者權限修改)
         Call ConnOpen()
-        SQL1 = "UPDATE 使用者權限管理表 SET  CC01 = N'" & 系統使用者管理.CheckBox1.Checked & "', CC02 = N'" & 系統使用者管理.CheckBox2.Checked & "', CC03 = N'" & 系統使用者管理.CheckBox3.Checked & "', CC04 = N'" & 系統使用者管理.CheckBox4.Checked & "', CC05 = N'" & 系統使用者管理.CheckBox5.Checked & "', CC06 = N'" & 系統使用者管理.CheckBox6.Checked & "', CC07 = N'" & 系統使用者管理.CheckBox7.Checked & "', CC08 = N'" & 系統使用者管理.CheckBox8.Checked & "', CC09 = N'" & 系統使用者管理.CheckBox9.Checked & "', CC10 = N'" & 系統使用者管理.CheckBox10.Checked & "', CC11 = N'" & 系統使用者管理.CheckBox11.Checked & "', CC12 = N'" & 系統使用者管理.CheckBox12.Checked & "', CC13 = N'" & 系統使用者管理.CheckBox13.Checked & "', CC14 = N'" & 系統使用者管理.CheckBox14.Checked & "', CC15 = N'" & 系統使用者管理.CheckBox15.Checked & "', CC16 = N'" & 系統使用者管理.CheckBox16.Checked & "', CC17 = N'" & 系統使用者管理.CheckBox17.Checked & "', CC18 = N'" & 系統使用者管理.CheckBox18.Checked & "', CC19 = N'" & 系統使用者管理.CheckBox19.Checked & "', CC20 = N'" & 系統使用者管理.CheckBox20.Checked & "', CC21 = N'" & 系統使用者管理.CheckBox21.Checked & "', CC22 = N'" & 系統使用者管理.CheckBox22.Checked & "', CC23 = N'" & 系統使用者管理.CheckBox23.Checked & "', CC24 = N'" & 系統使用者管理.CheckBox24.Checked & "', CC25 = N'" & 系統使用者管理.CheckBox25.Checked & "', CC26 = N'" & 系統使用者管理.CheckBox26.Checked & "', CC27 = N'" & 系統使用者管理.CheckBox27.Checked & "', CC28 = N'" & 系統使用者管理.CheckBox28.Checked & "', CC29 = N'" & 系統使用者管理.CheckBox29.Checked & "' WHERE (DIN = N'" & 系統使用者管理.編號_tb.Text & "')"
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE 使用者權限管理表 SET  CC01 = N'" & 系統使用者管理.CheckBox1.Checked & "', CC02 = N'" & 系統使用者管理.CheckBox2.Checked & "', CC03 = N'" & 系統使用者管理.CheckBox3.Checked & "', CC04 = N'" & 系統使用者管理.CheckBox4.Checked & "', CC05 = N'" & 系統使用者管理.CheckBox5.Checked & "', CC06 = N'" & 系統使用者管理.CheckBox6.Checked & "', CC07 = N'" & 系統使用者管理.CheckBox7.Checked & "', CC08 = N'" & 系統使用者管理.CheckBox8.Checked & "', CC09 = N'" & 系統使用者管理.CheckBox9.Checked & "', CC10 = N'" & 系統使用者管理.CheckBox10.Checked & "', CC11 = N'" & 系統使用者管理.CheckBox11.Checked & "', CC12 = N'" & 系統使用者管理.CheckBox12.Checked & "', CC13 = N'" & 系統使用者管理.CheckBox13.Checked & "', CC14 = N'" & 系統使用者管理.CheckBox14.Checked & "', CC15 = N'" & 系統使用者管理.CheckBox15.Checked & "', CC16 = N'" & 系統使用者管理.CheckBox16.Checked & "', CC17 = N'" & 系統使用者管理.CheckBox17.Checked & "', CC18 = N'" & 系統使用者管理.CheckBox18.Checked & "', CC19 = N'" & 系統使用者管理.CheckBox19.Checked & "', CC20 = N'" & 系統使用者管理.CheckBox20.Checked & "', CC21 = N'" & 系統使用者管理.CheckBox21.Checked & "', CC22 = N'" & 系統使用者管理.CheckBox22.Checked & "', CC23 = N'" & 系統使用者管理.CheckBox23.Checked & "', CC24 = N'" & 系統使用者管理.CheckBox24.Checked & "', CC25 = N'" & 系統使用者管理.CheckBox25.Checked & "', CC26 = N'" & 系統使用者管理.CheckBox26.Checked & "', CC27 = N'" & 系統使用者管理.CheckBox27.Checked & "', CC28 = N'" & 系統使用者管理.CheckBox28.Checked & "', CC29 = N'" & 系統使用者管理.CheckBox29.Checked & "' WHERE (DIN = @DIN)"
+        Call CmdSet_For_dr("@DIN", 系統使用者管理.編號_tb.Text)
     End Sub
     Friend Sub SQL_系統使用者修改()   '(使用者薪資資料修改)
         Call ConnOpen()
