@@ -11,35 +11,41 @@ Module SQL_系統設定
 
     Friend Sub SQL_人員修改()   '(人員資料修改)
         Call ConnOpen()
-        SQL1 = "UPDATE  ras_Users  SET  UserName = N'" & PA1 & "', Sex = N'" & PA2 & "', Password = N'" & PA3 & "', PasswordQuestion = N'" & PA4 & "', PasswordAnswer = N'" & PA5 & "', 
-                                        IsApproved = N'" & PA6 & "', IsLockedOut = N'" & PA7 & "', CreateDate = N'" & PA8 & "', LastLoginDate = N'" & PA9 & "', DeptId = N'" & PA10 & "', 
-                                        AttId = N'" & PA11 & "', RuleId = N'" & PA12 & "', WeekendId = N'" & PA13 & "', LastUpdatedUID = N'" & PA14 & "', LastUpdatedDate = N'" & PA15 & "', 
-                                        Comment  = N'" & PA16 & "', PIN  = N'" & PA17 & "'
-                WHERE DIN LIKE N'" & PA & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE  ras_Users  SET  UserName = @UserName, Sex = @Sex, Password = @Password, PasswordQuestion = @PasswordQuestion, PasswordAnswer = @PasswordAnswer, 
+                                        IsApproved = @IsApproved, IsLockedOut = @IsLockedOut, CreateDate = @CreateDate, LastLoginDate = @LastLoginDate, DeptId = @DeptId, 
+                                        AttId = @AttId, RuleId = @RuleId, WeekendId = @WeekendId, LastUpdatedUID = @LastUpdatedUID, LastUpdatedDate = @LastUpdatedDate, 
+                                        Comment  = @Comment, PIN  = @PIN
+                WHERE DIN LIKE @DIN"
+        Call CmdSet_For_dr("@UserName", PA1, "@Sex", PA2, "@Password", PA3, "@PasswordQuestion", PA4, "@PasswordAnswer", PA5,
+                           "@IsApproved", PA6, "@IsLockedOut", PA7, "@CreateDate", PA8, "@LastLoginDate", PA9, "@DeptId", PA10,
+                           "@AttId", PA11, "@RuleId", PA12, "@WeekendId", PA13, "@LastUpdatedUID", PA14, "@LastUpdatedDate", PA15,
+                           "@Comment", PA16, "@PIN", PA17, "@DIN", PA)
     End Sub
 
     Friend Sub SQL_人員新增()   '(人員資料新增)
         Call ConnOpen()
         SQL1 = "INSERT INTO ras_Users (UID, DIN, PIN, UserName, Sex, Password, PasswordQuestion, PasswordAnswer, IsApproved, IsLockedOut, 
                                        CreateDate, LastLoginDate, DeptId, AttId, RuleId, WeekendId, LastUpdatedUID, LastUpdatedDate, Comment) 
-                VALUES (N'" & PA18 & "', N'" & PA & "', N'" & PA17 & "', N'" & PA1 & "', N'" & PA2 & "', N'" & PA3 & "', N'" & PA4 & "', N'" & PA5 & "', N'" & PA6 & "', 
-                        N'" & PA7 & "', N'" & PA8 & "', N'" & PA9 & "', N'" & PA10 & "', N'" & PA11 & "', N'" & PA12 & "', N'" & PA13 & "', N'" & PA14 & "', N'" & PA15 & "', 
-                        N'" & PA16 & "')"
-        Call CmdSet_For_dr()
+                VALUES (@UID, @DIN, @PIN, @UserName, @Sex, @Password, @PasswordQuestion, @PasswordAnswer, @IsApproved, 
+                        @IsLockedOut, @CreateDate, @LastLoginDate, @DeptId, @AttId, @RuleId, @WeekendId, @LastUpdatedUID, @LastUpdatedDate, 
+                        @Comment)"
+        Call CmdSet_For_dr("@UID", PA18, "@DIN", PA, "@PIN", PA17, "@UserName", PA1, "@Sex", PA2, "@Password", PA3,
+                           "@PasswordQuestion", PA4, "@PasswordAnswer", PA5, "@IsApproved", PA6, "@IsLockedOut", PA7, "@CreateDate", PA8,
+                           "@LastLoginDate", PA9, "@DeptId", PA10, "@AttId", PA11, "@RuleId", PA12, "@WeekendId", PA13,
+                           "@LastUpdatedUID", PA14, "@LastUpdatedDate", PA15, "@Comment", PA16)
         '-----------------------------------------------------------------------------------------------
         Call ConnOpen()
         SQL1 = "INSERT INTO ras_UserEx (UID, Email, Title, RegisterDate, IDNumber, HomeAddress, PhoneNumber, AttType, AccessControl, ValidityPeriod, UseUserGroupACTZ, 
                                         UseUserGroupVM, Department, AccessTimeZone, ValidDate, InvalidDate, UserGroup)
-                VALUES (N'" & PA18 & "', N'', N'', N'" & PA8 & "', N'', N'', N'', N'0', N'0', N'0', N'0', N'0', N'0', N'0', 
+                VALUES (@UID, N'', N'', @RegisterDate, N'', N'', N'', N'0', N'0', N'0', N'0', N'0', N'0', N'0', 
                         N'2010-01-01 00:00:00.000', N'2099-12-31 23:59:59.000', N'0')"
-        Call CmdSet_For_dr()
+        Call CmdSet_For_dr("@UID", PA18, "@RegisterDate", PA8)
         '-----------------------------------------------------------------------------------------------
         Call ConnOpen()
         SQL1 = "INSERT INTO ras_Enroll (DIN, BackupNumber, Privilege, Password, Fingerprint, Enable, AccessTimeZone, ValidDate, InvalidDate, 
                                         UnlockGroup)
-                VALUES (N'" & PA & "', N'10', N'1', N'" & PA17 & PA17 & "', N'', N'1', N'0', N'2000-01-01 00:00:00.000', N'2099-12-31 00:00:00.000', N'0')"
-        Call CmdSet_For_dr()
+                VALUES (@DIN, N'10', N'1', @Password, N'', N'1', N'0', N'2000-01-01 00:00:00.000', N'2099-12-31 00:00:00.000', N'0')"
+        Call CmdSet_For_dr("@DIN", PA, "@Password", PA17 & PA17)
     End Sub
 
     Friend Sub SQL_人員資料確認()   '(人員資料確認)
@@ -369,8 +375,8 @@ Module SQL_系統設定
 
     Friend Sub SQL_新增門診()   '(門診資料新增)
         Call ConnOpen()
-        SQL1 = "INSERT INTO 門診資料 (日期, 星期, 診別, 早, 中, 晚) VALUES (N'" & PA5 & "', N'" & PA3 & "', N'" & PA4 & "', N'" & PA & "', N'" & PA1 & "', N'" & PA2 & "')"
-        Call CmdSet_For_dr()
+        SQL1 = "INSERT INTO 門診資料 (日期, 星期, 診別, 早, 中, 晚) VALUES (@日期, @星期, @診別, @早, @中, @晚)"
+        Call CmdSet_For_dr("@日期", PA5, "@星期", PA3, "@診別", PA4, "@早", PA, "@中", PA1, "@晚", PA2)
     End Sub
     Friend Sub SQL_刪除門診()   '(門診資料刪除)
         Call ConnOpen()
@@ -380,8 +386,8 @@ Module SQL_系統設定
 
     Friend Sub SQL_門診修改()  '(門診資料修改)
         Call ConnOpen()
-        SQL1 = "UPDATE 門診資料 SET 星期 = N'" & PA3 & "', 早 = N'" & PA & "', 中 = N'" & PA1 & "', 晚 = N'" & PA2 & "' WHERE 日期 LIKE N'" & PA5 & "' AND 診別 LIKE N'" & PA4 & "'"
-        Call CmdSet_For_dr()
+        SQL1 = "UPDATE 門診資料 SET 星期 = @星期, 早 = @早, 中 = @中, 晚 = @晚 WHERE 日期 LIKE @日期 AND 診別 LIKE @診別"
+        Call CmdSet_For_dr("@星期", PA3, "@早", PA, "@中", PA1, "@晚", PA2, "@日期", PA5, "@診別", PA4)
     End Sub
 
     Friend Sub SQL_版本號管理修改()  '(版本號管理修改)

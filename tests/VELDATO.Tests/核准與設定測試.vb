@@ -255,12 +255,20 @@ Public Class 核准與設定測試
         Assert.Equal({"新增完成"}, Answering(Sub() 表.新增門診_bt.PerformClick()))
         Assert.Equal({"星期六", "陳", "林", "李"}, 門診("2026/05/09").Rows(0).ItemArray.Select(Function(v) v.ToString))
         Assert.True(門診列("2026/05/09") >= 0)
+        ' A doctor's name may hold an apostrophe, when added and when changed.
+        表.日期_dtp.Value = New Date(2026, 5, 11)
+        表.晚_tb.Text = "O'Neil"
+        Assert.Equal({"新增完成"}, Answering(Sub() 表.新增門診_bt.PerformClick()))
+        Assert.Equal("O'Neil", 門診("2026/05/11").Rows(0)("晚"))
 
         ClickCell(表.門診_dgv, 0, 門診列("2026/05/04"))
         表.晚_tb.Text = "張"
         Assert.Equal({"修改完成"}, Answering(Sub() 表.時間修改_bt.PerformClick()))
         Assert.Equal({"星期一", "王", "", "張"}, 門診("2026/05/04").Rows(0).ItemArray.Select(Function(v) v.ToString))
         Assert.Equal("陳", 門診("2026/05/09").Rows(0)("早"))
+        表.中_tb.Text = "O'Neil"
+        Assert.Equal({"修改完成"}, Answering(Sub() 表.時間修改_bt.PerformClick()))
+        Assert.Equal("O'Neil", 門診("2026/05/04").Rows(0)("中"))
 
         ClickCell(表.門診_dgv, 0, 門診列("2026/05/09"))
         Assert.Equal({"刪除完成"}, Answering(Sub() 表.刪除門診_bt.PerformClick()))
