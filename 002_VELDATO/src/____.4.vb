@@ -202,37 +202,39 @@ Public Class 休假核准
         Set_考勤明細()
     End Sub
     Private Sub 月清單_DGV_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 月清單_DGV.RowPostPaint
-        Using tmpbrush As New System.Drawing.Pen(Color.Blue, 2)
-            '最後一行,不處理畫線
-            If e.RowIndex = 月清單_DGV.Rows.Count - 1 Then
-                Exit Sub
-            End If
-            '如果目前資訊和下一行為同一人員,不畫線,重新設定各行底色
-            If Microsoft.VisualBasic.Left(月清單_DGV.Item("姓名", e.RowIndex).Value.ToString, 7) = Microsoft.VisualBasic.Left(月清單_DGV.Item("姓名", e.RowIndex + 1).Value.ToString, 7) Then
-                ' These are the same colour rules as in Set_考勤明細. Keep the two in step.
-                For i As Integer = 0 To 月清單_DGV.Rows.Count - 1 ' 迴圈
-                    If Microsoft.VisualBasic.Left(月清單_DGV.Rows(i).Cells("請假類別").Value.ToString, 3) = "補上班" Then
-                        月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.White
-                    ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期日" Then
-                        月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
-                    ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期六" Then
-                        月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
-                    ElseIf 月清單_DGV.Rows(i).Cells("請假類別").Value.ToString = "國定假日" Then
-                        月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
-                    ElseIf 月清單_DGV.Rows(i).Cells("請假類別").Value.ToString <> "" Then
-                        月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightYellow
-                    End If
-                Next
-                Exit Sub
-            End If
-            Dim penLeft As Integer = IIf(月清單_DGV.RowHeadersVisible, 月清單_DGV.RowHeadersWidth, 0)
-            ' Subtracting 1 keeps the line inside the row's bottom edge.
-            Dim pentop As Integer = e.RowBounds.Top + e.RowBounds.Height - 1 '行最下緣
-            ' Example: with headers 5 wide, visible columns 900 wide and 100 scrolled, the line runs
-            ' from x = 5 to x = 805.
-            Dim penRight As Integer = penLeft + 月清單_DGV.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 月清單_DGV.HorizontalScrollingOffset
-            e.Graphics.DrawLine(tmpbrush, penLeft, pentop, penRight, pentop)
-        End Using
+        Dim tmpbrush As New System.Drawing.Pen(Color.Blue, 2)
+        '最後一行,不處理畫線
+        If e.RowIndex = 月清單_DGV.Rows.Count - 1 Then
+            tmpbrush.Dispose()
+            Exit Sub
+        End If
+        '如果目前資訊和下一行為同一人員,不畫線,重新設定各行底色
+        If Microsoft.VisualBasic.Left(月清單_DGV.Item("姓名", e.RowIndex).Value.ToString, 7) = Microsoft.VisualBasic.Left(月清單_DGV.Item("姓名", e.RowIndex + 1).Value.ToString, 7) Then
+            ' These are the same colour rules as in Set_考勤明細. Keep the two in step.
+            For i As Integer = 0 To 月清單_DGV.Rows.Count - 1 ' 迴圈
+                If Microsoft.VisualBasic.Left(月清單_DGV.Rows(i).Cells("請假類別").Value.ToString, 3) = "補上班" Then
+                    月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.White
+                ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期日" Then
+                    月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
+                ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期六" Then
+                    月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
+                ElseIf 月清單_DGV.Rows(i).Cells("請假類別").Value.ToString = "國定假日" Then
+                    月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
+                ElseIf 月清單_DGV.Rows(i).Cells("請假類別").Value.ToString <> "" Then
+                    月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightYellow
+                End If
+            Next
+            tmpbrush.Dispose()
+            Exit Sub
+        End If
+        Dim penLeft As Integer = IIf(月清單_DGV.RowHeadersVisible, 月清單_DGV.RowHeadersWidth, 0)
+        ' Subtracting 1 keeps the line inside the row's bottom edge.
+        Dim pentop As Integer = e.RowBounds.Top + e.RowBounds.Height - 1 '行最下緣
+        ' Example: with headers 5 wide, visible columns 900 wide and 100 scrolled, the line runs
+        ' from x = 5 to x = 805.
+        Dim penRight As Integer = penLeft + 月清單_DGV.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 月清單_DGV.HorizontalScrollingOffset
+        e.Graphics.DrawLine(tmpbrush, penLeft, pentop, penRight, pentop)
+        tmpbrush.Dispose()
     End Sub
     Private Sub 休假未准_bt_Click(sender As Object, e As EventArgs) Handles 休假未准_bt.Click
         If 請假日期_tb.Text = "" Then

@@ -94,27 +94,28 @@ Public Class 醫生班表設定
     End Sub
 
     Private Sub 門診_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 門診_dgv.RowPostPaint
-        Using _Line As New Pen(Color.Red, 2)            ' 設置線條顏色為紅色
+        Dim _Line As New Pen(Color.Red, 2)            ' 設置線條顏色為紅色
 
-            ' 如果是最後一列，則跳過該列的下邊緣線條繪製
-            If e.RowIndex = 門診_dgv.Rows.Count - 1 Then
-                Return
-            End If
+        ' 如果是最後一列，則跳過該列的下邊緣線條繪製
+        If e.RowIndex = 門診_dgv.Rows.Count - 1 Then
+            _Line.Dispose()
+            Return
+        End If
 
-            If 門診_dgv(2, e.RowIndex).Value.ToString = "醫美" Then
+        If 門診_dgv(2, e.RowIndex).Value.ToString = "醫美" Then
 
-                ' 畫線
-                Dim leftPoint As Integer = CInt(IIf(門診_dgv.RowHeadersVisible, 門診_dgv.RowHeadersWidth, 0))         ' 設置線條起始點的 x 座標
-                ' Bottom pixel line of the row, so the line marks the lower edge of a 醫美 row.
-                Dim topPoint As Integer = e.RowBounds.Top + e.RowBounds.Height - 1                                   ' 設置線條起始點的 y 座標
-                ' Sum of visible column widths minus the scroll offset, e.g. header 5, columns 600,
-                ' scrolled 100 gives x = 505.
-                Dim rightPoint As Integer = leftPoint + 門診_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 門診_dgv.HorizontalScrollingOffset       ' 設置線條結束點的 x 座標
-                ' 設置線
-                e.Graphics.DrawLine(_Line, leftPoint, topPoint, rightPoint, topPoint)
-            End If
+            ' 畫線
+            Dim leftPoint As Integer = CInt(IIf(門診_dgv.RowHeadersVisible, 門診_dgv.RowHeadersWidth, 0))         ' 設置線條起始點的 x 座標
+            ' Bottom pixel line of the row, so the line marks the lower edge of a 醫美 row.
+            Dim topPoint As Integer = e.RowBounds.Top + e.RowBounds.Height - 1                                   ' 設置線條起始點的 y 座標
+            ' Sum of visible column widths minus the scroll offset, e.g. header 5, columns 600,
+            ' scrolled 100 gives x = 505.
+            Dim rightPoint As Integer = leftPoint + 門診_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 門診_dgv.HorizontalScrollingOffset       ' 設置線條結束點的 x 座標
+            ' 設置線
+            e.Graphics.DrawLine(_Line, leftPoint, topPoint, rightPoint, topPoint)
+        End If
+        _Line.Dispose()
 
-        End Using
     End Sub
 
 
