@@ -92,16 +92,16 @@ Module SQL_系統設定
                                          時段5= N'" & SqlText(PA6) & "', 時段6= N'" & SqlText(PA7) & "' , 時段7=  N'" & SqlText(PA8) & "',時段8= N'" & SqlText(PA9) & "',
                                          上午上班= N'" & SqlText(PA10) & "',下午上班= N'" & SqlText(PA11) & "',加班上班= N'" & SqlText(PA12) & "',一段休息= N'" & SqlText(PA13) & "',二段休息= N'" & SqlText(PA14) & "'
 
-                WHERE 時段 LIKE '" & SqlText(系統設定.時段_tb.Text) & "'"
-        CmdSet_For_dr()
+                WHERE 時段 = @時段"
+        CmdSet_For_dr("@時段", 系統設定.時段_tb.Text)
 
     End Sub
 
     Sub SQL_時段刪除()
 
         ConnOpen()
-        SQL1 = "DELETE FROM  時段設定  WHERE 時段 LIKE '" & SqlText(系統設定.時段_tb.Text) & "'"
-        CmdSet_For_dr()
+        SQL1 = "DELETE FROM  時段設定  WHERE 時段 = @時段"
+        CmdSet_For_dr("@時段", 系統設定.時段_tb.Text)
     End Sub
 #End Region
 
@@ -168,16 +168,16 @@ Module SQL_系統設定
     Sub SQL_工作修改()
 
         ConnOpen()
-        ' Renames every title matching the text box to PA.
-        SQL1 = "UPDATE 工作職務 SET 職務 = N'" & SqlText(PA) & "' WHERE 職務 LIKE '" & SqlText(系統設定.職務_tb.Text) & "'"
-        CmdSet_For_dr()
+        ' Renames the title in the text box to PA.
+        SQL1 = "UPDATE 工作職務 SET 職務 = N'" & SqlText(PA) & "' WHERE 職務 = @職務"
+        CmdSet_For_dr("@職務", 系統設定.職務_tb.Text)
     End Sub
 
     Sub SQL_工作刪除()
         ConnOpen()
 
-        SQL1 = "DELETE FROM 工作職務   WHERE 職務 LIKE '" & SqlText(系統設定.職務_tb.Text) & "'"
-        CmdSet_For_dr()
+        SQL1 = "DELETE FROM 工作職務   WHERE 職務 = @職務"
+        CmdSet_For_dr("@職務", 系統設定.職務_tb.Text)
     End Sub
 #End Region
 
@@ -292,10 +292,10 @@ Module SQL_系統設定
         SQL1 = "SELECT      ras_Enroll.Password
                 FROM        ras_Enroll INNER JOIN ras_Users ON ras_Enroll.DIN = ras_Users.DIN LEFT OUTER JOIN
                             使用者權限管理表 ON ras_Users.DIN = 使用者權限管理表.DIN
-                WHERE      (ras_Enroll.BackupNumber = 10) AND (ras_Users.UserName LIKE N'" & SqlText(系統使用者管理.姓名_tb.Text) & "')
+                WHERE      (ras_Enroll.BackupNumber = 10) AND (ras_Users.UserName = @UserName)
                 ORDER BY    ras_Users.UserName"
 
-        CmdSet_For_dr()
+        CmdSet_For_dr("@UserName", 系統使用者管理.姓名_tb.Text)
     End Sub
 
     Sub SQL_系統使用者管理清單()
