@@ -87,11 +87,11 @@ Public Class 人員與到離職測試
         Dim 清單 = 表.人員清單_dgv
         ClickCell(清單, 3, RowOf(清單, "DIN", "910"))
         表.UserName_tb.Text = "測試員910改"
-        表.Comment_tb.Text = "調櫃台"
+        表.Comment_tb.Text = "O'Neil 調櫃台"
         表.離職_ch.Checked = True
         Assert.Empty(Answering(Sub() 表.修改_bt.PerformClick()))
         Dim 列 = Query(考勤, "SELECT UserName, Comment, IsLockedOut, CreateDate, LastLoginDate, LastUpdatedDate FROM ras_Users WHERE DIN = 910").Rows(0)
-        Assert.Equal({"測試員910改", "調櫃台"}, {列("UserName"), 列("Comment")})
+        Assert.Equal({"測試員910改", "O'Neil 調櫃台"}, {列("UserName"), 列("Comment")})
         Assert.True(CBool(列("IsLockedOut")))
         Assert.Equal(New DateTime(2024, 1, 5, 14, 30, 0), 列("CreateDate"))
         Assert.Equal(New DateTime(2024, 3, 1, 9, 15, 0), 列("LastLoginDate"))
@@ -219,9 +219,10 @@ Public Class 人員與到離職測試
         Assert.Equal({"儲存完成"}, Answering(Sub() 表.申請_bt.PerformClick()))
         ClickCell(表.月清單_DGV, 0, 列)
         表.請假類別_cb.Text = "離職"
+        表.事由_tb.Text = "O'Neil 接手"
         Assert.Equal({"儲存完成"}, Answering(Sub() 表.申請_bt.PerformClick()))
-        Dim 單 = Query(考勤, "SELECT 請假類別 FROM 人事請假單 WHERE 員工編號 = 914 AND 日期 = @p0", 日期)
-        Assert.Equal({"離職"}, 單.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Dim 單 = Query(考勤, "SELECT 請假類別, 事由 FROM 人事請假單 WHERE 員工編號 = 914 AND 日期 = @p0", 日期)
+        Assert.Equal({"離職 O'Neil 接手"}, 單.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString))
 
         ' Once approved, the day's entry stays as it is.
         Query(考勤, "UPDATE 人事請假單 SET 是否生效 = @p0 WHERE 員工編號 = 914 AND 日期 = @p1", "已核准", 日期)

@@ -299,10 +299,10 @@ Public Class 加班休假申請測試
         ClickCell(格, 0, RowOf(格, "日期", 日期))
         表.請假類別_cb.Text = "事假"
         表.請休假時數_cb.Text = "4.0"
-        表.事由_tb.Text = "搬家"
+        表.事由_tb.Text = "O'Neil 搬家"
         Assert.Equal({"儲存完成"}, Answering(Sub() 表.申請_bt.PerformClick()))
         Dim 單 = Query(考勤, "SELECT 請假類別, 事由, 是否生效, 申請時數, 申請時間 FROM 人事請假單 WHERE 員工編號 = 922 AND 日期 = @p0", 日期)
-        Assert.Equal({"事假", "搬家", "申請中", "4.0", Today.ToString("yyyy/MM/dd")}, 單.Rows(0).ItemArray.Select(Function(v) v.ToString))
+        Assert.Equal({"事假", "O'Neil 搬家", "申請中", "4.0", Today.ToString("yyyy/MM/dd")}, 單.Rows(0).ItemArray.Select(Function(v) v.ToString))
         Dim 列 = RowOf(格, "日期", 日期)
         Assert.Equal("事假", 格.Item("請假類別", 列).Value.ToString)
         Assert.Equal(Drawing.Color.LightYellow, 格.Rows(列).DefaultCellStyle.BackColor)
@@ -312,9 +312,9 @@ Public Class 加班休假申請測試
         表.請假類別_cb.Text = "病假"
         表.請休假時數_cb.Text = "8.0"
         Assert.Equal({"儲存完成"}, Answering(Sub() 表.申請_bt.PerformClick()))
-        單 = Query(考勤, "SELECT 請假類別, 申請時數 FROM 人事請假單 WHERE 員工編號 = 922 AND 日期 = @p0", 日期)
+        單 = Query(考勤, "SELECT 請假類別, 申請時數, 事由 FROM 人事請假單 WHERE 員工編號 = 922 AND 日期 = @p0", 日期)
         Assert.Equal(1, 單.Rows.Count)
-        Assert.Equal({"病假", "8.0"}, 單.Rows(0).ItemArray.Select(Function(v) v.ToString))
+        Assert.Equal({"病假", "8.0", "O'Neil 搬家"}, 單.Rows(0).ItemArray.Select(Function(v) v.ToString))
 
         ' The picture goes to 請假圖片庫 of the default picture database and comes back on a click.
         ClickCell(格, 0, 列)
