@@ -6,54 +6,55 @@ Module SQL_考勤系統
                           ras_Users.UserName AS 姓名
                 FROM      補打卡申請 INNER JOIN
                           ras_Users ON 補打卡申請.員工編號 = ras_Users.DIN
-                WHERE    (補打卡申請.員工編號 LIKE N'" & 員工編號 & "') AND (補打卡申請.日期 LIKE N'" & 日期 & "%')
+                WHERE    (補打卡申請.員工編號 LIKE @員工編號) AND (補打卡申請.日期 LIKE @日期 + N'%')
                 ORDER BY  補打卡申請.日期 DESC"
-        CmdSet_For_DGV()
+        CmdSet_For_DGV("@員工編號", 員工編號, "@日期", 日期)
     End Sub
 
     Friend Sub SQL_補打卡申請查詢(ByVal 員工編號 As String, ByVal 日期 As String)
         ConnOpen()
         SQL1 = "SELECT  員工編號, 日期  FROM  補打卡申請
-                WHERE  (員工編號 LIKE N'" & 員工編號 & "' AND 日期 LIKE N'" & 日期 & "')"
-        CmdSet_For_dr()
+                WHERE  (員工編號 LIKE @員工編號 AND 日期 LIKE @日期)"
+        CmdSet_For_dr("@員工編號", 員工編號, "@日期", 日期)
     End Sub
 
     Friend Sub SQL_補打卡申請新增(ByVal 員工編號 As String, ByVal 日期 As String, ByVal 狀態 As String, ByVal 事由紀錄 As String)
         ConnOpen()
         SQL1 = "INSERT INTO 補打卡申請  (員工編號, 日期, 狀態, 事由紀錄, 是否生效, 核准人1, 核准人2, 圖片資料庫, 圖片編號)
-                VALUES (N'" & 員工編號 & "',N'" & 日期 & "',
-                        N'" & 狀態 & "' , N'" & 事由紀錄 & "','申請中', N'', N'', N'', 
+                VALUES (@員工編號,@日期,
+                        @狀態 , @事由紀錄,'申請中', N'', N'', N'', 
                         N'')"
-        CmdSet_For_dr()
+        CmdSet_For_dr("@員工編號", 員工編號, "@日期", 日期, "@狀態", 狀態, "@事由紀錄", 事由紀錄)
     End Sub
 
     Friend Sub SQL_補打卡申請修改(ByVal 員工編號 As String, ByVal 日期 As String, ByVal 狀態 As String, ByVal 事由紀錄 As String)
         ConnOpen()
-        SQL1 = "UPDATE 補打卡申請 SET 狀態 = N'" & 狀態 & "', 事由紀錄 = N'" & 事由紀錄 & "'
-                WHERE  日期 LIKE N'" & 日期 & "' AND 員工編號 = " & 員工編號 & ""
-        CmdSet_For_dr()
+        SQL1 = "UPDATE 補打卡申請 SET 狀態 = @狀態, 事由紀錄 = @事由紀錄
+                WHERE  日期 LIKE @日期 AND 員工編號 = @員工編號"
+        CmdSet_For_dr("@狀態", 狀態, "@事由紀錄", 事由紀錄, "@日期", 日期, "@員工編號", 員工編號)
     End Sub
 
     Friend Sub SQL_補打卡申請刪除(ByVal 員工編號 As String, ByVal 日期 As String)
         ConnOpen()
-        SQL1 = "DELETE FROM  補打卡申請  WHERE 日期 LIKE N'" & 日期 & "' AND 員工編號 = " & 員工編號 & ""
-        CmdSet_For_dr()
+        SQL1 = "DELETE FROM  補打卡申請  WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        CmdSet_For_dr("@日期", 日期, "@員工編號", 員工編號)
     End Sub
 
     Friend Sub SQL_補打卡申請核准(ByVal 員工編號 As String, ByVal 日期 As String, ByVal 審核人1 As String, ByVal 審核人2 As String)
         ConnOpen()
-        SQL1 = "UPDATE  補打卡申請 SET  核准人1 = N'" & 審核人1 & "',  核准人2 = N'" & 審核人2 & "', 是否生效 = N'" & 全域變數.PA & "', 
-                                        核准日期1 = N'" & 全域變數.PA1 & "', 核准日期2 = N'" & 全域變數.PA2 & "'
-                WHERE 日期 LIKE N'" & 日期 & "' AND 員工編號 = " & 員工編號 & ""
-        CmdSet_For_dr()
+        SQL1 = "UPDATE  補打卡申請 SET  核准人1 = @核准人1,  核准人2 = @核准人2, 是否生效 = @是否生效, 
+                                        核准日期1 = @核准日期1, 核准日期2 = @核准日期2
+                WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
+        CmdSet_For_dr("@核准人1", 審核人1, "@核准人2", 審核人2, "@是否生效", 全域變數.PA, "@核准日期1", 全域變數.PA1, "@核准日期2", 全域變數.PA2,
+                      "@日期", 日期, "@員工編號", 員工編號)
     End Sub
 
     Friend Sub SQL_補打卡申請未准(ByVal 員工編號 As String, ByVal 日期 As String, ByVal 審核人1 As String, ByVal 審核人2 As String)
         ConnOpen()
-        SQL1 = "UPDATE  補打卡申請 SET  核准人1 = N'未准-" & 審核人1 & "',  核准人2 = N'未准-" & 審核人2 & "', 是否生效 = N'未核准', 
-                                        核准日期1 = N'" & Format(Today, "yyyy/MM/dd") & "', 核准日期2 = N''
-                WHERE 日期 LIKE N'" & 日期 & "' AND 員工編號 LIKE N'" & 員工編號 & "'"
-        CmdSet_For_dr()
+        SQL1 = "UPDATE  補打卡申請 SET  核准人1 = N'未准-' + @核准人1,  核准人2 = N'未准-' + @核准人2, 是否生效 = N'未核准', 
+                                        核准日期1 = @核准日期1, 核准日期2 = N''
+                WHERE 日期 LIKE @日期 AND 員工編號 LIKE @員工編號"
+        CmdSet_For_dr("@核准人1", 審核人1, "@核准人2", 審核人2, "@核准日期1", Format(Today, "yyyy/MM/dd"), "@日期", 日期, "@員工編號", 員工編號)
     End Sub
 
 
@@ -200,8 +201,8 @@ Module SQL_考勤系統
 
     Friend Sub SQL_考勤明細表_讀取編號()
         ConnOpen()
-        SQL1 = "SELECT DIN FROM ras_Users WHERE (UserName LIKE N'" & gUserName & "')"
-        CmdSet_For_dr()
+        SQL1 = "SELECT DIN FROM ras_Users WHERE (UserName = @UserName)"
+        CmdSet_For_dr("@UserName", gUserName)
     End Sub
 
     Friend Sub SQL_讀取日期()
@@ -214,8 +215,8 @@ Module SQL_考勤系統
         ConnOpen()
         SQL1 = "INSERT INTO ras_AttRecord (DN, DIN, Clock, VerifyMode, Action, AttTypeId, CollectDate, JobCode, Antipassback, LastUpdatedUID, 
                             LastUpdatedDate, Remark) 
-                VALUES ('1', N'" & PA4 & "', N'" & PA3 & "', N'0', N'1', N'H01', N'" & Today & "', 0, 0, 0, " & Today & ", N'')"
-        CmdSet_For_dr()
+                VALUES ('1', @DIN, @Clock, N'0', N'1', N'H01', @CollectDate, 0, 0, 0, @LastUpdatedDate, N'')"
+        CmdSet_For_dr("@DIN", PA4, "@Clock", PA3, "@CollectDate", Today, "@LastUpdatedDate", Today)
     End Sub
 
     Friend Sub SQL_時間修改()
@@ -245,20 +246,20 @@ Module SQL_考勤系統
 
     Friend Sub SQL_考勤地點新增()
         ConnOpen()
-        SQL1 = "INSERT INTO 考勤位置設定 (地點, 經度, 緯度, 容許誤差) VALUES (N'" & PA1 & "', N'" & PA2 & "', N'" & PA3 & "', N'" & PA4 & "')"
-        CmdSet_For_dr()
+        SQL1 = "INSERT INTO 考勤位置設定 (地點, 經度, 緯度, 容許誤差) VALUES (@地點, @經度, @緯度, @容許誤差)"
+        CmdSet_For_dr("@地點", PA1, "@經度", PA2, "@緯度", PA3, "@容許誤差", PA4)
     End Sub
 
     Friend Sub SQL_考勤地點修改()
         ConnOpen()
-        SQL1 = "UPDATE 考勤位置設定 SET 經度 = N'" & PA2 & "', 緯度 = N'" & PA3 & "', 容許誤差 = N'" & PA4 & "' WHERE 地點 LIKE N'" & PA1 & "'"
-        CmdSet_For_dr()
+        SQL1 = "UPDATE 考勤位置設定 SET 經度 = @經度, 緯度 = @緯度, 容許誤差 = @容許誤差 WHERE 地點 LIKE @地點"
+        CmdSet_For_dr("@經度", PA2, "@緯度", PA3, "@容許誤差", PA4, "@地點", PA1)
     End Sub
 
     Friend Sub SQL_考勤地點刪除()
         ConnOpen()
-        SQL1 = "DELETE 考勤位置設定 WHERE 地點 LIKE N'" & PA1 & "'"
-        CmdSet_For_dr()
+        SQL1 = "DELETE 考勤位置設定 WHERE 地點 LIKE @地點"
+        CmdSet_For_dr("@地點", PA1)
     End Sub
 
     Friend Sub SQL_考勤位置異常清單()
@@ -281,33 +282,33 @@ Module SQL_考勤系統
 
     Friend Sub SQL_考勤地點異常修改()
         ConnOpen()
-        SQL1 = "UPDATE 手機打卡考勤表 SET 狀態 = N'" & PA3 & "'  WHERE 機碼 LIKE N'" & PA1 & "' AND 打卡時間 = N'" & PA2 & "'"
-        CmdSet_For_dr()
+        SQL1 = "UPDATE 手機打卡考勤表 SET 狀態 = @狀態  WHERE 機碼 LIKE @機碼 AND 打卡時間 = @打卡時間"
+        CmdSet_For_dr("@狀態", PA3, "@機碼", PA1, "@打卡時間", PA2)
     End Sub
 
     '---------------------手機另定資料管理
     Friend Sub SQL_考勤系統手機綁定資料重複確認()
         ConnOpen()
-        SQL1 = "SELECT * FROM  手機打卡驗證管理  WHERE  (帳號 LIKE N'" & PA1 & "')"
-        CmdSet_For_dr()
+        SQL1 = "SELECT * FROM  手機打卡驗證管理  WHERE  (帳號 LIKE @帳號)"
+        CmdSet_For_dr("@帳號", PA1)
     End Sub
 
     Friend Sub SQL_考勤系統手機綁定資料新增()
         ConnOpen()
-        SQL1 = "INSERT INTO 手機打卡驗證管理 (帳號, 機碼, 獨立打卡, 不鎖定) VALUES (N'" & PA1 & "', N'" & PA2 & "', N'" & PA3 & "', N'" & PA4 & "')"
-        CmdSet_For_dr()
+        SQL1 = "INSERT INTO 手機打卡驗證管理 (帳號, 機碼, 獨立打卡, 不鎖定) VALUES (@帳號, @機碼, @獨立打卡, @不鎖定)"
+        CmdSet_For_dr("@帳號", PA1, "@機碼", PA2, "@獨立打卡", PA3, "@不鎖定", PA4)
     End Sub
 
     Friend Sub SQL_考勤系統手機綁定資料修改()
         ConnOpen()
-        SQL1 = "UPDATE 手機打卡驗證管理 SET 帳號 = N'" & PA2 & "', 獨立打卡 = N'" & PA3 & "', 不鎖定 = N'" & PA4 & "' WHERE 機碼 LIKE N'" & PA1 & "'"
-        CmdSet_For_dr()
+        SQL1 = "UPDATE 手機打卡驗證管理 SET 帳號 = @帳號, 獨立打卡 = @獨立打卡, 不鎖定 = @不鎖定 WHERE 機碼 LIKE @機碼"
+        CmdSet_For_dr("@帳號", PA2, "@獨立打卡", PA3, "@不鎖定", PA4, "@機碼", PA1)
     End Sub
 
     Friend Sub SQL_考勤系統手機綁定資料刪除()
         ConnOpen()
-        SQL1 = "DELETE 手機打卡驗證管理 WHERE 帳號 LIKE N'" & PA1 & "'"
-        CmdSet_For_dr()
+        SQL1 = "DELETE 手機打卡驗證管理 WHERE 帳號 LIKE @帳號"
+        CmdSet_For_dr("@帳號", PA1)
     End Sub
 
     Friend Sub SQL_考勤系統手機綁定清單()
