@@ -141,8 +141,8 @@ Module SQL_考勤系統
             ras_AttRecord
         WHERE 
         (DIN = " & PA & ") 
-        AND (MONTH(Clock) = N'" & PA2 & "') 
-        AND (YEAR(Clock) = N'" & PA1 & "') 
+        AND (MONTH(DATEADD(HOUR, -3, Clock)) = N'" & PA2 & "') 
+        AND (YEAR(DATEADD(HOUR, -3, Clock)) = N'" & PA1 & "') 
         AND (
             (CAST(Clock AS TIME) >= '05 : 00 : 00') OR 
             (CAST(Clock AS TIME) < '03 : 00 : 00')
@@ -166,8 +166,8 @@ Module SQL_考勤系統
             ras_AttRecord
         WHERE 
         (DIN = " & PA & ") 
-        AND (MONTH(Clock) = N'" & PA2 & "') 
-        AND (YEAR(Clock) = N'" & PA1 & "') 
+        AND (MONTH(DATEADD(HOUR, -3, Clock)) = N'" & PA2 & "') 
+        AND (YEAR(DATEADD(HOUR, -3, Clock)) = N'" & PA1 & "') 
         AND (CAST(Clock AS TIME) <= '23 : 59 : 59')
         ORDER BY 
         Clock"
