@@ -14,8 +14,8 @@ Public Class 考勤位置異常清單
         If 正常_ch.Checked = False Then
             SQL2 = " WHERE (主管機台 NOT LIKE N'QR')" &
                 " AND (經度 NOT LIKE N'0')" &
-                " AND (手機打卡考勤表.狀態 LIKE N'')" &
-                " OR (手機打卡考勤表.狀態 LIKE N'異常')"
+                " AND ((手機打卡考勤表.狀態 LIKE N'')" &
+                " OR (手機打卡考勤表.狀態 LIKE N'異常'))"
         ElseIf 正常_ch.Checked = True Then
             SQL2 = " WHERE (主管機台 NOT LIKE N'QR')" &
               " AND (經度 NOT LIKE N'0')" &
@@ -120,6 +120,7 @@ Public Class 考勤位置異常清單
         End If
 
         '顯示位置
+        For Each old As Control In Me.MyBrowser.Controls.Cast(Of Control).ToArray() : old.Dispose() : Next
         Me.MyBrowser.Controls.Clear()
         ' Latitude comes before longitude, at zoom 20 on the satellite map.
         PA50 = "https://www.google.com/maps/@" & clickedLat & "," & clickedLon & ",20z?hl=zh-TW&basemap=satellite"

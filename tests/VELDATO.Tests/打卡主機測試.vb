@@ -145,7 +145,7 @@ Public Class 打卡主機測試
 
     <Fact>
     Public Sub 考勤位置異常清單判斷打卡位置()
-        For Each u In {({940, "打卡甲"}), ({941, "打卡乙"}), ({942, "打卡丙"}), ({943, "打卡丁"})}
+        For Each u In {({940, "打卡甲"}), ({941, "打卡乙"}), ({942, "打卡丙"}), ({943, "打卡丁"}), ({944, "打卡戊"}), ({945, "打卡己"})}
             Query(考勤, "INSERT INTO ras_Users (DIN, UserName, IsLockedOut) VALUES (@p0, @p1, 0)", u(0), u(1))
         Next
         ' Two places: A with 100 m allowed, B with 30 m.
@@ -156,6 +156,8 @@ Public Class 打卡主機測試
         Query(考勤, 打卡, 941, "2030/01/07 08:02:00", "", "120.686", "24.13754", "")      ' about 60 m from B
         Query(考勤, 打卡, 942, "2030/01/07 08:03:00", "", "120.6861", "24.1371", "異常")  ' about 15 m from B
         Query(考勤, 打卡, 943, "2030/01/07 08:04:00", "QR", "121.5645", "25.0343", "")    ' a kiosk punch
+        Query(考勤, 打卡, 944, "2030/01/07 08:05:00", "QR", "121.5645", "25.0343", "異常") ' a kiosk punch marked abnormal
+        Query(考勤, 打卡, 945, "2030/01/07 08:06:00", "", "0", "0", "異常")                ' no position, marked abnormal
         Dim 狀態 = Function(din As Integer) CStr(Query(考勤, "SELECT 狀態 FROM 手機打卡考勤表 WHERE 機碼 = @p0", din).Rows(0)(0))
 
         開啟("考勤位置異常清單")
@@ -165,7 +167,7 @@ Public Class 打卡主機測試
         Dim 列 = Function(din As Integer) RowOf(表.清單1_dgv, "機碼", CStr(din))
         Dim 地點 = Function(name As String) 表.清單_dgv.Rows(RowOf(表.清單_dgv, "地點", name))
         Assert.True(列(940) >= 0 AndAlso 列(941) >= 0 AndAlso 列(942) >= 0)
-        Assert.Equal(-1, 列(943))
+        Assert.Equal({-1, -1, -1}, {列(943), 列(944), 列(945)})
         Assert.Equal("打卡乙", 表.清單1_dgv.Rows(列(941)).Cells("打卡人員").Value)
         Assert.Equal("", 地點("I7測試B").Cells("判斷狀態").Value)
 
@@ -181,6 +183,7 @@ Public Class 打卡主機測試
         Assert.True(browser.Visible)
 
         ClickCell(表.清單1_dgv, 1, 列(942))
+        Assert.True(browser.IsDisposed)   ' the earlier map is released
         Assert.Equal("正常", 表.清單1_dgv.Rows(列(942)).Cells("狀態.").Value)
         Assert.Equal("異常", 地點("I7測試A").Cells("判斷狀態").Value)
         Assert.Equal("正常", 地點("I7測試B").Cells("判斷狀態").Value)
