@@ -77,13 +77,13 @@ Public Class 系統綁定電腦資訊
         SQL1 = "SELECT MAC碼 FROM 系統綁定電腦資訊 
                 WHERE  硬碟ID LIKE N'" & SqlText(硬碟ID_tb.Text) & "' AND 硬碟序列 LIKE N'" & SqlText(硬碟序列_tb.Text) & "' AND 磁盘型態 LIKE N'" & SqlText(磁盘型態_tb.Text) & "'"
         CmdSet_For_dr()
-        ' Update versus insert is decided on the three disk fields only, while the UPDATE also
-        ' filters on MAC碼.
+        ' Update versus insert is decided on the three disk fields, and the UPDATE finds the row by
+        ' the same three fields.
         If dr.Read = True Then
             ConnOpen_ERP()
             ' The Boolean is concatenated as the text "True" or "False".
             SQL1 = "UPDATE 系統綁定電腦資訊  SET  考勤綁定 = N'" & 考勤綁定_ch.Checked & "'
-                    WHERE (MAC碼 LIKE N'" & SqlText(MAC碼_tb.Text) & "' AND 硬碟ID LIKE N'" & SqlText(硬碟ID_tb.Text) & "' AND 
+                    WHERE (硬碟ID LIKE N'" & SqlText(硬碟ID_tb.Text) & "' AND 
                           硬碟序列 LIKE N'" & SqlText(硬碟序列_tb.Text) & "'AND 磁盘型態 LIKE N'" & SqlText(磁盘型態_tb.Text) & "')"
             CmdSet_For_dr()
             conn.Close()
