@@ -92,7 +92,7 @@ Partial Class 考勤打卡主機
         '時間_DTP
         '
         Me.時間_DTP.CalendarFont = New System.Drawing.Font("微軟正黑體", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
-        Me.時間_DTP.CustomFormat = "hh:mm:ss"
+        Me.時間_DTP.CustomFormat = "HH:mm:ss"
         Me.時間_DTP.Enabled = False
         Me.時間_DTP.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.時間_DTP.Location = New System.Drawing.Point(159, 3)

@@ -44,6 +44,7 @@ Public Class 考勤打卡主機
 
     Private Sub 重讀_bt_Click(sender As Object, e As EventArgs) Handles 重讀_bt.Click
         日期_DTP.Value = Now : 時間_DTP.Value = 日期_DTP.Value
+        If QRCode_pb.Image IsNot Nothing Then QRCode_pb.Image.Dispose()
         QRCode_pb.Image = Nothing
 
         QRCode_pb.Image = New Bitmap(QRCode_pb.Width, QRCode_pb.Height)
@@ -53,9 +54,10 @@ Public Class 考勤打卡主機
 
         QRCODE.Type = DotNetBarcode.Types.QRCode    '設定該物件類型為QRcode
         QRCODE.QRQuitZone = 0                                '設定靜區空白大小0
-        ' The time uses 24-hour HH even though the picker displays 12-hour hh.
+        ' The time uses 24-hour HH, as the picker displays it.
         Dim QRCODE_response = Format(日期_DTP.Value, "yyyy/MM/dd") + "-" + Format(時間_DTP.Value, "HH:mm:ss") + ",jallalin"
         QRCODE.QRWriteBar(QRCODE_response, 5, 5, 17, g)      '寫入條碼()
+        g.Dispose()
         QRCode_pb.SizeMode = PictureBoxSizeMode.Zoom        '自動調整圖片大小
     End Sub
 
