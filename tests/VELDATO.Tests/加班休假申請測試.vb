@@ -181,8 +181,10 @@ Public Class 加班休假申請測試
     End Sub
 
     <Fact>
-    Public Sub 加班申請_事由有撇號()
-        開啟("加班員920", "pw920", "加班申請")
+    Public Sub 加班申請_名字與事由有撇號()
+        Query(考勤, "UPDATE ras_Users SET UserName = @p0 WHERE DIN = 920", "O'Neil920")
+        開啟("O'Neil920", "pw920", "加班申請")
+        Assert.Equal("920", F.加班申請.員工編號_tb.Text)
         Dim 格 = F.加班申請.月清單_DGV
         Dim 列 = 平日列(格)
         ' The first save inserts the request, the second updates it.
