@@ -52,9 +52,10 @@ Public Class 加班審核
         ' the second level approves.
         DTP1_tb.Text = 月清單_DGV.Item("核准日期1", e.RowIndex).Value.ToString
         DTP2_tb.Text = 月清單_DGV.Item("核准日期2", e.RowIndex).Value.ToString
+        ' The first approver never becomes the second one.
         If 審核人1_tb.Text = "" Then
             審核人1_tb.Text = gUserName : 審核人2_tb.Text = ""
-        Else
+        ElseIf 審核人1_tb.Text <> gUserName Then
             審核人2_tb.Text = gUserName
         End If
 
