@@ -2,11 +2,6 @@ Module SQL_登入與主程式
 
 #Region "SQL_登入與主程式"
 
-    Private Function 轉義(ByVal value As String) As String
-        If value Is Nothing Then Return value
-        Return value.Replace("'", "''")
-    End Function
-
     Friend Sub SQL_FTP伺服器登入位置()
         '-- 建立連線
         Call ConnOpen()
