@@ -1,7 +1,7 @@
 ' The controls of 來客資料分析表 that its code uses, made in a plain layout: the month, the buttons and the chart
 ' ranges on top, the month grid with the totals and the year groups beside it, the four charts below, and
-' the grids that the month figures are worked out from at the bottom. The fields are in _______.2.Designer.vb,
-' _______.3.Designer.vb and _______.2.vb.
+' the grids that the month figures are worked out from at the bottom. The fields are in 來客資料分析表.控制項.Designer.vb,
+' 來客資料分析表.年度控制項.Designer.vb and 來客資料分析表.欄位.vb.
 Partial Class 來客資料分析表
     Inherits System.Windows.Forms.Form
 
