@@ -1,7 +1,6 @@
 ' Stand-in for Microsoft SQL Server, which cannot be had on these machines: the work is handed to
 ' MariaDB. This file holds the TDS 7.4 framing: packets, the tokens sent back, and the values of
 ' RPC (sp_executesql) parameters.
-Imports System.Net.Sockets
 Imports System.Numerics
 
 Friend Class TdsMessage
