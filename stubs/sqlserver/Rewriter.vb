@@ -2,8 +2,7 @@
 ' MariaDB. This file turns the T-SQL that the programs and the db/*.sql files send into MariaDB's
 ' dialect (sql_mode MSSQL,NO_BACKSLASH_ESCAPES), statement by statement. Text inside string
 ' literals is never changed, except where a literal is a value: 'True'/'False' for a bit column, a
-' date text for a datetime column,
-' a spaced time such as '05 : 00 : 00' compared with a time.
+' date text for a datetime column, a spaced time such as '05 : 00 : 00' compared with a time.
 Imports System.Text.RegularExpressions
 
 Friend Enum TK
