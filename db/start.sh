@@ -6,10 +6,10 @@ set -euo pipefail
 ROOT="$(cd "$(dirname "$0")/.." && pwd)"
 RUN="$ROOT/.run"
 MDB="$RUN/mariadb"
-SA="$ROOT/stubs/sqlserver"
-SA_BIN="$SA/bin/Release/net10.0/SqlServerStandIn.dll"
+STANDIN="$ROOT/stubs/sqlserver"
+STANDIN_BIN="$STANDIN/bin/Release/net10.0/SqlServerStandIn.dll"
 MDB_PORT=3391
-SA_PORT=14330
+STANDIN_PORT=14330
 RESET=0
 [ "${1:-}" = "--reset" ] && RESET=1
 mkdir -p "$RUN"
@@ -40,21 +40,21 @@ if ! answers "$MDB_PORT"; then
 fi
 
 # SQL Server stand-in
-if [ ! -f "$SA_BIN" ] || [ -n "$(find "$SA" -maxdepth 1 \( -name '*.vb' -o -name '*.vbproj' \) -newer "$SA_BIN")" ]; then
-  dotnet build "$SA/SqlServerStandIn.vbproj" -c Release -nologo -v q >"$RUN/standin-build.log" 2>&1 \
+if [ ! -f "$STANDIN_BIN" ] || [ -n "$(find "$STANDIN" -maxdepth 1 \( -name '*.vb' -o -name '*.vbproj' \) -newer "$STANDIN_BIN")" ]; then
+  dotnet build "$STANDIN/SqlServerStandIn.vbproj" -c Release -nologo -v q >"$RUN/standin-build.log" 2>&1 \
     || { cat "$RUN/standin-build.log" >&2; exit 1; }
 fi
-if ! answers "$SA_PORT"; then
-  nohup dotnet "$SA_BIN" --port "$SA_PORT" >"$RUN/standin.log" 2>&1 &
+if ! answers "$STANDIN_PORT"; then
+  nohup dotnet "$STANDIN_BIN" --port "$STANDIN_PORT" >"$RUN/standin.log" 2>&1 &
   echo $! >"$RUN/standin.pid"
-  wait_port "$SA_PORT" "SQL Server stand-in"
+  wait_port "$STANDIN_PORT" "SQL Server stand-in"
 fi
 
 # Schema and first-use data, through the stand-in's load mode
 load() {  # catalog file
   [ -f "$2" ] || return 0
   echo "start.sh: loading $(basename "$2") into $1"
-  dotnet "$SA_BIN" --load "$1" "$2"
+  dotnet "$STANDIN_BIN" --load "$1" "$2"
 }
 has_db() { [ -n "$(mdb -e "SHOW DATABASES LIKE '$1'")" ]; }
 if [ "$RESET" = 1 ] || ! has_db GRAMS_ATT || ! has_db GRAMS_ERP || ! has_db GRAMS_PIC1; then
@@ -64,4 +64,4 @@ if [ "$RESET" = 1 ] || ! has_db GRAMS_ATT || ! has_db GRAMS_ERP || ! has_db GRAM
   load GRAMS_PIC1 "$ROOT/db/picture.sql"
   load GRAMS_ATT "$ROOT/db/data.sql"
 fi
-echo "start.sh: MariaDB on 127.0.0.1:$MDB_PORT, SQL Server stand-in on 127.0.0.1:$SA_PORT"
+echo "start.sh: MariaDB on 127.0.0.1:$MDB_PORT, SQL Server stand-in on 127.0.0.1:$STANDIN_PORT"
