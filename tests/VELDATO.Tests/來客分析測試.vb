@@ -6,12 +6,12 @@ Public Class 來客分析測試
     ' Customer visits (客戶編號, 客戶名稱, 銷售日期): a visit is one customer on one day; the first visit
     ' ever is 新客, every later one 舊客. 員工 is on the staff list, so its purchases do not count.
     Private Shared ReadOnly 交易 As String(,) = {
-        {"I8A", "來客甲", "1100105"}, {"I8B", "來客乙", "1100105"}, {"I8C", "來客丙", "1100110"}, {"I8S", "來客員工", "1100112"},
-        {"I8A", "來客甲", "1100203"}, {"I8A", "來客甲", "1100220"}, {"I8D", "來客丁", "1100203"}, {"I8D", "來客丁", "1100203"},
-        {"I8D", "來客丁", "1100301"}, {"I8E", "來客戊", "1100302"}, {"I8E", "來客戊", "1100315"},
-        {"I8F", "來客己", "1100410"}, {"I8F", "來客己", "1100510"}, {"I8F", "來客己", "1100610"}, {"I8F", "來客己", "1100710"},
-        {"I8F", "來客己", "1100810"}, {"I8F", "來客己", "1100910"}, {"I8F", "來客己", "1101010"}, {"I8F", "來客己", "1101110"},
-        {"I8F", "來客己", "1101210"}}
+        {"C110A", "來客甲", "1100105"}, {"C110B", "來客乙", "1100105"}, {"C110C", "來客丙", "1100110"}, {"C110S", "來客員工", "1100112"},
+        {"C110A", "來客甲", "1100203"}, {"C110A", "來客甲", "1100220"}, {"C110D", "來客丁", "1100203"}, {"C110D", "來客丁", "1100203"},
+        {"C110D", "來客丁", "1100301"}, {"C110E", "來客戊", "1100302"}, {"C110E", "來客戊", "1100315"},
+        {"C110F", "來客己", "1100410"}, {"C110F", "來客己", "1100510"}, {"C110F", "來客己", "1100610"}, {"C110F", "來客己", "1100710"},
+        {"C110F", "來客己", "1100810"}, {"C110F", "來客己", "1100910"}, {"C110F", "來客己", "1101010"}, {"C110F", "來客己", "1101110"},
+        {"C110F", "來客己", "1101210"}}
 
     ' 月份 → 新客, 舊客 (11012 has no 業績彙總 row yet, so it is not analysed).
     Private Shared ReadOnly 預期 As New Dictionary(Of String, Integer()) From {
@@ -32,9 +32,9 @@ Public Class 來客分析測試
         刪除資料()
         For i = 0 To 交易.GetLength(0) - 1
             Query("GRAMS_ERP", "INSERT INTO 客戶交易明細表 (流水號, 銷售日期, 客戶編號, 客戶名稱, 品名, 數量, 業績) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6)",
-                  "I8-" & i, 交易(i, 2), 交易(i, 0), 交易(i, 1), "來客測試品", 1, 1000)
+                  "T110-" & i, 交易(i, 2), 交易(i, 0), 交易(i, 1), "來客測試品", 1, 1000)
         Next
-        Query("GRAMS_ERP", "INSERT INTO 診所員工 (流水號, 診所員工, 時薪) VALUES (@p0, @p1, @p2)", "I8S", "來客員工", 0)
+        Query("GRAMS_ERP", "INSERT INTO 診所員工 (流水號, 診所員工, 時薪) VALUES (@p0, @p1, @p2)", "C110S", "來客員工", 0)
         For Each 月份 In 預期.Keys
             Query("GRAMS_ERP", "INSERT INTO 業績彙總 (日期, 實收業績, 償還業績, 總業績) VALUES (@p0, @p1, @p2, @p3)", 月份, 實收(月份), 3000, 實收(月份) + 3000)
             Query("GRAMS_ERP", "INSERT INTO 空白圖片用 (選擇, 連接, 圖片) VALUES (@p0, @p1, @p2)", "", 月份, 空白圖片())
@@ -51,7 +51,7 @@ Public Class 來客分析測試
         Query("GRAMS_ERP", "DELETE FROM 業績彙總 WHERE 日期 LIKE @p0", "110%")
         Query("GRAMS_ERP", "DELETE FROM 空白圖片用 WHERE 連接 LIKE @p0", "110%")
         Query("GRAMS_ERP", "DELETE FROM 來客分析歷史資料 WHERE 月份 LIKE @p0", "110%")
-        Query("GRAMS_ERP", "DELETE FROM 診所員工 WHERE 流水號 = @p0", "I8S")
+        Query("GRAMS_ERP", "DELETE FROM 診所員工 WHERE 流水號 = @p0", "C110S")
     End Sub
 
     Private Shared Function 空白圖片() As Byte()
@@ -152,7 +152,7 @@ Public Class 來客分析測試
         f.月份_cb.SelectedItem = "11002"
         Dim 來客 = f.人員2_dgv.Rows.Cast(Of DataGridViewRow).
             Select(Function(r) r.Cells("銷售日期").Value & " " & r.Cells("客戶編號").Value & " " & r.Cells("新舊客").Value).ToList()
-        Assert.Equal({"1100203 I8A 舊客", "1100203 I8D 新客", "1100220 I8A 舊客"}, 來客.OrderBy(Function(s) s))
+        Assert.Equal({"1100203 C110A 舊客", "1100203 C110D 新客", "1100220 C110A 舊客"}, 來客.OrderBy(Function(s) s))
     End Sub
 
     <Fact>

@@ -1,11 +1,11 @@
 '-- The attendance kiosk, the registration of computers (系統綁定電腦資訊) and the punch-location list
-'-- (考勤位置異常清單). Rows here use DIN 940-949, the places 'I7測試%' and the computers this test registers.
+'-- (考勤位置異常清單). Rows here use DIN 940-949, the places '打卡測試%' and the computers this test registers.
 Public Class 打卡主機測試
     Implements IDisposable
 
     Private Const 考勤 = "GRAMS_ATT"
     Private Const ERP = "GRAMS_ERP"
-    Private Const 他機 = "I7-PC-940"
+    Private Const 他機 = "TEST-PC-940"
 
     ' This computer as 系統綁定電腦資訊 reads it: the last IP-enabled adapter's MAC and the first disk.
     Private ReadOnly MAC碼, 硬碟ID, 硬碟序列, 磁盘型態 As String
@@ -32,7 +32,7 @@ Public Class 打卡主機測試
               他機, If(MAC碼, ""), If(硬碟ID, ""), If(硬碟序列, ""), If(磁盘型態, ""))
         Query(考勤, "DELETE FROM 手機打卡考勤表 WHERE 機碼 BETWEEN 940 AND 949")
         Query(考勤, "DELETE FROM ras_Users WHERE DIN BETWEEN 940 AND 949")
-        Query(考勤, "DELETE FROM 考勤位置設定 WHERE 地點 LIKE @p0", "I7測試%")
+        Query(考勤, "DELETE FROM 考勤位置設定 WHERE 地點 LIKE @p0", "打卡測試%")
     End Sub
 
     '-- Keeps the message loop turning (timers tick) until done says so or the time is up.
@@ -154,8 +154,8 @@ Public Class 打卡主機測試
             Query(考勤, "INSERT INTO ras_Users (DIN, UserName, IsLockedOut) VALUES (@p0, @p1, 0)", u(0), u(1))
         Next
         ' Two places: A with 100 m allowed, B with 30 m.
-        Query(考勤, "INSERT INTO 考勤位置設定 (地點, 經度, 緯度, 容許誤差) VALUES (@p0, @p1, @p2, @p3)", "I7測試A", "121.564468", "25.033964", 100)
-        Query(考勤, "INSERT INTO 考勤位置設定 (地點, 經度, 緯度, 容許誤差) VALUES (@p0, @p1, @p2, @p3)", "I7測試B", "120.686", "24.137", 30)
+        Query(考勤, "INSERT INTO 考勤位置設定 (地點, 經度, 緯度, 容許誤差) VALUES (@p0, @p1, @p2, @p3)", "打卡測試A", "121.564468", "25.033964", 100)
+        Query(考勤, "INSERT INTO 考勤位置設定 (地點, 經度, 緯度, 容許誤差) VALUES (@p0, @p1, @p2, @p3)", "打卡測試B", "120.686", "24.137", 30)
         Dim 打卡 = "INSERT INTO 手機打卡考勤表 (機碼, 打卡時間, 主管機台, 經度, 緯度, 狀態) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)"
         Query(考勤, 打卡, 940, "2030/01/07 08:01:00", "", "121.5645", "25.0343", "")       ' about 37 m from A
         Query(考勤, 打卡, 941, "2030/01/07 08:02:00", "", "120.686", "24.13754", "")      ' about 60 m from B
@@ -174,14 +174,14 @@ Public Class 打卡主機測試
         Assert.True(列(940) >= 0 AndAlso 列(941) >= 0 AndAlso 列(942) >= 0)
         Assert.Equal({-1, -1, -1}, {列(943), 列(944), 列(945)})
         Assert.Equal("打卡乙", 表.清單1_dgv.Rows(列(941)).Cells("打卡人員").Value)
-        Assert.Equal("", 地點("I7測試B").Cells("判斷狀態").Value)
+        Assert.Equal("", 地點("打卡測試B").Cells("判斷狀態").Value)
 
         ' A click judges that punch against every place and shows it on the map.
         ClickCell(表.清單1_dgv, 1, 列(941))
         Assert.Equal("異常", 表.清單1_dgv.Rows(列(941)).Cells("狀態.").Value)
-        Assert.Equal("異常", 地點("I7測試A").Cells("判斷狀態").Value)
-        Assert.Equal("異常", 地點("I7測試B").Cells("判斷狀態").Value)
-        Dim 距離 = CStr(地點("I7測試B").Cells("考勤距離").Value)
+        Assert.Equal("異常", 地點("打卡測試A").Cells("判斷狀態").Value)
+        Assert.Equal("異常", 地點("打卡測試B").Cells("判斷狀態").Value)
+        Dim 距離 = CStr(地點("打卡測試B").Cells("考勤距離").Value)
         Assert.Matches("^地點: [56]\d\.\d\d 米$", 距離)
         Dim browser = 表.MyBrowser.Controls.Cast(Of Control).Single()
         Assert.Equal("https://www.google.com/maps/@24.13754,120.686,20z?hl=zh-TW&basemap=satellite", CStr(CObj(browser).Address))
@@ -190,8 +190,8 @@ Public Class 打卡主機測試
         ClickCell(表.清單1_dgv, 1, 列(942))
         Assert.True(browser.IsDisposed)   ' the earlier map is released
         Assert.Equal("正常", 表.清單1_dgv.Rows(列(942)).Cells("狀態.").Value)
-        Assert.Equal("異常", 地點("I7測試A").Cells("判斷狀態").Value)
-        Assert.Equal("正常", 地點("I7測試B").Cells("判斷狀態").Value)
+        Assert.Equal("異常", 地點("打卡測試A").Cells("判斷狀態").Value)
+        Assert.Equal("正常", 地點("打卡測試B").Cells("判斷狀態").Value)
         Assert.Equal("異常", 狀態(942))   ' a click does not save
 
         ' 判斷 judges and saves every listed punch, then lists the abnormal ones again.
