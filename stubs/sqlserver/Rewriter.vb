@@ -716,14 +716,14 @@ Friend Module Rewriter
         For Each s In starts
             Dim nm = Sig(t, s, 1)
             If nm < 0 OrElse nm >= c Then Continue For
-            Dim stop_ = starts.Where(Function(x) x > s).DefaultIfEmpty(c).First()
-            For j = nm To stop_ - 1
+            Dim defEnd = starts.Where(Function(x) x > s).DefaultIfEmpty(c).First()
+            For j = nm To defEnd - 1
                 If t(j).Is_("CLUSTERED", "NONCLUSTERED") Then t(j).Text = ""
                 If t(j).Is_("ASC", "DESC") Then t(j).Text = ""
             Next
             If t(nm).Is_("CONSTRAINT", "PRIMARY", "UNIQUE", "KEY", "INDEX", "FOREIGN", "CHECK") Then Continue For
             Dim ty = Sig(t, nm, 1)
-            If ty < 0 OrElse ty >= stop_ Then Continue For
+            If ty < 0 OrElse ty >= defEnd Then Continue For
             Dim arg = ""
             Dim after = Sig(t, ty, 1), lastTy = ty
             If IsP(t, after, "(") Then
@@ -749,11 +749,11 @@ Friend Module Rewriter
             End Select
             If nt IsNot Nothing Then Blank(t, ty, lastTy) : t(ty).Text = nt
             ' IDENTITY(1,1) -> AUTO_INCREMENT (a key is needed unless it is the primary key)
-            For j = ty To stop_ - 1
+            For j = ty To defEnd - 1
                 If t(j).Is_("IDENTITY") Then
                     Dim ia = Sig(t, j, 1), ie = If(IsP(t, ia, "("), Close(t, ia), j)
                     Dim pk = False
-                    For k = ty To stop_ - 1
+                    For k = ty To defEnd - 1
                         If t(k).Is_("PRIMARY") Then pk = True
                     Next
                     Blank(t, j, ie)
