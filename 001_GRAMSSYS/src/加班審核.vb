@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 Public Class 加班審核
     Private ReadOnly ds1 As New DataSet
 
