@@ -44,7 +44,7 @@ Public Class 加班審核
         Call Set_加班明細()
     End Sub
 
-    Private Sub 月清單_DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
+    Private Sub 月清單_DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
         Else
@@ -106,7 +106,7 @@ Public Class 加班審核
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles 加班未准_bt.Click
+    Private Sub 加班未准_bt_Click(sender As Object, e As EventArgs) Handles 加班未准_bt.Click
         If 特假日期_tb.Text = "" Then
             MsgBox("日期不能為空白")
         Else
