@@ -103,7 +103,7 @@ Public Class 休假申請
     ''' The year list must be loaded before its Text is set. Month(Today) - 1 maps March to index 2,
     ''' which is "03".
     ''' </summary>
-    Private Sub 特休申請_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 休假申請_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         年份_下拉表單資料載入()
         年份_cb.Text = Year(Today)
@@ -134,7 +134,7 @@ Public Class 休假申請
     End Sub
 
 
-    Private Sub 人員_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
+    Private Sub 人員_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
         ' -1 is the header row.
         If (e.RowIndex = -1) Then
             Exit Sub
@@ -147,7 +147,7 @@ Public Class 休假申請
     End Sub
 
 
-    Private Sub 月清單_DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
+    Private Sub 月清單_DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
         ' -1 is the header row.
         If (e.RowIndex = -1) Then
             Exit Sub
