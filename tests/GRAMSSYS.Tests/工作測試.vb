@@ -143,41 +143,41 @@ Public Class 工作測試
 
     <Fact>
     Public Sub 加班審核_一審二審與未准()
-        Dim 日 = Today.ToString("yyyy/MM/")
+        Dim 本月 = Today.ToString("yyyy/MM/")
         Query(考勤, "INSERT INTO 加班申請單 (員工編號, 日期, 加班狀態, 事由紀錄, 是否生效, 核准人1, 核准人2) VALUES " &
                     "(901, @p0, '加班(未超最晚下診)', '盤點', '申請中', '', ''), (901, @p1, '加班(未超最晚下診)', '盤點', '申請中', '', ''), " &
                     "(901, @p2, '加班(未超最晚下診)', '盤點', '申請中', '', '')",
-              日 & "10", 日 & "11", 日 & "12")
+              本月 & "10", 本月 & "11", 本月 & "12")
         Global.GRAMS_SYS.全域變數.gUserName = "admin"
         Dim 表 = F.加班審核
         表.Show()
         Assert.Equal({"日期不能為空白"}, Answering(Sub() 表.加班核准_bt.PerformClick()))
 
-        ClickCell(表.月清單_DGV, 0, RowOf(表.月清單_DGV, "日期", 日 & "10"))
+        ClickCell(表.月清單_DGV, 0, RowOf(表.月清單_DGV, "日期", 本月 & "10"))
         Assert.Equal({"審核完成"}, Answering(Sub() 表.加班核准_bt.PerformClick()))
-        Dim 單 = Query(考勤, "SELECT 核准人1, 核准日期1, 核准人2, 是否生效 FROM 加班申請單 WHERE 員工編號 = 901 AND 日期 = @p0", 日 & "10")
+        Dim 單 = Query(考勤, "SELECT 核准人1, 核准日期1, 核准人2, 是否生效 FROM 加班申請單 WHERE 員工編號 = 901 AND 日期 = @p0", 本月 & "10")
         Assert.Equal({"admin", Today.ToString("yyyy/MM/dd"), "", "申請中"}, 單.Rows(0).ItemArray.Select(Function(v) v.ToString))
-        Assert.Equal(-1, RowOf(表.月清單_DGV, "日期", 日 & "10"))
+        Assert.Equal(-1, RowOf(表.月清單_DGV, "日期", 本月 & "10"))
 
-        ClickCell(表.月清單_DGV, 0, RowOf(表.月清單_DGV, "日期", 日 & "11"))
+        ClickCell(表.月清單_DGV, 0, RowOf(表.月清單_DGV, "日期", 本月 & "11"))
         Assert.Equal({"審核完成"}, Answering(Sub() 表.加班未准_bt.PerformClick()))
-        Assert.Equal("未核准", Query(考勤, "SELECT 是否生效 FROM 加班申請單 WHERE 員工編號 = 901 AND 日期 = @p0", 日 & "11").Rows(0)(0))
+        Assert.Equal("未核准", Query(考勤, "SELECT 是否生效 FROM 加班申請單 WHERE 員工編號 = 901 AND 日期 = @p0", 本月 & "11").Rows(0)(0))
 
         ResetForms(F)
         Global.GRAMS_SYS.全域變數.gUserName = "主管2"
         F.加班審核.Show()
-        ClickCell(F.加班審核.月清單_DGV, 0, RowOf(F.加班審核.月清單_DGV, "日期", 日 & "10"))
+        ClickCell(F.加班審核.月清單_DGV, 0, RowOf(F.加班審核.月清單_DGV, "日期", 本月 & "10"))
         Assert.Equal("主管2", F.加班審核.審核人2_tb.Text)
         Answering(Sub() F.加班審核.加班核准_bt.PerformClick())
-        單 = Query(考勤, "SELECT 核准人1, 核准日期1, 核准人2, 核准日期2, 是否生效 FROM 加班申請單 WHERE 員工編號 = 901 AND 日期 = @p0", 日 & "10")
+        單 = Query(考勤, "SELECT 核准人1, 核准日期1, 核准人2, 核准日期2, 是否生效 FROM 加班申請單 WHERE 員工編號 = 901 AND 日期 = @p0", 本月 & "10")
         Assert.Equal({"admin", Today.ToString("yyyy/MM/dd"), "主管2", Today.ToString("yyyy/MM/dd"), "已核准"}, 單.Rows(0).ItemArray.Select(Function(v) v.ToString))
 
         '-- 審核人名字有撇號
         ResetForms(F)
         Global.GRAMS_SYS.全域變數.gUserName = "O'Neil"
         F.加班審核.Show()
-        ClickCell(F.加班審核.月清單_DGV, 0, RowOf(F.加班審核.月清單_DGV, "日期", 日 & "12"))
+        ClickCell(F.加班審核.月清單_DGV, 0, RowOf(F.加班審核.月清單_DGV, "日期", 本月 & "12"))
         Assert.Equal({"審核完成"}, Answering(Sub() F.加班審核.加班核准_bt.PerformClick()))
-        Assert.Equal("O'Neil", Query(考勤, "SELECT 核准人1 FROM 加班申請單 WHERE 員工編號 = 901 AND 日期 = @p0", 日 & "12").Rows(0)(0))
+        Assert.Equal("O'Neil", Query(考勤, "SELECT 核准人1 FROM 加班申請單 WHERE 員工編號 = 901 AND 日期 = @p0", 本月 & "12").Rows(0)(0))
     End Sub
 End Class
