@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System.Windows.Forms.DataVisualization.Charting
 
 Partial Public Class 來客資料分析表
     Inherits Form

@@ -1,6 +1,4 @@
 Imports System.Drawing
-Imports System.Drawing.Drawing2D
-Imports System.Windows.Forms.DataVisualization.Charting
 Partial Public Class 來客資料分析表
     Inherits System.Windows.Forms.Form
 

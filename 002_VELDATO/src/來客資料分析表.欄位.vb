@@ -1,22 +1,3 @@
-Imports VELDATO.Comm
-Imports MySql.Data.MySqlClient
-Imports CefSharp
-Imports System.Drawing.Printing
-Imports CefSharp.WinForms
-Imports Newtonsoft.Json.Linq
-Imports Newtonsoft.Json
-Imports System.Data.SqlClient
-Imports System.Web
-Imports Telerik.Web.UI
-Imports System.Drawing.Drawing2D
-Imports Telerik.WinControls.UI
-Imports Telerik.WinControls
-Imports System.Management
-Imports System.IO.Ports
-Imports System.Data.OleDb
-Imports VELDATO.Utils
-Imports System.Security.Cryptography
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class 來客資料分析表
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Printing
-
 Partial Public Class 來客資料分析表
     Inherits Form
 
