@@ -174,7 +174,7 @@ Partial Public Class 業績獎金計算表_新
         xlApp.DisplayAlerts = True
         xlApp.Visible = True
         xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMaximized
-        xlSheet = NewMethod(xlBook)
+        xlSheet = 第一張工作表(xlBook)
         xlApp.Sheets(1).Name = "交易明細"
 
         For c = 0 To 交易明細_dgv.Columns.Count - 1
@@ -183,7 +183,7 @@ Partial Public Class 業績獎金計算表_新
                 xlSheet.Cells(2 + i, c + 1) = 交易明細_dgv.Item(c, i).Value.ToString
             Next
         Next
-        BB(xlApp, xlSheet)
+        列印工作表(xlApp, xlSheet)
 
         xlSheet.Range("A1").Select()
         xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMinimized
