@@ -28,8 +28,8 @@ Partial Class 來客資料分析表
         Dim ChartArea_Chart4 As System.Windows.Forms.DataVisualization.Charting.ChartArea = New System.Windows.Forms.DataVisualization.Charting.ChartArea()
         Dim Title_Chart4 As System.Windows.Forms.DataVisualization.Charting.Title = New System.Windows.Forms.DataVisualization.Charting.Title()
         Me.月份_cb = New System.Windows.Forms.ComboBox()
-        Me.存檔_tb = New System.Windows.Forms.Button()
-        Me.重新讀取_tb = New System.Windows.Forms.Button()
+        Me.存檔_bt = New System.Windows.Forms.Button()
+        Me.重新讀取_bt = New System.Windows.Forms.Button()
         Me.數列_NUD = New System.Windows.Forms.NumericUpDown()
         Me.最小_NUD = New System.Windows.Forms.NumericUpDown()
         Me.最大_NUD = New System.Windows.Forms.NumericUpDown()
@@ -148,19 +148,19 @@ Partial Class 來客資料分析表
         Me.月份_cb.Name = "月份_cb"
         Me.月份_cb.Size = New System.Drawing.Size(80, 24)
         '
-        '存檔_tb
+        '存檔_bt
         '
-        Me.存檔_tb.Location = New System.Drawing.Point(100, 10)
-        Me.存檔_tb.Name = "存檔_tb"
-        Me.存檔_tb.Size = New System.Drawing.Size(70, 32)
-        Me.存檔_tb.Text = "存檔"
+        Me.存檔_bt.Location = New System.Drawing.Point(100, 10)
+        Me.存檔_bt.Name = "存檔_bt"
+        Me.存檔_bt.Size = New System.Drawing.Size(70, 32)
+        Me.存檔_bt.Text = "存檔"
         '
-        '重新讀取_tb
+        '重新讀取_bt
         '
-        Me.重新讀取_tb.Location = New System.Drawing.Point(176, 10)
-        Me.重新讀取_tb.Name = "重新讀取_tb"
-        Me.重新讀取_tb.Size = New System.Drawing.Size(80, 32)
-        Me.重新讀取_tb.Text = "重新讀取"
+        Me.重新讀取_bt.Location = New System.Drawing.Point(176, 10)
+        Me.重新讀取_bt.Name = "重新讀取_bt"
+        Me.重新讀取_bt.Size = New System.Drawing.Size(80, 32)
+        Me.重新讀取_bt.Text = "重新讀取"
         '
         '數列_NUD
         '
@@ -866,8 +866,8 @@ Partial Class 來客資料分析表
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1000, 960)
         Me.Controls.Add(Me.月份_cb)
-        Me.Controls.Add(Me.存檔_tb)
-        Me.Controls.Add(Me.重新讀取_tb)
+        Me.Controls.Add(Me.存檔_bt)
+        Me.Controls.Add(Me.重新讀取_bt)
         Me.Controls.Add(Me.數列_NUD)
         Me.Controls.Add(Me.最小_NUD)
         Me.Controls.Add(Me.最大_NUD)

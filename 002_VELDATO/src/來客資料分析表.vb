@@ -20,7 +20,7 @@ Partial Public Class 來客資料分析表
         月份分析_dgv.AllowUserToAddRows = False
 
         ' Columns 0–17 are addressed by index, so the query must return at least 18 columns in
-        ' this order. The same layout is repeated in the SQL_來客資料5 branch and in 重新讀取_tb_Click,
+        ' this order. The same layout is repeated in the SQL_來客資料5 branch and in 重新讀取_bt_Click,
         ' and all three must change together.
         SQL_來客資料3() '無條件引用資料到da
         da.Fill(ds1)
@@ -136,7 +136,7 @@ Partial Public Class 來客資料分析表
         SQL_客戶交易明細表_月份() '載入客戶消費記錄表對應資料資料庫
         月份_cb.Items.Clear() '刪除所有項目
         ' Months are added in reader order, which sets the order the loops in 讀取客戶資料表3 and
-        ' 重新讀取_tb_Click visit them.
+        ' 重新讀取_bt_Click visit them.
         Do While dr.Read = True
 
             月份_cb.Items.Add(dr("月份")) '載入 
@@ -298,7 +298,7 @@ Partial Public Class 來客資料分析表
 
     End Sub
 
-    Private Sub 存檔_tb_Click(sender As Object, e As EventArgs) Handles 存檔_tb.Click
+    Private Sub 存檔_bt_Click(sender As Object, e As EventArgs) Handles 存檔_bt.Click
 
         ' Deletion runs once, before the per-row inserts. PA–PA6 are assigned from the current row
         ' immediately before each SQL_來客資料_新增 call. Only these seven columns are written, not
@@ -323,7 +323,7 @@ Partial Public Class 來客資料分析表
 
     End Sub
 
-    Private Sub 重新讀取_tb_Click(sender As Object, e As EventArgs) Handles 重新讀取_tb.Click
+    Private Sub 重新讀取_bt_Click(sender As Object, e As EventArgs) Handles 重新讀取_bt.Click
 
         月份分析_dgv.DataSource = Nothing
         ds1.Clear()

@@ -7,12 +7,8 @@ Partial Public Class 來客資料分析表
 
     Friend WithEvents Label37 As Label
     Friend WithEvents 月份分析1_dgv As DataGridView
-    ''' <summary>
-    ''' Both of these are Button controls despite the _tb suffix, so they raise Click rather than
-    ''' any TextBox event.
-    ''' </summary>
-    Friend WithEvents 存檔_tb As Button
-    Friend WithEvents 重新讀取_tb As Button
+    Friend WithEvents 存檔_bt As Button
+    Friend WithEvents 重新讀取_bt As Button
     Friend WithEvents Chart3 As DataVisualization.Charting.Chart
     Friend WithEvents Chart4 As DataVisualization.Charting.Chart
 

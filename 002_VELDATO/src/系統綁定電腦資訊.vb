@@ -72,7 +72,7 @@ Public Class 系統綁定電腦資訊
         Next
         Set_清單()
     End Sub
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles 電腦註冊_tb.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles 電腦註冊_bt.Click
         ConnOpen_ERP()
         SQL1 = "SELECT MAC碼 FROM 系統綁定電腦資訊 
                 WHERE  硬碟ID LIKE N'" & SqlText(硬碟ID_tb.Text) & "' AND 硬碟序列 LIKE N'" & SqlText(硬碟序列_tb.Text) & "' AND 磁盘型態 LIKE N'" & SqlText(磁盘型態_tb.Text) & "'"

@@ -25,7 +25,7 @@ Partial Class 選擇人員
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.人員_dgv = New System.Windows.Forms.DataGridView()
-        Me.加入_tb = New System.Windows.Forms.Button()
+        Me.加入_bt = New System.Windows.Forms.Button()
         Me.人員1_dgv = New System.Windows.Forms.DataGridView()
         CType(Me.人員_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.人員1_dgv, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -47,14 +47,14 @@ Partial Class 選擇人員
         Me.人員_dgv.Size = New System.Drawing.Size(186, 260)
         Me.人員_dgv.TabIndex = 786
         '
-        '加入_tb
+        '加入_bt
         '
-        Me.加入_tb.Location = New System.Drawing.Point(5, 278)
-        Me.加入_tb.Name = "加入_tb"
-        Me.加入_tb.Size = New System.Drawing.Size(186, 23)
-        Me.加入_tb.TabIndex = 1878
-        Me.加入_tb.Text = "加入"
-        Me.加入_tb.UseVisualStyleBackColor = True
+        Me.加入_bt.Location = New System.Drawing.Point(5, 278)
+        Me.加入_bt.Name = "加入_bt"
+        Me.加入_bt.Size = New System.Drawing.Size(186, 23)
+        Me.加入_bt.TabIndex = 1878
+        Me.加入_bt.Text = "加入"
+        Me.加入_bt.UseVisualStyleBackColor = True
         '
         '人員1_dgv
         '
@@ -77,7 +77,7 @@ Partial Class 選擇人員
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(195, 307)
-        Me.Controls.Add(Me.加入_tb)
+        Me.Controls.Add(Me.加入_bt)
         Me.Controls.Add(Me.人員_dgv)
         Me.Controls.Add(Me.人員1_dgv)
         Me.Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
@@ -92,6 +92,6 @@ Partial Class 選擇人員
     End Sub
 
     Friend WithEvents 人員_dgv As DataGridView
-    Friend WithEvents 加入_tb As Button
+    Friend WithEvents 加入_bt As Button
     Friend WithEvents 人員1_dgv As DataGridView
 End Class

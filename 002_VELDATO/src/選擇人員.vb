@@ -50,7 +50,7 @@ Public Class 選擇人員
         Next
     End Sub
 
-    Private Sub 加入_tb_Click(sender As Object, e As EventArgs) Handles 加入_tb.Click
+    Private Sub 加入_bt_Click(sender As Object, e As EventArgs) Handles 加入_bt.Click
         ' Every detail record is deleted before the ticked people are inserted, so submitting with
         ' nothing ticked leaves the group with none.
         SQL_總務系統.SQL_通用_明細表刪除()

@@ -176,7 +176,7 @@ Public Class 來客分析測試
     Public Sub 存檔後重新開啟讀取歷史資料()
         Dim 訊息 As List(Of String) = Nothing
         Dim f = 開啟(訊息)
-        Assert.Equal({"存檔完成!!!"}, Answering(Sub() f.存檔_tb.PerformClick()))
+        Assert.Equal({"存檔完成!!!"}, Answering(Sub() f.存檔_bt.PerformClick()))
         Dim 歷史 = Query("GRAMS_ERP", "SELECT 月份, 新客, 新客比, 舊客, 舊客比, 總來客數 FROM 來客分析歷史資料 WHERE 月份 LIKE @p0 ORDER BY 月份", "110%")
         Assert.Equal(預期.Keys.OrderBy(Function(s) s), 歷史.Rows.Cast(Of DataRow).Select(Function(r) r("月份").ToString))
         Assert.Equal({1, 33, 2, 66, 3}, {CInt(歷史.Rows(1)("新客")), CInt(歷史.Rows(1)("新客比")), CInt(歷史.Rows(1)("舊客")), CInt(歷史.Rows(1)("舊客比")), CInt(歷史.Rows(1)("總來客數"))})
@@ -199,7 +199,7 @@ Public Class 來客分析測試
         Dim bar = Global.VELDATO.My.MyProject.Forms.GRAMS_SYS.ToolStripProgressBar1
         Dim 進度 As New List(Of Integer)
         AddHandler f.月份_cb.SelectedIndexChanged, Sub() 進度.Add(bar.Value)
-        Assert.Empty(Answering(Sub() f.重新讀取_tb.PerformClick()))
+        Assert.Empty(Answering(Sub() f.重新讀取_bt.PerformClick()))
         Dim n = f.月份_cb.Items.Count
         Assert.Equal(Enumerable.Range(1, n), 進度)
         Assert.Equal(n, bar.Maximum)

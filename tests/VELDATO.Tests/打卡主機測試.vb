@@ -88,18 +88,18 @@ Public Class 打卡主機測試
         表.取得本地電腦訊息_bt.PerformClick()
         Assert.Equal(MAC碼, 表.MAC碼_tb.Text)
         表.考勤綁定_ch.Checked = False
-        Assert.Equal({"新增完成"}, Answering(Sub() 表.電腦註冊_tb.PerformClick()))
+        Assert.Equal({"新增完成"}, Answering(Sub() 表.電腦註冊_bt.PerformClick()))
         Assert.False(CBool(本機登記().Rows.Cast(Of DataRow).Single()(0)))
         Assert.True(RowOf(表.清單_dgv, "MAC碼", MAC碼) >= 0)
 
         表.考勤綁定_ch.Checked = True
         Try
-            Assert.Equal({"修改完成"}, Answering(Sub() 表.電腦註冊_tb.PerformClick()))
+            Assert.Equal({"修改完成"}, Answering(Sub() 表.電腦註冊_bt.PerformClick()))
             Assert.True(CBool(本機登記().Rows.Cast(Of DataRow).Single()(0)))
             ' Stored under another network address, this disk's row is still the one changed.
             Query(ERP, "UPDATE 系統綁定電腦資訊 SET MAC碼 = @p0 WHERE MAC碼 = @p1", 他機, MAC碼)
             表.考勤綁定_ch.Checked = False
-            Assert.Equal({"修改完成"}, Answering(Sub() 表.電腦註冊_tb.PerformClick()))
+            Assert.Equal({"修改完成"}, Answering(Sub() 表.電腦註冊_bt.PerformClick()))
             Assert.False(CBool(Query(ERP, "SELECT 考勤綁定 FROM 系統綁定電腦資訊 WHERE MAC碼 = @p0 AND 硬碟ID = @p1", 他機, 硬碟ID).Rows(0)(0)))
         Finally
             ' Bound, this computer would open the kiosk at every login: unregister it at once.

@@ -371,7 +371,7 @@ Public Class 核准與設定測試
         g.Item("選擇", RowOf(g, "姓名", 主管)).Value = True
         g.Item("選擇", RowOf(g, "姓名", 薪資員)).Value = True
 
-        Assert.Equal({"編輯完成"}, Answering(Sub() 表.加入_tb.PerformClick()))
+        Assert.Equal({"編輯完成"}, Answering(Sub() 表.加入_bt.PerformClick()))
         Assert.True(已關閉(F.m_選擇人員))
         Dim 名單 = Query(業務, "SELECT 人員 FROM 文件明細表 WHERE 控制表流水號 = 'DOC930' ORDER BY 人員")
         Assert.Equal({主管, 薪資員}.OrderBy(Function(s) s), 名單.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
