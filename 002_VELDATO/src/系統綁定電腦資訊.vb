@@ -35,7 +35,7 @@ Public Class 系統綁定電腦資訊
         取得本地電腦訊息_bt.PerformClick()
     End Sub
 
-    Private Sub 清單_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單_dgv.CellClick
+    Private Sub 清單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單_dgv.CellClick
         ' Clicks on the column header arrive with RowIndex -1 and are ignored.
         If e.RowIndex = -1 Then Exit Sub
         MAC碼_tb.Text = 清單_dgv.Item("MAC碼", e.RowIndex).Value.ToString
@@ -72,7 +72,7 @@ Public Class 系統綁定電腦資訊
         Next
         Set_清單()
     End Sub
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles 電腦註冊_bt.Click
+    Private Sub 電腦註冊_bt_Click(sender As Object, e As EventArgs) Handles 電腦註冊_bt.Click
         ConnOpen_ERP()
         SQL1 = "SELECT MAC碼 FROM 系統綁定電腦資訊 
                 WHERE  硬碟ID LIKE N'" & SqlText(硬碟ID_tb.Text) & "' AND 硬碟序列 LIKE N'" & SqlText(硬碟序列_tb.Text) & "' AND 磁盘型態 LIKE N'" & SqlText(磁盘型態_tb.Text) & "'"

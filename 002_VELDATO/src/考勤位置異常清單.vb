@@ -85,7 +85,7 @@ Public Class 考勤位置異常清單
         查詢_bt.PerformClick()
         首次開啟 = False
     End Sub
-    Private Sub 清單1_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單1_dgv.CellClick
+    Private Sub 清單1_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單1_dgv.CellClick
         ' A header click arrives with row index -1.
         If e.RowIndex = -1 Then
             Exit Sub
@@ -197,13 +197,13 @@ Public Class 考勤位置異常清單
     ''' The handler hooks Click rather than CheckedChanged, so setting Checked in code does not fire
     ''' it again. This makes the two boxes act as a single choice.
     ''' </summary>
-    Private Sub 異常_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 異常_ch.Click
+    Private Sub 異常_ch_Click(sender As Object, e As EventArgs) Handles 異常_ch.Click
         異常_ch.Checked = True
         正常_ch.Checked = False
         Set_驗證清單()
     End Sub
 
-    Private Sub 正常_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 正常_ch.Click
+    Private Sub 正常_ch_Click(sender As Object, e As EventArgs) Handles 正常_ch.Click
         異常_ch.Checked = False
         正常_ch.Checked = True
         Set_驗證清單()
