@@ -12,9 +12,5 @@ Partial Public Class 來客資料分析表
     Friend WithEvents Chart3 As DataVisualization.Charting.Chart
     Friend WithEvents Chart4 As DataVisualization.Charting.Chart
 
-    ''' <summary>
-    ''' ReadOnly lets these DataSet fields be assigned only in a declaration or a constructor of
-    ''' this class. Other methods can fill their tables but cannot replace the DataSet objects.
-    ''' </summary>
     Private ReadOnly ds, ds1, ds2, ds3, ds4, ds5 As New DataSet
 End Class
