@@ -11,7 +11,7 @@ Public Class LoginForm1
         SQL_連線字串_ERP()
         ' The right columns CC01 ... CC29, in order, so that CC(n) is column CCnn.
         登入權限 = ""
-        For n = 1 To 29
+        For n = 1 To UBound(CC)
             登入權限 = 登入權限 & ", 使用者權限管理表.CC" & Format(n, "00")
         Next
 
@@ -57,7 +57,7 @@ Public Class LoginForm1
         Array.Clear(CC, 0, CC.Length)
         SQL_登入與主程式.SQL_使用者權限讀取()
         If dr.Read Then
-            For n = 1 To 29
+            For n = 1 To UBound(CC)
                 CC(n) = Not IsDBNull(dr("CC" & Format(n, "00"))) AndAlso CBool(dr("CC" & Format(n, "00")))
             Next
         End If
