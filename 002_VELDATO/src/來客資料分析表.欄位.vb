@@ -12,5 +12,5 @@ Partial Public Class 來客資料分析表
     Friend WithEvents Chart3 As DataVisualization.Charting.Chart
     Friend WithEvents Chart4 As DataVisualization.Charting.Chart
 
-    Private ReadOnly ds, ds1, ds2, ds3, ds4, ds5 As New DataSet
+    Private ReadOnly ds, ds1, ds2, ds4, ds5 As New DataSet
 End Class

@@ -74,8 +74,6 @@ Partial Public Class 業績獎金計算表_新
     Friend WithEvents 列印明細_bt As Button
     Friend WithEvents 列印簽收_bt As Button
 
-    Dim 位置1 As Integer
-
     ''' <summary>
     ''' These Excel objects are form-level fields outside components, so this Dispose never releases
     ''' them.

@@ -146,8 +146,7 @@ Public Class 考勤位置異常清單
         ' a stays between 0 and 1, and the Atan2 form keeps c well defined for both very short and
         ' near-opposite points.
         Dim c As Double = 2 * Math.Atan2(Math.Sqrt(a), Math.Sqrt(1 - a))
-        Dim distance As Double = EarthRadius * c
-        Return distance
+        Return EarthRadius * c
     End Function
 
     Private Sub 查詢_bt_Click(sender As Object, e As EventArgs) Handles 查詢_bt.Click

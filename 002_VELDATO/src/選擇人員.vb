@@ -40,7 +40,6 @@ Public Class 選擇人員
         conn.Close()
 
 
-        Dim checkBoxColumn As New DataGridViewCheckBoxColumn
         人員_dgv.Columns(0).FillWeight = 30
         人員_dgv.Columns(1).FillWeight = 40
         人員_dgv.Columns(2).FillWeight = 30
