@@ -40,7 +40,6 @@ Public Class 選擇人員
         conn.Close()
 
 
-        Dim checkBoxColumn As New DataGridViewCheckBoxColumn
         人員_dgv.Columns(0).FillWeight = 30
         人員_dgv.Columns(1).FillWeight = 40
         人員_dgv.Columns(2).FillWeight = 30
@@ -50,7 +49,7 @@ Public Class 選擇人員
         Next
     End Sub
 
-    Private Sub 加入_tb_Click(sender As Object, e As EventArgs) Handles 加入_tb.Click
+    Private Sub 加入_bt_Click(sender As Object, e As EventArgs) Handles 加入_bt.Click
         ' Every detail record is deleted before the ticked people are inserted, so submitting with
         ' nothing ticked leaves the group with none.
         SQL_總務系統.SQL_通用_明細表刪除()
