@@ -48,7 +48,7 @@ Public Class 人員資料表
         讀取人員資料表()
     End Sub
 
-    Private Sub 人員清單_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員清單_dgv.CellClick
+    Private Sub 人員清單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員清單_dgv.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
         Else

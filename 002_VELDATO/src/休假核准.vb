@@ -110,7 +110,7 @@ Public Class 休假核准
         讀取人員資料表()
         Set_考勤明細()
     End Sub
-    Private Sub 人員_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
+    Private Sub 人員_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
         ' A click on the header row has RowIndex -1 and is ignored.
         If e.RowIndex = -1 Then
 
@@ -120,7 +120,7 @@ Public Class 休假核准
             Set_考勤明細()
         End If
     End Sub
-    Private Sub 月清單_DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
+    Private Sub 月清單_DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
         If e.RowIndex = -1 Then
 
         Else

@@ -170,7 +170,7 @@ Public Class 休假申請
             Set_考勤明細()
         End If
     End Sub
-    Private Sub 人員_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
+    Private Sub 人員_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
         ' Clicks on the header row are ignored.
         If e.RowIndex = -1 Then Exit Sub
 
@@ -181,7 +181,7 @@ Public Class 休假申請
         Set_考勤明細()
     End Sub
     Dim 生效 As String
-    Private Sub 月清單_DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
+    Private Sub 月清單_DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
 
         ' Clicks on the header row are ignored.
         If e.RowIndex = -1 Then Exit Sub

@@ -40,7 +40,7 @@ Public Class 加班審核
     ''' <summary>
     ''' Handles CellClick, so any cell loads its row; the header row is ignored.
     ''' </summary>
-    Private Sub 月清單_DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
+    Private Sub 月清單_DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
         If e.RowIndex = -1 Then Exit Sub
         員工編號_tb.Text = 月清單_DGV.Item("員工編號", e.RowIndex).Value.ToString
         申請人_tb.Text = 月清單_DGV.Item("姓名", e.RowIndex).Value.ToString

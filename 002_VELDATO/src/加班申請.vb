@@ -151,7 +151,7 @@ Public Class 加班申請
 
     End Sub
 
-    Private Sub 人員_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
+    Private Sub 人員_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
 
         ' A header click gives row -1.
         If e.RowIndex = -1 Then
@@ -166,7 +166,7 @@ Public Class 加班申請
         Set_加班明細()
 
     End Sub
-    Private Sub 月清單_DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
+    Private Sub 月清單_DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
 
         If e.RowIndex = -1 Then
             Exit Sub

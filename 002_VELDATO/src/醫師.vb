@@ -31,7 +31,7 @@ Public Class 醫師
         End If
     End Sub
 
-    Private Sub 醫師_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 醫師_dgv.CellClick
+    Private Sub 醫師_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 醫師_dgv.CellClick
         ' Row index -1 is the column header row, so header clicks are ignored.
         If e.RowIndex = -1 Then
 
