@@ -98,7 +98,7 @@ Public Class 休假核准
         假期統計_dgv.DataSource = ds.Tables(0)
         conn.Close()
     End Sub
-    Private Sub 特休核准_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 休假核准_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         年份_下拉表單資料載入()
         年份_cb.Text = Year(Today)
         月份_cb.SelectedIndex = Month(Today) - 1

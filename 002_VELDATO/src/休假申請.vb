@@ -123,7 +123,7 @@ Public Class 休假申請
         假期統計_dgv.DataSource = ds2.Tables(0)
         conn.Close()
     End Sub
-    Private Sub 特休申請_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 休假申請_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Panel2 holds working fields that are hidden behind Panel1.
         Panel2.SendToBack()
         視窗2_pl.Visible = False
@@ -134,7 +134,7 @@ Public Class 休假申請
         WebBrowser2.Navigate(System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
 
     End Sub
-    Private Sub 特休申請_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub 休假申請_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         SQL_考勤系統.SQL_資料庫選擇()
         If dr.Read() Then
             預設圖片庫_tb.Text = dr.Item("圖片資料庫").ToString
