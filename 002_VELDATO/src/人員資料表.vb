@@ -139,21 +139,21 @@ Public Class 人員資料表
         End If
         讀取人員資料表()
     End Sub
-    Private Sub 在職_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 在職_ch.Click
+    Private Sub 在職_ch_Click(sender As Object, e As EventArgs) Handles 在職_ch.Click
         在職_ch.Checked = True
         離職1_ch.Checked = False
         全部_ch.Checked = False
         讀取人員資料表()
     End Sub
 
-    Private Sub 離職1_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 離職1_ch.Click
+    Private Sub 離職1_ch_Click(sender As Object, e As EventArgs) Handles 離職1_ch.Click
         在職_ch.Checked = False
         離職1_ch.Checked = True
         全部_ch.Checked = False
         讀取人員資料表()
     End Sub
 
-    Private Sub 全部_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 全部_ch.Click
+    Private Sub 全部_ch_Click(sender As Object, e As EventArgs) Handles 全部_ch.Click
         在職_ch.Checked = False
         離職1_ch.Checked = False
         全部_ch.Checked = True

@@ -173,7 +173,7 @@ Public Class 休假核准
     Private Sub Set_日期格式轉換()
         DTP = Format(Today, "yyyy/MM/dd")
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles 休假核准_bt.Click
+    Private Sub 休假核准_bt_Click(sender As Object, e As EventArgs) Handles 休假核准_bt.Click
         If 請假日期_tb.Text = "" Then
             MsgBox("日期不能為空白")
         Else
