@@ -44,7 +44,7 @@ Partial Class 人員資料表
         Me.LastUpdatedUID_tb = New System.Windows.Forms.TextBox()
         Me.LastUpdatedDate_tb = New System.Windows.Forms.TextBox()
         Me.Comment_tb = New System.Windows.Forms.TextBox()
-        Me.新增_tb = New System.Windows.Forms.Button()
+        Me.新增_bt = New System.Windows.Forms.Button()
         Me.修改_bt = New System.Windows.Forms.Button()
         Me.在職_ch = New System.Windows.Forms.CheckBox()
         Me.離職1_ch = New System.Windows.Forms.CheckBox()
@@ -234,14 +234,14 @@ Partial Class 人員資料表
         Me.Comment_tb.Size = New System.Drawing.Size(59, 23)
         Me.Comment_tb.TabIndex = 148
         '
-        '新增_tb
+        '新增_bt
         '
-        Me.新增_tb.Location = New System.Drawing.Point(231, 3)
-        Me.新增_tb.Name = "新增_tb"
-        Me.新增_tb.Size = New System.Drawing.Size(53, 35)
-        Me.新增_tb.TabIndex = 149
-        Me.新增_tb.Text = "新增"
-        Me.新增_tb.UseVisualStyleBackColor = True
+        Me.新增_bt.Location = New System.Drawing.Point(231, 3)
+        Me.新增_bt.Name = "新增_bt"
+        Me.新增_bt.Size = New System.Drawing.Size(53, 35)
+        Me.新增_bt.TabIndex = 149
+        Me.新增_bt.Text = "新增"
+        Me.新增_bt.UseVisualStyleBackColor = True
         '
         '修改_bt
         '
@@ -290,7 +290,7 @@ Partial Class 人員資料表
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1894, 971)
         Me.Controls.Add(Me.修改_bt)
-        Me.Controls.Add(Me.新增_tb)
+        Me.Controls.Add(Me.新增_bt)
         Me.Controls.Add(Me.Comment_tb)
         Me.Controls.Add(Me.LastUpdatedDate_tb)
         Me.Controls.Add(Me.LastUpdatedUID_tb)
@@ -345,7 +345,7 @@ Partial Class 人員資料表
     Friend WithEvents LastUpdatedUID_tb As TextBox
     Friend WithEvents LastUpdatedDate_tb As TextBox
     Friend WithEvents Comment_tb As TextBox
-    Friend WithEvents 新增_tb As Button
+    Friend WithEvents 新增_bt As Button
     Friend WithEvents 修改_bt As Button
     Friend WithEvents 在職_ch As CheckBox
     Friend WithEvents 離職1_ch As CheckBox

@@ -107,7 +107,7 @@ Public Class 人員資料表
         讀取人員資料表()
     End Sub
 
-    Private Sub 新增_tb_Click(sender As Object, e As EventArgs) Handles 新增_tb.Click
+    Private Sub 新增_bt_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
         If UID_tb.Text = "" Then
             Exit Sub
         End If

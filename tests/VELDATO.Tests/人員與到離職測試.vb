@@ -131,7 +131,7 @@ Public Class 人員與到離職測試
         表.CreateDate_tb.Text = "2026/12/01 08:00:00"
         表.LastLoginDate_tb.Text = "2026/12/01 08:00:00"
         表.LastUpdatedDate_tb.Text = "2026/12/01 08:00:00"
-        Assert.Empty(Answering(Sub() 表.新增_tb.PerformClick()))
+        Assert.Empty(Answering(Sub() 表.新增_bt.PerformClick()))
         Dim 新 = Query(考勤, "SELECT UID, PIN, UserName, Sex, IsApproved, IsLockedOut, CreateDate FROM ras_Users WHERE DIN = 919")
         Assert.Equal(1, 新.Rows.Count)
         Assert.Equal({"917", "919", "測試員919", "男", "True", "False"}, 新.Rows(0).ItemArray.Take(6).Select(Function(v) Convert.ToString(v)))
@@ -145,7 +145,7 @@ Public Class 人員與到離職測試
         Assert.True(RowOf(表.人員清單_dgv, "DIN", "919") >= 0)
 
         ' The same UID again is refused, and nothing more is written.
-        Assert.Equal({"該號碼已有人員使用!!"}, Answering(Sub() 表.新增_tb.PerformClick()))
+        Assert.Equal({"該號碼已有人員使用!!"}, Answering(Sub() 表.新增_bt.PerformClick()))
         Assert.Equal(1, Convert.ToInt32(Query(考勤, "SELECT COUNT(*) FROM ras_Enroll WHERE DIN = 919").Rows(0)(0)))
         Assert.Equal(1, Convert.ToInt32(Query(考勤, "SELECT COUNT(*) FROM ras_Users WHERE UID = 917").Rows(0)(0)))
     End Sub
@@ -161,7 +161,7 @@ Public Class 人員與到離職測試
         Assert.Equal({"915", "915"}, {表.DIN_tb.Text, 表.PIN_tb.Text})
         ' Without a UID, 修改 and 新增 do nothing.
         表.UID_tb.Text = ""
-        表.新增_tb.PerformClick()
+        表.新增_bt.PerformClick()
         表.修改_bt.PerformClick()
         Assert.Equal(0, Convert.ToInt32(Query(考勤, "SELECT COUNT(*) FROM ras_Users WHERE DIN = 915").Rows(0)(0)))
     End Sub
