@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class 薪資資料設定
 
-    Private Sub Set_適應症設定()
+    Private Sub Set_人員薪資資料()
         Dim ds As New DataSet
 
         人員_dgv.DataSource = Nothing
@@ -63,7 +63,7 @@ Public Class 薪資資料設定
         Next
     End Sub
     Private Sub 薪資資料設定_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Call Set_適應症設定()
+        Call Set_人員薪資資料()
     End Sub
 
     Private Sub 人員_dgv_MouseUp(sender As Object, e As MouseEventArgs) Handles 人員_dgv.MouseUp
@@ -82,7 +82,7 @@ Public Class 薪資資料設定
         End If
     End Sub
 
-    Private Sub 適應症_修改_bt_Click(sender As Object, e As EventArgs) Handles 適應症_修改_bt.Click
+    Private Sub 修改_bt_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
         ' Every row is saved, changed or not. PA to PA8 are set for one row before each call.
         For i = 0 To 人員_dgv.Rows.Count - 1
             PA = 人員_dgv.Item(1, i).Value.ToString  '員工ID

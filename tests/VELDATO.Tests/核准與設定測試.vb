@@ -327,7 +327,7 @@ Public Class 核准與設定測試
         Assert.Equal(True, g.Item(3, r).Value)
 
         g.Item(4, r).Value = 33000
-        Assert.Empty(Answering(Sub() F.薪資資料設定.適應症_修改_bt.PerformClick()))
+        Assert.Empty(Answering(Sub() F.薪資資料設定.修改_bt.PerformClick()))
         Assert.Equal({"True", "33000", "183.5", "0", "1500", "700.5", "450", "2020/01/05"},
                      列("SELECT CC18, 月薪, 時薪, 主管加級, 職務加級, 勞保費, 健保費, 到職日 FROM 使用者權限管理表 WHERE DIN = 932"))
     End Sub
