@@ -202,10 +202,10 @@ Public Class 休假核准
         Set_考勤明細()
     End Sub
     Private Sub 月清單_DGV_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 月清單_DGV.RowPostPaint
-        Dim tmpbrush As New System.Drawing.Pen(Color.Blue, 2)
+        Dim linePen As New System.Drawing.Pen(Color.Blue, 2)
         '最後一行,不處理畫線
         If e.RowIndex = 月清單_DGV.Rows.Count - 1 Then
-            tmpbrush.Dispose()
+            linePen.Dispose()
             Exit Sub
         End If
         '如果目前資訊和下一行為同一人員,不畫線,重新設定各行底色
@@ -224,7 +224,7 @@ Public Class 休假核准
                     月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightYellow
                 End If
             Next
-            tmpbrush.Dispose()
+            linePen.Dispose()
             Exit Sub
         End If
         Dim penLeft As Integer = IIf(月清單_DGV.RowHeadersVisible, 月清單_DGV.RowHeadersWidth, 0)
@@ -233,8 +233,8 @@ Public Class 休假核准
         ' Example: with headers 5 wide, visible columns 900 wide and 100 scrolled, the line runs
         ' from x = 5 to x = 805.
         Dim penRight As Integer = penLeft + 月清單_DGV.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 月清單_DGV.HorizontalScrollingOffset
-        e.Graphics.DrawLine(tmpbrush, penLeft, pentop, penRight, pentop)
-        tmpbrush.Dispose()
+        e.Graphics.DrawLine(linePen, penLeft, pentop, penRight, pentop)
+        linePen.Dispose()
     End Sub
     Private Sub 休假未准_bt_Click(sender As Object, e As EventArgs) Handles 休假未准_bt.Click
         If 請假日期_tb.Text = "" Then
