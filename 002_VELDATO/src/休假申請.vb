@@ -362,28 +362,28 @@ Public Class 休假申請
             End If
             conn.Close()
 
-            Dim d As Integer
+            Dim NO As Integer
             ' The serial is rebuilt from its last 8 characters, incremented and zero-padded back
             ' to 8 digits after "IR". For example, "IR00000123" gives 123, then 124, then
             ' "IR00000124". With no previous row the text is "0", which gives "IR00000001".
-            d = Double.Parse(Microsoft.VisualBasic.Right(圖片流水號_tb.Text, 8)) + 1
+            NO = Double.Parse(Microsoft.VisualBasic.Right(圖片流水號_tb.Text, 8)) + 1
             '新增模式計算流水號
-            If d < 10 Then
-                圖片流水號_tb.Text = "IR0000000" & d
-            ElseIf d > 9 And d < 100 Then
-                圖片流水號_tb.Text = "IR000000" & d
-            ElseIf d > 99 And d < 1000 Then
-                圖片流水號_tb.Text = "IR00000" & d
-            ElseIf d > 999 And d < 10000 Then
-                圖片流水號_tb.Text = "IR0000" & d
-            ElseIf d > 9999 And d < 100000 Then
-                圖片流水號_tb.Text = "IR000" & d
-            ElseIf d > 99999 And d < 1000000 Then
-                圖片流水號_tb.Text = "IR00" & d
-            ElseIf d > 999999 And d < 10000000 Then
-                圖片流水號_tb.Text = "IR0" & d
-            ElseIf d > 9999999 Then
-                圖片流水號_tb.Text = "IR" & d
+            If NO < 10 Then
+                圖片流水號_tb.Text = "IR0000000" & NO
+            ElseIf NO > 9 And NO < 100 Then
+                圖片流水號_tb.Text = "IR000000" & NO
+            ElseIf NO > 99 And NO < 1000 Then
+                圖片流水號_tb.Text = "IR00000" & NO
+            ElseIf NO > 999 And NO < 10000 Then
+                圖片流水號_tb.Text = "IR0000" & NO
+            ElseIf NO > 9999 And NO < 100000 Then
+                圖片流水號_tb.Text = "IR000" & NO
+            ElseIf NO > 99999 And NO < 1000000 Then
+                圖片流水號_tb.Text = "IR00" & NO
+            ElseIf NO > 999999 And NO < 10000000 Then
+                圖片流水號_tb.Text = "IR0" & NO
+            ElseIf NO > 9999999 Then
+                圖片流水號_tb.Text = "IR" & NO
             End If
             圖片新建 = True
         Else
@@ -497,8 +497,8 @@ Public Class 休假申請
     ''' </summary>
     Private Sub 檔案名稱_tb_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles 檔案名稱_tb.DragDrop
 
-        Dim it As Array = e.Data.GetData(DataFormats.FileDrop)
-        For Each src As String In it
+        Dim files As Array = e.Data.GetData(DataFormats.FileDrop)
+        For Each src As String In files
             Me.檔案名稱_tb.AppendText(src + System.Environment.NewLine)
         Next
     End Sub
