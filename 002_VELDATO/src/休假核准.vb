@@ -211,7 +211,7 @@ Public Class 休假核准
         '如果目前資訊和下一行為同一人員,不畫線,重新設定各行底色
         If Microsoft.VisualBasic.Left(月清單_DGV.Item("姓名", e.RowIndex).Value.ToString, 7) = Microsoft.VisualBasic.Left(月清單_DGV.Item("姓名", e.RowIndex + 1).Value.ToString, 7) Then
             ' These are the same colour rules as in Set_考勤明細. Keep the two in step.
-            For i As Integer = 0 To 月清單_DGV.Rows.Count - 1 ' 迴圈
+            For i As Integer = 0 To 月清單_DGV.Rows.Count - 1
                 If Microsoft.VisualBasic.Left(月清單_DGV.Rows(i).Cells("請假類別").Value.ToString, 3) = "補上班" Then
                     月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.White
                 ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期日" Then
