@@ -122,8 +122,7 @@ Public Class 醫生班表設定
     Private Sub 日期_dtp_ValueChanged(sender As Object, e As EventArgs) Handles 日期_dtp.ValueChanged
         Dim selectedDate As DateTime = 日期_dtp.Value
         ' 獲取星期幾
-        Dim 星期 As String = GetWeekDays(selectedDate)
-        星期_tb.Text = 星期
+        星期_tb.Text = GetWeekDays(selectedDate)
     End Sub
     Private Function GetWeekDays(ByVal selectedDate As DateTime) As String
         ' 獲取星期幾
