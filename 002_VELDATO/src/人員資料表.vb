@@ -48,7 +48,7 @@ Public Class 人員資料表
         讀取人員資料表()
     End Sub
 
-    Private Sub 人員清單_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員清單_dgv.CellClick
+    Private Sub 人員清單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員清單_dgv.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
         Else
@@ -107,7 +107,7 @@ Public Class 人員資料表
         讀取人員資料表()
     End Sub
 
-    Private Sub 新增_tb_Click(sender As Object, e As EventArgs) Handles 新增_tb.Click
+    Private Sub 新增_bt_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
         If UID_tb.Text = "" Then
             Exit Sub
         End If
@@ -139,21 +139,21 @@ Public Class 人員資料表
         End If
         讀取人員資料表()
     End Sub
-    Private Sub 在職_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 在職_ch.Click
+    Private Sub 在職_ch_Click(sender As Object, e As EventArgs) Handles 在職_ch.Click
         在職_ch.Checked = True
         離職1_ch.Checked = False
         全部_ch.Checked = False
         讀取人員資料表()
     End Sub
 
-    Private Sub 離職1_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 離職1_ch.Click
+    Private Sub 離職1_ch_Click(sender As Object, e As EventArgs) Handles 離職1_ch.Click
         在職_ch.Checked = False
         離職1_ch.Checked = True
         全部_ch.Checked = False
         讀取人員資料表()
     End Sub
 
-    Private Sub 全部_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 全部_ch.Click
+    Private Sub 全部_ch_Click(sender As Object, e As EventArgs) Handles 全部_ch.Click
         在職_ch.Checked = False
         離職1_ch.Checked = False
         全部_ch.Checked = True

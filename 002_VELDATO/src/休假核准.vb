@@ -98,7 +98,7 @@ Public Class 休假核准
         假期統計_dgv.DataSource = ds.Tables(0)
         conn.Close()
     End Sub
-    Private Sub 特休核准_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 休假核准_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         年份_下拉表單資料載入()
         年份_cb.Text = Year(Today)
         月份_cb.SelectedIndex = Month(Today) - 1
@@ -110,7 +110,7 @@ Public Class 休假核准
         讀取人員資料表()
         Set_考勤明細()
     End Sub
-    Private Sub 人員_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
+    Private Sub 人員_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
         ' A click on the header row has RowIndex -1 and is ignored.
         If e.RowIndex = -1 Then
 
@@ -120,7 +120,7 @@ Public Class 休假核准
             Set_考勤明細()
         End If
     End Sub
-    Private Sub 月清單_DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
+    Private Sub 月清單_DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
         If e.RowIndex = -1 Then
 
         Else
@@ -173,7 +173,7 @@ Public Class 休假核准
     Private Sub Set_日期格式轉換()
         DTP = Format(Today, "yyyy/MM/dd")
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles 休假核准_bt.Click
+    Private Sub 休假核准_bt_Click(sender As Object, e As EventArgs) Handles 休假核准_bt.Click
         If 請假日期_tb.Text = "" Then
             MsgBox("日期不能為空白")
         Else
@@ -202,16 +202,16 @@ Public Class 休假核准
         Set_考勤明細()
     End Sub
     Private Sub 月清單_DGV_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 月清單_DGV.RowPostPaint
-        Dim tmpbrush As New System.Drawing.Pen(Color.Blue, 2)
+        Dim linePen As New System.Drawing.Pen(Color.Blue, 2)
         '最後一行,不處理畫線
         If e.RowIndex = 月清單_DGV.Rows.Count - 1 Then
-            tmpbrush.Dispose()
+            linePen.Dispose()
             Exit Sub
         End If
         '如果目前資訊和下一行為同一人員,不畫線,重新設定各行底色
         If Microsoft.VisualBasic.Left(月清單_DGV.Item("姓名", e.RowIndex).Value.ToString, 7) = Microsoft.VisualBasic.Left(月清單_DGV.Item("姓名", e.RowIndex + 1).Value.ToString, 7) Then
             ' These are the same colour rules as in Set_考勤明細. Keep the two in step.
-            For i As Integer = 0 To 月清單_DGV.Rows.Count - 1 ' 迴圈
+            For i As Integer = 0 To 月清單_DGV.Rows.Count - 1
                 If Microsoft.VisualBasic.Left(月清單_DGV.Rows(i).Cells("請假類別").Value.ToString, 3) = "補上班" Then
                     月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.White
                 ElseIf 月清單_DGV.Rows(i).Cells("星期").Value.ToString = "星期日" Then
@@ -224,7 +224,7 @@ Public Class 休假核准
                     月清單_DGV.Rows(i).DefaultCellStyle.BackColor = Color.LightYellow
                 End If
             Next
-            tmpbrush.Dispose()
+            linePen.Dispose()
             Exit Sub
         End If
         Dim penLeft As Integer = IIf(月清單_DGV.RowHeadersVisible, 月清單_DGV.RowHeadersWidth, 0)
@@ -233,8 +233,8 @@ Public Class 休假核准
         ' Example: with headers 5 wide, visible columns 900 wide and 100 scrolled, the line runs
         ' from x = 5 to x = 805.
         Dim penRight As Integer = penLeft + 月清單_DGV.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 月清單_DGV.HorizontalScrollingOffset
-        e.Graphics.DrawLine(tmpbrush, penLeft, pentop, penRight, pentop)
-        tmpbrush.Dispose()
+        e.Graphics.DrawLine(linePen, penLeft, pentop, penRight, pentop)
+        linePen.Dispose()
     End Sub
     Private Sub 休假未准_bt_Click(sender As Object, e As EventArgs) Handles 休假未准_bt.Click
         If 請假日期_tb.Text = "" Then
