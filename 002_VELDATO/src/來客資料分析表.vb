@@ -115,7 +115,7 @@ Partial Public Class 來客資料分析表
             For i = 0 To 月份_cb.Items.Count - 1
 
                 資料數 = 月份_cb.Items.Count
-                MyModule1.進度條()
+                主程式進度條.進度條()
 
                 月份_cb.SelectedIndex = i
                 Call 比例計算1()
@@ -374,7 +374,7 @@ Partial Public Class 來客資料分析表
         For i = 0 To 月份_cb.Items.Count - 1
 
             資料數 = 月份_cb.Items.Count
-            MyModule1.進度條()
+            主程式進度條.進度條()
 
             月份_cb.SelectedIndex = i
             Call 比例計算1()

@@ -1,4 +1,4 @@
-Module MyModule1
+Module 主程式進度條
     ' One step of GRAMS_SYS's progress bar: 最終數 counts the steps done out of 資料數.
     Friend Sub 進度條()
         最終數 = 最終數 + 1
