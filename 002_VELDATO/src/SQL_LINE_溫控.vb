@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Net
 Imports System.Text

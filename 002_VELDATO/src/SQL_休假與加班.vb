@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Module SQL_休假與加班
     Friend Sub SQL_國定假日設定_月份考勤()
         ConnOpen()
