@@ -205,12 +205,12 @@ Module SQL_休假與加班
         CmdSet_For_dr("@員工編號", 休假歷史紀錄.員工編號_tb.Text, "@日期", 休假歷史紀錄.請假日期_tb.Text, "@請假類別", 休假歷史紀錄.請假類別_cb.Text)
     End Sub
 
-    Friend Sub SQL_查詢最後一筆圖片編號()
+    Friend Sub SQL_查詢最後一筆加班圖片編號()
         ConnOpen_圖庫SQL()
         SQL1 = "SELECT TOP(1) 流水號 FROM 加班圖片庫 ORDER BY 流水號 DESC"
         CmdSet_For_dr()
     End Sub
-    Friend Sub SQL_查詢最後一筆圖片編號1()
+    Friend Sub SQL_查詢最後一筆請假圖片編號()
         ConnOpen_圖庫SQL()
         SQL1 = "SELECT TOP(1) 流水號 FROM 請假圖片庫 ORDER BY 流水號 DESC"
         CmdSet_For_dr()

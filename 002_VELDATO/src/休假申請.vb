@@ -354,7 +354,7 @@ Public Class 休假申請
             SQL_連線字串.SQL_連線字串_圖片資料庫()
             資料指定圖庫_tb.Text = 預設圖片庫_tb.Text
 
-            SQL_休假與加班.SQL_查詢最後一筆圖片編號1()
+            SQL_休假與加班.SQL_查詢最後一筆請假圖片編號()
             If dr.Read = True Then
                 圖片流水號_tb.Text = dr("流水號").ToString
             Else

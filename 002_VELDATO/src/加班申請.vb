@@ -310,7 +310,7 @@ Public Class 加班申請
 
             資料指定圖庫_tb.Text = 預設圖片庫_tb.Text
 
-            SQL_查詢最後一筆圖片編號()
+            SQL_查詢最後一筆加班圖片編號()
 
             If dr.Read Then
                 圖片流水號_tb.Text = dr("流水號").ToString
