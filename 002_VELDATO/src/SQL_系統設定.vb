@@ -238,35 +238,35 @@ Module SQL_系統設定
         Call CmdSet_For_dr("@品牌", 適應症選擇.品牌_cb.Text, "@產品", 適應症選擇.保養品_cb.Text)
     End Sub
 
-    Friend Sub SQL_適應症刪除1()   '(適應症刪除)
+    Friend Sub SQL_適應症刪除()   '(適應症刪除)
         Call ConnOpen_ERP()
         SQL1 = "DELETE 適應症 WHERE 適應症 = @適應症 AND  治療建議 = @治療建議"
         Call CmdSet_For_dr("@適應症", 適應症選擇.病症_cb.Text, "@治療建議", 適應症選擇.療程_cb.Text)
     End Sub
-    Friend Sub SQL_適應症刪除2()   '(保養品刪除)
+    Friend Sub SQL_保養品刪除()   '(保養品刪除)
         Call ConnOpen_ERP()
         SQL1 = "DELETE 適應產品 WHERE 品牌 = @品牌 AND  產品 = @產品"
         Call CmdSet_For_dr("@品牌", 適應症選擇.品牌_cb.Text, "@產品", 適應症選擇.保養品_cb.Text)
     End Sub
 
-    Friend Sub SQL_適應症流水1()   '(顯示最後一筆的編號)
+    Friend Sub SQL_適應症最後流水號()   '(顯示最後一筆的編號)
         Call ConnOpen_ERP()
         SQL1 = "SELECT TOP(1) 流水號 FROM 適應症 ORDER BY 流水號 DESC"
         Call CmdSet_For_dr()
     End Sub
 
-    Friend Sub SQL_保養品流水1()   '(顯示最後一筆的編號)
+    Friend Sub SQL_保養品最後流水號()   '(顯示最後一筆的編號)
         Call ConnOpen_ERP()
         SQL1 = "SELECT TOP(1) 流水號 FROM 適應產品 ORDER BY 流水號 DESC"
         Call CmdSet_For_dr()
     End Sub
 
-    Friend Sub SQL_適應症新增1()    '(適應症新增)
+    Friend Sub SQL_適應症新增()    '(適應症新增)
         Call ConnOpen_ERP()
         SQL1 = "INSERT INTO  適應症 (流水號, 適應症, 治療建議)  VALUES (@流水號, @適應症,@治療建議)"
         Call CmdSet_For_dr("@流水號", PA, "@適應症", 適應症選擇.病症_cb.Text, "@治療建議", 適應症選擇.療程_cb.Text)
     End Sub
-    Friend Sub SQL_保養品新增1()    '(保養品新增)
+    Friend Sub SQL_保養品新增()    '(保養品新增)
         Call ConnOpen_ERP()
         SQL1 = "INSERT INTO  適應產品 (流水號, 品牌, 產品)  VALUES (@流水號, @品牌,@產品)"
         Call CmdSet_For_dr("@流水號", PA, "@品牌", 適應症選擇.品牌_cb.Text, "@產品", 適應症選擇.保養品_cb.Text)
