@@ -106,7 +106,7 @@ Module SQL_系統設定
         Call CmdSet_For_dr("@日期", 休假申請.特假日期_tb.Text, "@員工編號", 休假申請.員工編號_tb.Text)
     End Sub
 
-    Friend Sub SQL_申請新增1() '(請假申請新增)
+    Friend Sub SQL_到離職申請新增() '(請假申請新增)
         Call ConnOpen()
         SQL1 = "INSERT INTO 人事請假單  (員工編號, 日期, 請假類別,事由,是否生效)
                 VALUES (@員工編號,@日期,
@@ -115,7 +115,7 @@ Module SQL_系統設定
                            "@請假類別", 到離職管理.請假類別_cb.Text, "@事由", 到離職管理.事由_tb.Text)
     End Sub
 
-    Friend Sub SQL_申請刪除1()  '  (離職者人事測試、申請底刪除)
+    Friend Sub SQL_到離職申請刪除()  '  (離職者人事測試、申請底刪除)
         Call ConnOpen()
         SQL1 = "DELETE FROM  人事請假單  WHERE 日期 LIKE @日期 AND 員工編號 = @員工編號"
         Call CmdSet_For_dr("@日期", 到離職管理.特假日期_tb.Text, "@員工編號", 到離職管理.員工編號_tb.Text)

@@ -142,8 +142,8 @@ Public Class 到離職管理
             Exit Sub
         End If
 
-        Call SQL_系統設定.SQL_申請刪除1()
-        Call SQL_系統設定.SQL_申請新增1()
+        Call SQL_系統設定.SQL_到離職申請刪除()
+        Call SQL_系統設定.SQL_到離職申請新增()
 
         Call Set_考勤明細()
 
