@@ -257,7 +257,7 @@ Module SQL_業務系統
         CmdSet_For_DGV()
     End Sub
 
-    Friend Sub SQL_業機彙總判斷()
+    Friend Sub SQL_業績彙總判斷()
         ConnOpen_ERP()
         ' Exact month match. Neither the insert nor the update below checks for an existing row,
         ' and the update changes every row whose 日期 matches.
@@ -265,7 +265,7 @@ Module SQL_業務系統
         CmdSet_For_dr()
     End Sub
 
-    Friend Sub SQL_業機彙總_新增()
+    Friend Sub SQL_業績彙總_新增()
         ConnOpen_ERP()
         ' Every value is sent as Unicode text. Any conversion to the column types happens on the
         ' server.
@@ -273,7 +273,7 @@ Module SQL_業務系統
         CmdSet_For_dr()
     End Sub
 
-    Friend Sub SQL_業機彙總_修改()
+    Friend Sub SQL_業績彙總_修改()
         ConnOpen_ERP()
         SQL1 = "UPDATE  業績彙總   SET   實收業績 = N'" & SQL文字(PA12) & "', 償還業績 = N'" & SQL文字(PA11) & "', 總業績 = N'" & SQL文字(PA10) & "' WHERE 日期 LIKE N'" & SQL文字(PA13) & "'"
         CmdSet_For_dr()
