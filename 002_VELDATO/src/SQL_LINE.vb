@@ -274,15 +274,15 @@ Module SQL_LINE
     End Sub
 
     Friend Sub LINE_新通知模塊()
-        Dim LINE_需通知清單_da As DataSet = New DataSet
-        Dim LINE_通知內容_da As DataSet = New DataSet
+        Dim LINE_需通知清單_ds As DataSet = New DataSet
+        Dim LINE_通知內容_ds As DataSet = New DataSet
 
-        LINE_需通知清單_da.Clear()
-        LINE_通知內容_da.Clear()
+        LINE_需通知清單_ds.Clear()
+        LINE_通知內容_ds.Clear()
 
         Call SQL_LINE_搜尋符合通知對象()
-        da.Fill(LINE_需通知清單_da)
-        LINE_需通知清單_dgv = LINE_需通知清單_da.Tables(0)
+        da.Fill(LINE_需通知清單_ds)
+        LINE_需通知清單_dgv = LINE_需通知清單_ds.Tables(0)
         conn.Close()
 
         Dim LINE通知編號 As String
@@ -317,8 +317,8 @@ Module SQL_LINE
             ' This query does not depend on i and returns the same template on every pass. Fill
             ' adds into the same DataSet each time, so Rows(0) stays the row from the first fill.
             Call SQL_LINE_通知內容()
-            da.Fill(LINE_通知內容_da)
-            LINE_通知內容清單_dgv = LINE_通知內容_da.Tables(0)
+            da.Fill(LINE_通知內容_ds)
+            LINE_通知內容清單_dgv = LINE_通知內容_ds.Tables(0)
             conn.Close()
 
             ' With no template row for this code, nobody in the list is notified.
@@ -360,8 +360,8 @@ Module SQL_LINE
         Next
 
 
-        LINE_需通知清單_da.Clear()
-        LINE_通知內容_da.Clear()
+        LINE_需通知清單_ds.Clear()
+        LINE_通知內容_ds.Clear()
         通知變數X = ""
         通知變數Y = ""
     End Sub
@@ -426,15 +426,15 @@ Module SQL_LINE
 
 
     Friend Sub LINE_通知模塊()
-        Dim LINE_需通知清單_da As DataSet = New DataSet
-        Dim LINE_通知內容_da As DataSet = New DataSet
+        Dim LINE_需通知清單_ds As DataSet = New DataSet
+        Dim LINE_通知內容_ds As DataSet = New DataSet
 
-        LINE_需通知清單_da.Clear()
-        LINE_通知內容_da.Clear()
+        LINE_需通知清單_ds.Clear()
+        LINE_通知內容_ds.Clear()
 
         Call SQL_LINE_搜尋符合通知對象()
-        da.Fill(LINE_需通知清單_da)
-        LINE_需通知清單_dgv = LINE_需通知清單_da.Tables(0)
+        da.Fill(LINE_需通知清單_ds)
+        LINE_需通知清單_dgv = LINE_需通知清單_ds.Tables(0)
         conn.Close()
 
         Dim LINE通知編號 As String
@@ -463,8 +463,8 @@ Module SQL_LINE
             M = LINE_需通知清單_dgv.Rows(i).Item("Message")
 
             Call SQL_LINE_通知內容()
-            da.Fill(LINE_通知內容_da)
-            LINE_通知內容清單_dgv = LINE_通知內容_da.Tables(0)
+            da.Fill(LINE_通知內容_ds)
+            LINE_通知內容清單_dgv = LINE_通知內容_ds.Tables(0)
             conn.Close()
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Continue For
@@ -550,8 +550,8 @@ Module SQL_LINE
         Next
 
 
-        LINE_需通知清單_da.Clear()
-        LINE_通知內容_da.Clear()
+        LINE_需通知清單_ds.Clear()
+        LINE_通知內容_ds.Clear()
         通知變數X = ""
         通知變數Y = ""
     End Sub
