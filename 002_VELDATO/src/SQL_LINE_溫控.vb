@@ -227,7 +227,7 @@ Module SQL_LINE_溫控
         ds_需通知清單.Clear()
         ds_通知內容.Clear()
         SQL_LINE_搜尋符合通知對象()
-        da.Fill(ds_需通知清單)  'da是SQL.vb設定的 from SQL.vb
+        da.Fill(ds_需通知清單)  'da是SQL_Module.vb設定的 from SQL_Module.vb
         LINE_需通知清單_dgv = ds_需通知清單.Tables(0)
         conn.Close()
         Dim 發送Line As Boolean
@@ -258,7 +258,7 @@ Module SQL_LINE_溫控
             SQL_LINE_通知內容()
             ' The template query is the same on every pass because LINE_權限代號 does not change in
             ' the loop. Fill appends to the same table each time, and only Rows(0) is read.
-            da.Fill(ds_通知內容)  'da是SQL.vb設定的 from SQL.vb
+            da.Fill(ds_通知內容)  'da是SQL_Module.vb設定的 from SQL_Module.vb
             LINE_通知內容清單_dgv = ds_通知內容.Tables(0)
             conn.Close()
 
@@ -372,7 +372,7 @@ Module SQL_LINE_溫控
         ds_需通知清單.Clear()
         ds_通知內容.Clear()
         SQL_LINE_搜尋符合通知對象()
-        da.Fill(ds_需通知清單)  'da是SQL.vb設定的 from SQL.vb
+        da.Fill(ds_需通知清單)  'da是SQL_Module.vb設定的 from SQL_Module.vb
         LINE_需通知清單_dgv = ds_需通知清單.Tables(0)
         conn.Close()
         Dim 發送Line As Boolean
@@ -399,7 +399,7 @@ Module SQL_LINE_溫控
             發送Message = LINE_需通知清單_dgv.Rows(i)("Message")
             'LINE
             SQL_LINE_通知內容()
-            da.Fill(ds_通知內容)  'da是SQL.vb設定的 from SQL.vb
+            da.Fill(ds_通知內容)  'da是SQL_Module.vb設定的 from SQL_Module.vb
             LINE_通知內容清單_dgv = ds_通知內容.Tables(0)
             conn.Close()
 
