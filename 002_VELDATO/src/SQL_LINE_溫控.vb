@@ -216,12 +216,11 @@ Module SQL_LINE_溫控
     End Sub
 
     Friend Sub LINE_新通知模塊()
-        Dim 資料分析 As String
-        Dim 通知語言 As String
+        Dim 通知格式 As String
         Dim 變數位置 As String
-        Dim 通知變數1 As String
-        Dim 通知變數2 As String
-        Dim 通知變數3 As String
+        Dim 通知內容1 As String
+        Dim 通知內容2 As String
+        Dim 通知內容3 As String
         Dim ds_需通知清單 = New DataSet
         Dim ds_通知內容 = New DataSet
         ds_需通知清單.Clear()
@@ -234,20 +233,20 @@ Module SQL_LINE_溫控
         Dim 發送WhatsApp As Boolean
         Dim 發送Message As Boolean
         Dim 通知文字 As String
-        Dim 通知標題 As String
+        Dim 變數X As String
         '如果變數x沒設定，就显示“未设定"
         If 通知變數X = "" Then
-            通知標題 = "未設定通知變數X"
+            變數X = "未設定通知變數X"
         Else
-            通知標題 = 通知變數X
+            變數X = 通知變數X
         End If
         '如果變數y沒設定，就显示“未设定"
-        Dim 通知變數 As String
+        Dim 變數Y As String
         ' An empty X or Y is replaced with placeholder text rather than left out of the message.
         If 通知變數Y = "" Then
-            通知變數 = "未設定通知變數Y"
+            變數Y = "未設定通知變數Y"
         Else
-            通知變數 = 通知變數Y
+            變數Y = 通知變數Y
         End If
 
         For i = 0 To LINE_需通知清單_dgv.Rows.Count - 1
@@ -263,34 +262,34 @@ Module SQL_LINE_溫控
             conn.Close()
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Exit For
-            通知語言 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
-            資料分析 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
-            通知變數1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
-            通知變數2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
-            通知變數3 = LINE_通知內容清單_dgv.Rows(0).Item(4).ToString
+            通知格式 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
+            變數位置 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
+            通知內容1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
+            通知內容2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
+            通知內容3 = LINE_通知內容清單_dgv.Rows(0).Item(4).ToString
             通知文字 = "這是一則來自智能小幫手的通知訊息"
-            ' 資料分析 holds 變數位置, which is Item 1 in SQL_LINE_通知內容's column order. A, B and C are
+            ' 變數位置 is Item 1 in SQL_LINE_通知內容's column order. A, B and C are
             ' 通知內容1 to 3, and X and Y are the caller's values or their placeholders. For example,
             ' "A+X+B" with A="Tank ", X="3", B=" over" gives "Tank 3 over". An unknown pattern
             ' keeps the default text.
-            If 資料分析 = "A" Then
-                通知文字 = 通知變數1
-            ElseIf 資料分析 = "X" Then
-                通知文字 = 通知標題
-            ElseIf 資料分析 = "A+X" Then
-                通知文字 = 通知變數1 & 通知標題
-            ElseIf 資料分析 = "X+A" Then
-                通知文字 = 通知標題 & 通知變數1
-            ElseIf 資料分析 = "X+A+Y" Then
-                通知文字 = 通知標題 & 通知變數1 & 通知變數
-            ElseIf 資料分析 = "A+X+B" Then
-                通知文字 = 通知變數1 & 通知標題 & 通知變數2
-            ElseIf 資料分析 = "X+A+Y+B" Then
-                通知文字 = 通知標題 & 通知變數1 & 通知變數 & 通知變數2
-            ElseIf 資料分析 = "A+X+B+Y" Then
-                通知文字 = 通知變數1 & 通知標題 & 通知變數2 & 通知變數
-            ElseIf 資料分析 = "A+X+B+Y+C" Then
-                通知文字 = 通知變數1 & 通知標題 & 通知變數2 & 通知變數 & 通知變數3
+            If 變數位置 = "A" Then
+                通知文字 = 通知內容1
+            ElseIf 變數位置 = "X" Then
+                通知文字 = 變數X
+            ElseIf 變數位置 = "A+X" Then
+                通知文字 = 通知內容1 & 變數X
+            ElseIf 變數位置 = "X+A" Then
+                通知文字 = 變數X & 通知內容1
+            ElseIf 變數位置 = "X+A+Y" Then
+                通知文字 = 變數X & 通知內容1 & 變數Y
+            ElseIf 變數位置 = "A+X+B" Then
+                通知文字 = 通知內容1 & 變數X & 通知內容2
+            ElseIf 變數位置 = "X+A+Y+B" Then
+                通知文字 = 變數X & 通知內容1 & 變數Y & 通知內容2
+            ElseIf 變數位置 = "A+X+B+Y" Then
+                通知文字 = 通知內容1 & 變數X & 通知內容2 & 變數Y
+            ElseIf 變數位置 = "A+X+B+Y+C" Then
+                通知文字 = 通知內容1 & 變數X & 通知內容2 & 變數Y & 通知內容3
             End If
 
             Dim UserID As String = LINE_需通知清單_dgv.Rows(i)("UserID").ToString
@@ -361,12 +360,11 @@ Module SQL_LINE_溫控
         Return 亂數
     End Function
     Friend Sub LINE_通知模塊()
-        Dim 資料分析 As String
-        Dim 通知語言 As String
+        Dim 通知格式 As String
         Dim 變數位置 As String
-        Dim 通知變數1 As String
-        Dim 通知變數2 As String
-        Dim 通知變數3 As String
+        Dim 通知內容1 As String
+        Dim 通知內容2 As String
+        Dim 通知內容3 As String
         Dim ds_需通知清單 = New DataSet
         Dim ds_通知內容 = New DataSet
         ds_需通知清單.Clear()
@@ -378,19 +376,19 @@ Module SQL_LINE_溫控
         Dim 發送Line As Boolean
         Dim 發送WhatsApp As Boolean
         Dim 發送Message As Boolean
-        Dim 通知標題 As String
+        Dim 變數X As String
         '如果變數x沒設定，就显示“未设定"
         If 通知變數X = "" Then
-            通知標題 = "未設定通知變數X"
+            變數X = "未設定通知變數X"
         Else
-            通知標題 = 通知變數X
+            變數X = 通知變數X
         End If
         '如果變數y沒設定，就显示“未设定"
-        Dim 通知變數 As String
+        Dim 變數Y As String
         If 通知變數Y = "" Then
-            通知變數 = "未設定通知變數Y"
+            變數Y = "未設定通知變數Y"
         Else
-            通知變數 = 通知變數Y
+            變數Y = 通知變數Y
         End If
 
         For i = 0 To LINE_需通知清單_dgv.Rows.Count - 1
@@ -404,31 +402,31 @@ Module SQL_LINE_溫控
             conn.Close()
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Exit For
-            通知語言 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
-            資料分析 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
-            通知變數1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
-            通知變數2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
-            通知變數3 = LINE_通知內容清單_dgv.Rows(0).Item(4).ToString
+            通知格式 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
+            變數位置 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
+            通知內容1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
+            通知內容2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
+            通知內容3 = LINE_通知內容清單_dgv.Rows(0).Item(4).ToString
             ' An unmatched pattern queues the default text, as LINE_新通知模塊 sends it.
             PA202 = "這是一則來自智能小幫手的通知訊息"
-            If 資料分析 = "A" Then
-                PA202 = 通知變數1
-            ElseIf 資料分析 = "X" Then
-                PA202 = 通知標題
-            ElseIf 資料分析 = "A+X" Then
-                PA202 = 通知變數1 & 通知標題
-            ElseIf 資料分析 = "X+A" Then
-                PA202 = 通知標題 & 通知變數1
-            ElseIf 資料分析 = "X+A+Y" Then
-                PA202 = 通知標題 & 通知變數1 & 通知變數
-            ElseIf 資料分析 = "A+X+B" Then
-                PA202 = 通知變數1 & 通知標題 & 通知變數2
-            ElseIf 資料分析 = "X+A+Y+B" Then
-                PA202 = 通知標題 & 通知變數1 & 通知變數 & 通知變數2
-            ElseIf 資料分析 = "A+X+B+Y" Then
-                PA202 = 通知變數1 & 通知標題 & 通知變數2 & 通知變數
-            ElseIf 資料分析 = "A+X+B+Y+C" Then
-                PA202 = 通知變數1 & 通知標題 & 通知變數2 & 通知變數 & 通知變數3
+            If 變數位置 = "A" Then
+                PA202 = 通知內容1
+            ElseIf 變數位置 = "X" Then
+                PA202 = 變數X
+            ElseIf 變數位置 = "A+X" Then
+                PA202 = 通知內容1 & 變數X
+            ElseIf 變數位置 = "X+A" Then
+                PA202 = 變數X & 通知內容1
+            ElseIf 變數位置 = "X+A+Y" Then
+                PA202 = 變數X & 通知內容1 & 變數Y
+            ElseIf 變數位置 = "A+X+B" Then
+                PA202 = 通知內容1 & 變數X & 通知內容2
+            ElseIf 變數位置 = "X+A+Y+B" Then
+                PA202 = 變數X & 通知內容1 & 變數Y & 通知內容2
+            ElseIf 變數位置 = "A+X+B+Y" Then
+                PA202 = 通知內容1 & 變數X & 通知內容2 & 變數Y
+            ElseIf 變數位置 = "A+X+B+Y+C" Then
+                PA202 = 通知內容1 & 變數X & 通知內容2 & 變數Y & 通知內容3
             End If
 
             ' PA204 is the recipient's own 通知語言.
