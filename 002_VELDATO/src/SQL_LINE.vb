@@ -285,8 +285,8 @@ Module SQL_LINE
         LINE_需通知清單_dgv = LINE_需通知清單_ds.Tables(0)
         conn.Close()
 
-        Dim LINE通知編號 As String
         Dim LINE通知格式 As String
+        Dim LINE變數位置 As String
         Dim LINE內容1 As String
         Dim LINE內容2 As String
         Dim LINE內容3 As String
@@ -324,8 +324,8 @@ Module SQL_LINE
             ' With no template row for this code, nobody in the list is notified.
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Continue For
 
-            LINE通知編號 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
-            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
+            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
+            LINE變數位置 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
             LINE內容1 = LINE_通知內容清單_dgv.Rows(0)(2).ToString
             LINE內容2 = LINE_通知內容清單_dgv.Rows(0)(3).ToString
             LINE內容3 = LINE_通知內容清單_dgv.Rows(0)(4).ToString
@@ -334,15 +334,15 @@ Module SQL_LINE
             Dim 通知內容 As String = "這是一則來自FH智能小幫手的通知訊息"
             ' A, B and C are 通知內容1, 2 and 3; X and Y are the caller's variables. Example: "A+X+B"
             ' with 內容1 "Tank ", X "T3", 內容2 " full" gives "Tank T3 full".
-            If LINE通知格式 = "A" Then 通知內容 = LINE內容1
-            If LINE通知格式 = "X" Then 通知內容 = 變數X
-            If LINE通知格式 = "A+X" Then 通知內容 = LINE內容1 & 變數X
-            If LINE通知格式 = "X+A" Then 通知內容 = 變數X & LINE內容1
-            If LINE通知格式 = "X+A+Y" Then 通知內容 = 變數X & LINE內容1 & 變數Y
-            If LINE通知格式 = "A+X+B" Then 通知內容 = LINE內容1 & 變數X & LINE內容2
-            If LINE通知格式 = "X+A+Y+B" Then 通知內容 = 變數X & LINE內容1 & 變數Y & LINE內容2
-            If LINE通知格式 = "A+X+B+Y" Then 通知內容 = LINE內容1 & 變數X & LINE內容2 & 變數Y
-            If LINE通知格式 = "A+X+B+Y+C" Then 通知內容 = LINE內容1 & 變數X & LINE內容2 & 變數Y & LINE內容3
+            If LINE變數位置 = "A" Then 通知內容 = LINE內容1
+            If LINE變數位置 = "X" Then 通知內容 = 變數X
+            If LINE變數位置 = "A+X" Then 通知內容 = LINE內容1 & 變數X
+            If LINE變數位置 = "X+A" Then 通知內容 = 變數X & LINE內容1
+            If LINE變數位置 = "X+A+Y" Then 通知內容 = 變數X & LINE內容1 & 變數Y
+            If LINE變數位置 = "A+X+B" Then 通知內容 = LINE內容1 & 變數X & LINE內容2
+            If LINE變數位置 = "X+A+Y+B" Then 通知內容 = 變數X & LINE內容1 & 變數Y & LINE內容2
+            If LINE變數位置 = "A+X+B+Y" Then 通知內容 = LINE內容1 & 變數X & LINE內容2 & 變數Y
+            If LINE變數位置 = "A+X+B+Y+C" Then 通知內容 = LINE內容1 & 變數X & LINE內容2 & 變數Y & LINE內容3
 
             Dim userID As String = LINE_需通知清單_dgv.Rows(i).Item("UserID").ToString
 
@@ -437,8 +437,8 @@ Module SQL_LINE
         LINE_需通知清單_dgv = LINE_需通知清單_ds.Tables(0)
         conn.Close()
 
-        Dim LINE通知編號 As String
         Dim LINE通知格式 As String
+        Dim LINE變數位置 As String
         Dim LINE內容1 As String
         Dim LINE內容2 As String
         Dim LINE內容3 As String
@@ -469,23 +469,23 @@ Module SQL_LINE
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Continue For
 
-            LINE通知編號 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
-            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
+            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
+            LINE變數位置 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
             LINE內容1 = LINE_通知內容清單_dgv.Rows(0)(2).ToString
             LINE內容2 = LINE_通知內容清單_dgv.Rows(0)(3).ToString
             LINE內容3 = LINE_通知內容清單_dgv.Rows(0)(4).ToString
 
             ' If the format matches none of the listed forms, PA202 is not assigned. The row is
             ' then queued with whatever PA202 held from the previous send.
-            If LINE通知格式 = "A" Then PA202 = LINE內容1
-            If LINE通知格式 = "X" Then PA202 = 變數X
-            If LINE通知格式 = "A+X" Then PA202 = LINE內容1 & 變數X
-            If LINE通知格式 = "X+A" Then PA202 = 變數X & LINE內容1
-            If LINE通知格式 = "X+A+Y" Then PA202 = 變數X & LINE內容1 & 變數Y
-            If LINE通知格式 = "A+X+B" Then PA202 = LINE內容1 & 變數X & LINE內容2
-            If LINE通知格式 = "X+A+Y+B" Then PA202 = 變數X & LINE內容1 & 變數Y & LINE內容2
-            If LINE通知格式 = "A+X+B+Y" Then PA202 = LINE內容1 & 變數X & LINE內容2 & 變數Y
-            If LINE通知格式 = "A+X+B+Y+C" Then PA202 = LINE內容1 & 變數X & LINE內容2 & 變數Y & LINE內容3
+            If LINE變數位置 = "A" Then PA202 = LINE內容1
+            If LINE變數位置 = "X" Then PA202 = 變數X
+            If LINE變數位置 = "A+X" Then PA202 = LINE內容1 & 變數X
+            If LINE變數位置 = "X+A" Then PA202 = 變數X & LINE內容1
+            If LINE變數位置 = "X+A+Y" Then PA202 = 變數X & LINE內容1 & 變數Y
+            If LINE變數位置 = "A+X+B" Then PA202 = LINE內容1 & 變數X & LINE內容2
+            If LINE變數位置 = "X+A+Y+B" Then PA202 = 變數X & LINE內容1 & 變數Y & LINE內容2
+            If LINE變數位置 = "A+X+B+Y" Then PA202 = LINE內容1 & 變數X & LINE內容2 & 變數Y
+            If LINE變數位置 = "A+X+B+Y+C" Then PA202 = LINE內容1 & 變數X & LINE內容2 & 變數Y & LINE內容3
 
             PA204 = LINE_需通知清單_dgv.Rows(i).Item("通知語言").ToString
 
