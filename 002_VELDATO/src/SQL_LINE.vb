@@ -217,7 +217,6 @@ Module SQL_LINE
 
     Friend Sub SQL_LINE_使用者資料刪除(帳號 As String, 姓名 As String, token As String)
         ConnOpen_LINE_SQL()
-        ' A row is deleted only when account, name and token all match exactly.
         SQL1 = "DELETE FROM LINE_使用者權限管理表 WHERE (帳號 = @帳號 AND 姓名 = @姓名 AND token = @token)"
         CmdSet_For_dr("@帳號", 帳號, "@姓名", 姓名, "@token", token)
     End Sub

@@ -125,7 +125,6 @@ Module SQL_LINE_溫控
 
     Friend Sub SQL_LINE_群組對話紀錄(ByVal user_id As String)
         ConnOpen_LINE_SQL()
-        ' UNION ALL keeps identical rows from both group tables.
         SQL1 = "SELECT         createtime AS 日期,  text AS 內容
                         FROM              LINE_WS群組紀錄表
                         WHERE          (UserID LIKE N'" & SQL_字串轉義(user_id) & "')
@@ -169,7 +168,6 @@ Module SQL_LINE_溫控
 
     Friend Sub SQL_LINE_使用者資料刪除(ByVal 帳號 As String, ByVal 姓名 As String, ByVal token As String)
         ConnOpen_LINE_SQL()
-        ' All three values must match exactly.
         SQL1 = "DELETE FROM LINE_使用者權限管理表 WHERE (帳號 = @帳號 AND 姓名 = @姓名 AND token = @token)"
         CmdSet_For_dr("@帳號", 帳號, "@姓名", 姓名, "@token", token)
     End Sub

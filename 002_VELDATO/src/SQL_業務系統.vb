@@ -569,7 +569,6 @@ Module SQL_業務系統
 
     Friend Sub SQL_診所員工_最後一筆資料()
         ConnOpen_ERP()
-        ' DESC with TOP(1) returns the highest existing 流水號.
         SQL1 = "SELECT TOP(1) 流水號 FROM 診所員工 ORDER BY 流水號 DESC"
         CmdSet_For_dr()
     End Sub
