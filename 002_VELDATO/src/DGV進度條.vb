@@ -27,20 +27,20 @@ Module DGV進度條
 
             If percentage > 0.0 And percentage < 分段1 Then
                 g.FillRectangle(Brushes.LightBlue, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 8)), cellBounds.Height - 8)
-                g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
+                g.DrawString(Format(progressVal, "#,##0.00") & 進度條後綴, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
             ElseIf percentage > 分段2 And percentage < 分段3 Then
                 g.FillRectangle(Brushes.LightGreen, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 8)), cellBounds.Height - 8)
-                g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
+                g.DrawString(Format(progressVal, "#,##0.00") & 進度條後綴, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
             ElseIf percentage > 分段4 Then
                 g.FillRectangle(Brushes.LightPink, cellBounds.X + 2, cellBounds.Y + 2, Convert.ToInt32((percentage * cellBounds.Width - 8)), cellBounds.Height - 8)
-                g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
+                g.DrawString(Format(progressVal, "#,##0.00") & 進度條後綴, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
             Else
                 If Me.DataGridView.CurrentCell IsNot Nothing AndAlso Me.DataGridView.CurrentCell.RowIndex = rowIndex Then
                     Using selectionBrush As New SolidBrush(cellStyle.SelectionForeColor)
-                        g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, selectionBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
+                        g.DrawString(Format(progressVal, "#,##0.00") & 進度條後綴, cellStyle.Font, selectionBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
                     End Using
                 Else
-                    g.DrawString(Format(progressVal, "#,##0.00") & 進度條後墜, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
+                    g.DrawString(Format(progressVal, "#,##0.00") & 進度條後綴, cellStyle.Font, foreColorBrush, cellBounds.X + 6, CSng(cellBounds.Y) + 2)
                 End If
             End If
             backColorBrush.Dispose()

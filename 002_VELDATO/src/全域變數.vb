@@ -19,5 +19,5 @@ Module 全域變數
     Friend 最終數 As Integer
     Friend 分母 As Double
     Friend 分段1, 分段2, 分段3, 分段4 As Single
-    Friend 進度條後墜 As String
+    Friend 進度條後綴 As String
 End Module
