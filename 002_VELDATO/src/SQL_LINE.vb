@@ -217,7 +217,6 @@ Module SQL_LINE
 
     Friend Sub SQL_LINE_使用者資料刪除(帳號 As String, 姓名 As String, token As String)
         ConnOpen_LINE_SQL()
-        ' A row is deleted only when account, name and token all match exactly.
         SQL1 = "DELETE FROM LINE_使用者權限管理表 WHERE (帳號 = @帳號 AND 姓名 = @姓名 AND token = @token)"
         CmdSet_For_dr("@帳號", 帳號, "@姓名", 姓名, "@token", token)
     End Sub
@@ -274,19 +273,19 @@ Module SQL_LINE
     End Sub
 
     Friend Sub LINE_新通知模塊()
-        Dim LINE_需通知清單_da As DataSet = New DataSet
-        Dim LINE_通知內容_da As DataSet = New DataSet
+        Dim LINE_需通知清單_ds As DataSet = New DataSet
+        Dim LINE_通知內容_ds As DataSet = New DataSet
 
-        LINE_需通知清單_da.Clear()
-        LINE_通知內容_da.Clear()
+        LINE_需通知清單_ds.Clear()
+        LINE_通知內容_ds.Clear()
 
         Call SQL_LINE_搜尋符合通知對象()
-        da.Fill(LINE_需通知清單_da)
-        LINE_需通知清單_dgv = LINE_需通知清單_da.Tables(0)
+        da.Fill(LINE_需通知清單_ds)
+        LINE_需通知清單_dgv = LINE_需通知清單_ds.Tables(0)
         conn.Close()
 
-        Dim LINE通知編號 As String
         Dim LINE通知格式 As String
+        Dim LINE變數位置 As String
         Dim LINE內容1 As String
         Dim LINE內容2 As String
         Dim LINE內容3 As String
@@ -317,15 +316,15 @@ Module SQL_LINE
             ' This query does not depend on i and returns the same template on every pass. Fill
             ' adds into the same DataSet each time, so Rows(0) stays the row from the first fill.
             Call SQL_LINE_通知內容()
-            da.Fill(LINE_通知內容_da)
-            LINE_通知內容清單_dgv = LINE_通知內容_da.Tables(0)
+            da.Fill(LINE_通知內容_ds)
+            LINE_通知內容清單_dgv = LINE_通知內容_ds.Tables(0)
             conn.Close()
 
             ' With no template row for this code, nobody in the list is notified.
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Continue For
 
-            LINE通知編號 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
-            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
+            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
+            LINE變數位置 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
             LINE內容1 = LINE_通知內容清單_dgv.Rows(0)(2).ToString
             LINE內容2 = LINE_通知內容清單_dgv.Rows(0)(3).ToString
             LINE內容3 = LINE_通知內容清單_dgv.Rows(0)(4).ToString
@@ -334,15 +333,15 @@ Module SQL_LINE
             Dim 通知內容 As String = "這是一則來自FH智能小幫手的通知訊息"
             ' A, B and C are 通知內容1, 2 and 3; X and Y are the caller's variables. Example: "A+X+B"
             ' with 內容1 "Tank ", X "T3", 內容2 " full" gives "Tank T3 full".
-            If LINE通知格式 = "A" Then 通知內容 = LINE內容1
-            If LINE通知格式 = "X" Then 通知內容 = 變數X
-            If LINE通知格式 = "A+X" Then 通知內容 = LINE內容1 & 變數X
-            If LINE通知格式 = "X+A" Then 通知內容 = 變數X & LINE內容1
-            If LINE通知格式 = "X+A+Y" Then 通知內容 = 變數X & LINE內容1 & 變數Y
-            If LINE通知格式 = "A+X+B" Then 通知內容 = LINE內容1 & 變數X & LINE內容2
-            If LINE通知格式 = "X+A+Y+B" Then 通知內容 = 變數X & LINE內容1 & 變數Y & LINE內容2
-            If LINE通知格式 = "A+X+B+Y" Then 通知內容 = LINE內容1 & 變數X & LINE內容2 & 變數Y
-            If LINE通知格式 = "A+X+B+Y+C" Then 通知內容 = LINE內容1 & 變數X & LINE內容2 & 變數Y & LINE內容3
+            If LINE變數位置 = "A" Then 通知內容 = LINE內容1
+            If LINE變數位置 = "X" Then 通知內容 = 變數X
+            If LINE變數位置 = "A+X" Then 通知內容 = LINE內容1 & 變數X
+            If LINE變數位置 = "X+A" Then 通知內容 = 變數X & LINE內容1
+            If LINE變數位置 = "X+A+Y" Then 通知內容 = 變數X & LINE內容1 & 變數Y
+            If LINE變數位置 = "A+X+B" Then 通知內容 = LINE內容1 & 變數X & LINE內容2
+            If LINE變數位置 = "X+A+Y+B" Then 通知內容 = 變數X & LINE內容1 & 變數Y & LINE內容2
+            If LINE變數位置 = "A+X+B+Y" Then 通知內容 = LINE內容1 & 變數X & LINE內容2 & 變數Y
+            If LINE變數位置 = "A+X+B+Y+C" Then 通知內容 = LINE內容1 & 變數X & LINE內容2 & 變數Y & LINE內容3
 
             Dim userID As String = LINE_需通知清單_dgv.Rows(i).Item("UserID").ToString
 
@@ -360,8 +359,8 @@ Module SQL_LINE
         Next
 
 
-        LINE_需通知清單_da.Clear()
-        LINE_通知內容_da.Clear()
+        LINE_需通知清單_ds.Clear()
+        LINE_通知內容_ds.Clear()
         通知變數X = ""
         通知變數Y = ""
     End Sub
@@ -426,19 +425,19 @@ Module SQL_LINE
 
 
     Friend Sub LINE_通知模塊()
-        Dim LINE_需通知清單_da As DataSet = New DataSet
-        Dim LINE_通知內容_da As DataSet = New DataSet
+        Dim LINE_需通知清單_ds As DataSet = New DataSet
+        Dim LINE_通知內容_ds As DataSet = New DataSet
 
-        LINE_需通知清單_da.Clear()
-        LINE_通知內容_da.Clear()
+        LINE_需通知清單_ds.Clear()
+        LINE_通知內容_ds.Clear()
 
         Call SQL_LINE_搜尋符合通知對象()
-        da.Fill(LINE_需通知清單_da)
-        LINE_需通知清單_dgv = LINE_需通知清單_da.Tables(0)
+        da.Fill(LINE_需通知清單_ds)
+        LINE_需通知清單_dgv = LINE_需通知清單_ds.Tables(0)
         conn.Close()
 
-        Dim LINE通知編號 As String
         Dim LINE通知格式 As String
+        Dim LINE變數位置 As String
         Dim LINE內容1 As String
         Dim LINE內容2 As String
         Dim LINE內容3 As String
@@ -463,29 +462,29 @@ Module SQL_LINE
             M = LINE_需通知清單_dgv.Rows(i).Item("Message")
 
             Call SQL_LINE_通知內容()
-            da.Fill(LINE_通知內容_da)
-            LINE_通知內容清單_dgv = LINE_通知內容_da.Tables(0)
+            da.Fill(LINE_通知內容_ds)
+            LINE_通知內容清單_dgv = LINE_通知內容_ds.Tables(0)
             conn.Close()
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Continue For
 
-            LINE通知編號 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
-            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
+            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
+            LINE變數位置 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
             LINE內容1 = LINE_通知內容清單_dgv.Rows(0)(2).ToString
             LINE內容2 = LINE_通知內容清單_dgv.Rows(0)(3).ToString
             LINE內容3 = LINE_通知內容清單_dgv.Rows(0)(4).ToString
 
             ' If the format matches none of the listed forms, PA202 is not assigned. The row is
             ' then queued with whatever PA202 held from the previous send.
-            If LINE通知格式 = "A" Then PA202 = LINE內容1
-            If LINE通知格式 = "X" Then PA202 = 變數X
-            If LINE通知格式 = "A+X" Then PA202 = LINE內容1 & 變數X
-            If LINE通知格式 = "X+A" Then PA202 = 變數X & LINE內容1
-            If LINE通知格式 = "X+A+Y" Then PA202 = 變數X & LINE內容1 & 變數Y
-            If LINE通知格式 = "A+X+B" Then PA202 = LINE內容1 & 變數X & LINE內容2
-            If LINE通知格式 = "X+A+Y+B" Then PA202 = 變數X & LINE內容1 & 變數Y & LINE內容2
-            If LINE通知格式 = "A+X+B+Y" Then PA202 = LINE內容1 & 變數X & LINE內容2 & 變數Y
-            If LINE通知格式 = "A+X+B+Y+C" Then PA202 = LINE內容1 & 變數X & LINE內容2 & 變數Y & LINE內容3
+            If LINE變數位置 = "A" Then PA202 = LINE內容1
+            If LINE變數位置 = "X" Then PA202 = 變數X
+            If LINE變數位置 = "A+X" Then PA202 = LINE內容1 & 變數X
+            If LINE變數位置 = "X+A" Then PA202 = 變數X & LINE內容1
+            If LINE變數位置 = "X+A+Y" Then PA202 = 變數X & LINE內容1 & 變數Y
+            If LINE變數位置 = "A+X+B" Then PA202 = LINE內容1 & 變數X & LINE內容2
+            If LINE變數位置 = "X+A+Y+B" Then PA202 = 變數X & LINE內容1 & 變數Y & LINE內容2
+            If LINE變數位置 = "A+X+B+Y" Then PA202 = LINE內容1 & 變數X & LINE內容2 & 變數Y
+            If LINE變數位置 = "A+X+B+Y+C" Then PA202 = LINE內容1 & 變數X & LINE內容2 & 變數Y & LINE內容3
 
             PA204 = LINE_需通知清單_dgv.Rows(i).Item("通知語言").ToString
 
@@ -550,8 +549,8 @@ Module SQL_LINE
         Next
 
 
-        LINE_需通知清單_da.Clear()
-        LINE_通知內容_da.Clear()
+        LINE_需通知清單_ds.Clear()
+        LINE_通知內容_ds.Clear()
         通知變數X = ""
         通知變數Y = ""
     End Sub

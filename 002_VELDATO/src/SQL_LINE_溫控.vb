@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Net
 Imports System.Text
@@ -127,7 +125,6 @@ Module SQL_LINE_溫控
 
     Friend Sub SQL_LINE_群組對話紀錄(ByVal user_id As String)
         ConnOpen_LINE_SQL()
-        ' UNION ALL keeps identical rows from both group tables.
         SQL1 = "SELECT         createtime AS 日期,  text AS 內容
                         FROM              LINE_WS群組紀錄表
                         WHERE          (UserID LIKE N'" & SQL_字串轉義(user_id) & "')
@@ -171,7 +168,6 @@ Module SQL_LINE_溫控
 
     Friend Sub SQL_LINE_使用者資料刪除(ByVal 帳號 As String, ByVal 姓名 As String, ByVal token As String)
         ConnOpen_LINE_SQL()
-        ' All three values must match exactly.
         SQL1 = "DELETE FROM LINE_使用者權限管理表 WHERE (帳號 = @帳號 AND 姓名 = @姓名 AND token = @token)"
         CmdSet_For_dr("@帳號", 帳號, "@姓名", 姓名, "@token", token)
     End Sub
@@ -218,38 +214,37 @@ Module SQL_LINE_溫控
     End Sub
 
     Friend Sub LINE_新通知模塊()
-        Dim 資料分析 As String
-        Dim 通知語言 As String
+        Dim 通知格式 As String
         Dim 變數位置 As String
-        Dim 通知變數1 As String
-        Dim 通知變數2 As String
-        Dim 通知變數3 As String
+        Dim 通知內容1 As String
+        Dim 通知內容2 As String
+        Dim 通知內容3 As String
         Dim ds_需通知清單 = New DataSet
         Dim ds_通知內容 = New DataSet
         ds_需通知清單.Clear()
         ds_通知內容.Clear()
         SQL_LINE_搜尋符合通知對象()
-        da.Fill(ds_需通知清單)  'da是SQL.vb設定的 from SQL.vb
+        da.Fill(ds_需通知清單)  'da是SQL_Module.vb設定的 from SQL_Module.vb
         LINE_需通知清單_dgv = ds_需通知清單.Tables(0)
         conn.Close()
         Dim 發送Line As Boolean
         Dim 發送WhatsApp As Boolean
         Dim 發送Message As Boolean
         Dim 通知文字 As String
-        Dim 通知標題 As String
+        Dim 變數X As String
         '如果變數x沒設定，就显示“未设定"
         If 通知變數X = "" Then
-            通知標題 = "未設定通知變數X"
+            變數X = "未設定通知變數X"
         Else
-            通知標題 = 通知變數X
+            變數X = 通知變數X
         End If
         '如果變數y沒設定，就显示“未设定"
-        Dim 通知變數 As String
+        Dim 變數Y As String
         ' An empty X or Y is replaced with placeholder text rather than left out of the message.
         If 通知變數Y = "" Then
-            通知變數 = "未設定通知變數Y"
+            變數Y = "未設定通知變數Y"
         Else
-            通知變數 = 通知變數Y
+            變數Y = 通知變數Y
         End If
 
         For i = 0 To LINE_需通知清單_dgv.Rows.Count - 1
@@ -260,39 +255,39 @@ Module SQL_LINE_溫控
             SQL_LINE_通知內容()
             ' The template query is the same on every pass because LINE_權限代號 does not change in
             ' the loop. Fill appends to the same table each time, and only Rows(0) is read.
-            da.Fill(ds_通知內容)  'da是SQL.vb設定的 from SQL.vb
+            da.Fill(ds_通知內容)  'da是SQL_Module.vb設定的 from SQL_Module.vb
             LINE_通知內容清單_dgv = ds_通知內容.Tables(0)
             conn.Close()
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Exit For
-            通知語言 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
-            資料分析 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
-            通知變數1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
-            通知變數2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
-            通知變數3 = LINE_通知內容清單_dgv.Rows(0).Item(4).ToString
+            通知格式 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
+            變數位置 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
+            通知內容1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
+            通知內容2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
+            通知內容3 = LINE_通知內容清單_dgv.Rows(0).Item(4).ToString
             通知文字 = "這是一則來自智能小幫手的通知訊息"
-            ' 資料分析 holds 變數位置, which is Item 1 in SQL_LINE_通知內容's column order. A, B and C are
+            ' 變數位置 is Item 1 in SQL_LINE_通知內容's column order. A, B and C are
             ' 通知內容1 to 3, and X and Y are the caller's values or their placeholders. For example,
             ' "A+X+B" with A="Tank ", X="3", B=" over" gives "Tank 3 over". An unknown pattern
             ' keeps the default text.
-            If 資料分析 = "A" Then
-                通知文字 = 通知變數1
-            ElseIf 資料分析 = "X" Then
-                通知文字 = 通知標題
-            ElseIf 資料分析 = "A+X" Then
-                通知文字 = 通知變數1 & 通知標題
-            ElseIf 資料分析 = "X+A" Then
-                通知文字 = 通知標題 & 通知變數1
-            ElseIf 資料分析 = "X+A+Y" Then
-                通知文字 = 通知標題 & 通知變數1 & 通知變數
-            ElseIf 資料分析 = "A+X+B" Then
-                通知文字 = 通知變數1 & 通知標題 & 通知變數2
-            ElseIf 資料分析 = "X+A+Y+B" Then
-                通知文字 = 通知標題 & 通知變數1 & 通知變數 & 通知變數2
-            ElseIf 資料分析 = "A+X+B+Y" Then
-                通知文字 = 通知變數1 & 通知標題 & 通知變數2 & 通知變數
-            ElseIf 資料分析 = "A+X+B+Y+C" Then
-                通知文字 = 通知變數1 & 通知標題 & 通知變數2 & 通知變數 & 通知變數3
+            If 變數位置 = "A" Then
+                通知文字 = 通知內容1
+            ElseIf 變數位置 = "X" Then
+                通知文字 = 變數X
+            ElseIf 變數位置 = "A+X" Then
+                通知文字 = 通知內容1 & 變數X
+            ElseIf 變數位置 = "X+A" Then
+                通知文字 = 變數X & 通知內容1
+            ElseIf 變數位置 = "X+A+Y" Then
+                通知文字 = 變數X & 通知內容1 & 變數Y
+            ElseIf 變數位置 = "A+X+B" Then
+                通知文字 = 通知內容1 & 變數X & 通知內容2
+            ElseIf 變數位置 = "X+A+Y+B" Then
+                通知文字 = 變數X & 通知內容1 & 變數Y & 通知內容2
+            ElseIf 變數位置 = "A+X+B+Y" Then
+                通知文字 = 通知內容1 & 變數X & 通知內容2 & 變數Y
+            ElseIf 變數位置 = "A+X+B+Y+C" Then
+                通知文字 = 通知內容1 & 變數X & 通知內容2 & 變數Y & 通知內容3
             End If
 
             Dim UserID As String = LINE_需通知清單_dgv.Rows(i)("UserID").ToString
@@ -363,36 +358,35 @@ Module SQL_LINE_溫控
         Return 亂數
     End Function
     Friend Sub LINE_通知模塊()
-        Dim 資料分析 As String
-        Dim 通知語言 As String
+        Dim 通知格式 As String
         Dim 變數位置 As String
-        Dim 通知變數1 As String
-        Dim 通知變數2 As String
-        Dim 通知變數3 As String
+        Dim 通知內容1 As String
+        Dim 通知內容2 As String
+        Dim 通知內容3 As String
         Dim ds_需通知清單 = New DataSet
         Dim ds_通知內容 = New DataSet
         ds_需通知清單.Clear()
         ds_通知內容.Clear()
         SQL_LINE_搜尋符合通知對象()
-        da.Fill(ds_需通知清單)  'da是SQL.vb設定的 from SQL.vb
+        da.Fill(ds_需通知清單)  'da是SQL_Module.vb設定的 from SQL_Module.vb
         LINE_需通知清單_dgv = ds_需通知清單.Tables(0)
         conn.Close()
         Dim 發送Line As Boolean
         Dim 發送WhatsApp As Boolean
         Dim 發送Message As Boolean
-        Dim 通知標題 As String
+        Dim 變數X As String
         '如果變數x沒設定，就显示“未设定"
         If 通知變數X = "" Then
-            通知標題 = "未設定通知變數X"
+            變數X = "未設定通知變數X"
         Else
-            通知標題 = 通知變數X
+            變數X = 通知變數X
         End If
         '如果變數y沒設定，就显示“未设定"
-        Dim 通知變數 As String
+        Dim 變數Y As String
         If 通知變數Y = "" Then
-            通知變數 = "未設定通知變數Y"
+            變數Y = "未設定通知變數Y"
         Else
-            通知變數 = 通知變數Y
+            變數Y = 通知變數Y
         End If
 
         For i = 0 To LINE_需通知清單_dgv.Rows.Count - 1
@@ -401,36 +395,36 @@ Module SQL_LINE_溫控
             發送Message = LINE_需通知清單_dgv.Rows(i)("Message")
             'LINE
             SQL_LINE_通知內容()
-            da.Fill(ds_通知內容)  'da是SQL.vb設定的 from SQL.vb
+            da.Fill(ds_通知內容)  'da是SQL_Module.vb設定的 from SQL_Module.vb
             LINE_通知內容清單_dgv = ds_通知內容.Tables(0)
             conn.Close()
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Exit For
-            通知語言 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
-            資料分析 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
-            通知變數1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
-            通知變數2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
-            通知變數3 = LINE_通知內容清單_dgv.Rows(0).Item(4).ToString
+            通知格式 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
+            變數位置 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
+            通知內容1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
+            通知內容2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
+            通知內容3 = LINE_通知內容清單_dgv.Rows(0).Item(4).ToString
             ' An unmatched pattern queues the default text, as LINE_新通知模塊 sends it.
             PA202 = "這是一則來自智能小幫手的通知訊息"
-            If 資料分析 = "A" Then
-                PA202 = 通知變數1
-            ElseIf 資料分析 = "X" Then
-                PA202 = 通知標題
-            ElseIf 資料分析 = "A+X" Then
-                PA202 = 通知變數1 & 通知標題
-            ElseIf 資料分析 = "X+A" Then
-                PA202 = 通知標題 & 通知變數1
-            ElseIf 資料分析 = "X+A+Y" Then
-                PA202 = 通知標題 & 通知變數1 & 通知變數
-            ElseIf 資料分析 = "A+X+B" Then
-                PA202 = 通知變數1 & 通知標題 & 通知變數2
-            ElseIf 資料分析 = "X+A+Y+B" Then
-                PA202 = 通知標題 & 通知變數1 & 通知變數 & 通知變數2
-            ElseIf 資料分析 = "A+X+B+Y" Then
-                PA202 = 通知變數1 & 通知標題 & 通知變數2 & 通知變數
-            ElseIf 資料分析 = "A+X+B+Y+C" Then
-                PA202 = 通知變數1 & 通知標題 & 通知變數2 & 通知變數 & 通知變數3
+            If 變數位置 = "A" Then
+                PA202 = 通知內容1
+            ElseIf 變數位置 = "X" Then
+                PA202 = 變數X
+            ElseIf 變數位置 = "A+X" Then
+                PA202 = 通知內容1 & 變數X
+            ElseIf 變數位置 = "X+A" Then
+                PA202 = 變數X & 通知內容1
+            ElseIf 變數位置 = "X+A+Y" Then
+                PA202 = 變數X & 通知內容1 & 變數Y
+            ElseIf 變數位置 = "A+X+B" Then
+                PA202 = 通知內容1 & 變數X & 通知內容2
+            ElseIf 變數位置 = "X+A+Y+B" Then
+                PA202 = 變數X & 通知內容1 & 變數Y & 通知內容2
+            ElseIf 變數位置 = "A+X+B+Y" Then
+                PA202 = 通知內容1 & 變數X & 通知內容2 & 變數Y
+            ElseIf 變數位置 = "A+X+B+Y+C" Then
+                PA202 = 通知內容1 & 變數X & 通知內容2 & 變數Y & 通知內容3
             End If
 
             ' PA204 is the recipient's own 通知語言.
