@@ -33,9 +33,9 @@ Public Class 考勤位置異常清單
         清單1_dgv.Columns(5).Visible = False
         清單1_dgv.Columns(6).Visible = False
         ' An empty device approval value is shown as 自動核准 in the grid.
-        For SQL_Index As Integer = 0 To 清單1_dgv.Rows.Count - 1 '將資料庫內容放到dgv內
-            If 清單1_dgv.Rows.Item(SQL_Index).Cells("設備認證").Value.ToString() = "" Then
-                清單1_dgv.Rows.Item(SQL_Index).Cells("設備認證").Value = "自動核准"
+        For RowIndex As Integer = 0 To 清單1_dgv.Rows.Count - 1 '將資料庫內容放到dgv內
+            If 清單1_dgv.Rows.Item(RowIndex).Cells("設備認證").Value.ToString() = "" Then
+                清單1_dgv.Rows.Item(RowIndex).Cells("設備認證").Value = "自動核准"
             End If
         Next
     End Sub
@@ -60,9 +60,9 @@ Public Class 考勤位置異常清單
         清單_dgv.Columns(4).FillWeight = 110
         清單_dgv.Columns(5).FillWeight = 90
         ' Columns 4 and 5 are blanked so they show only values from the latest comparison.
-        For SQL_Index As Integer = 0 To 清單_dgv.Rows.Count - 1 '將資料庫內容放到dgv內
-            清單_dgv.Rows.Item(SQL_Index).Cells(5).Value = ""
-            清單_dgv.Rows.Item(SQL_Index).Cells(4).Value = ""
+        For RowIndex As Integer = 0 To 清單_dgv.Rows.Count - 1 '將資料庫內容放到dgv內
+            清單_dgv.Rows.Item(RowIndex).Cells(5).Value = ""
+            清單_dgv.Rows.Item(RowIndex).Cells(4).Value = ""
         Next
     End Sub
     Private Sub 考勤位置異常清單_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -96,18 +96,18 @@ Public Class 考勤位置異常清單
         ' A punch counts as normal if it lies within the radius of at least one site. With no
         ' sites loaded, this stays True and the punch is marked abnormal.
         Dim allOutOfRange As Boolean = True
-        For SQL_Index As Integer = 0 To 清單_dgv.Rows.Count - 1
-            Dim dgvLat As Double = 清單_dgv.Rows(SQL_Index).Cells("緯度").Value.ToString()
-            Dim dgvLon As Double = 清單_dgv.Rows(SQL_Index).Cells("經度").Value.ToString()
+        For RowIndex As Integer = 0 To 清單_dgv.Rows.Count - 1
+            Dim dgvLat As Double = 清單_dgv.Rows(RowIndex).Cells("緯度").Value.ToString()
+            Dim dgvLon As Double = 清單_dgv.Rows(RowIndex).Cells("經度").Value.ToString()
             Dim distance As Double = CalculateDistance(clickedLat, clickedLon, dgvLat, dgvLon)
-            清單_dgv.Rows(SQL_Index).Cells("考勤距離").Value = "地點: " & Format(distance, "#,##0.00") & " 米"
+            清單_dgv.Rows(RowIndex).Cells("考勤距離").Value = "地點: " & Format(distance, "#,##0.00") & " 米"
             ' The limit is inclusive, so a distance exactly equal to the allowed radius counts as
             ' normal.
-            If CDbl(清單_dgv.Rows(SQL_Index).Cells("容許誤差").Value) >= distance Then
-                清單_dgv.Rows(SQL_Index).Cells("判斷狀態").Value = "正常"
+            If CDbl(清單_dgv.Rows(RowIndex).Cells("容許誤差").Value) >= distance Then
+                清單_dgv.Rows(RowIndex).Cells("判斷狀態").Value = "正常"
                 allOutOfRange = False
             Else
-                清單_dgv.Rows(SQL_Index).Cells("判斷狀態").Value = "異常"
+                清單_dgv.Rows(RowIndex).Cells("判斷狀態").Value = "異常"
             End If
         Next
         If allOutOfRange = False Then
@@ -161,16 +161,16 @@ Public Class 考勤位置異常清單
             Dim clickedLat As Double = 清單1_dgv.Rows(row_Index).Cells("緯度").Value.ToString()
             Dim clickedLon As Double = 清單1_dgv.Rows(row_Index).Cells("經度").Value.ToString()
             Dim allOutOfRange As Boolean = True
-            For SQL_Index As Integer = 0 To 清單_dgv.Rows.Count - 1
-                Dim dgvLat As Double = 清單_dgv.Rows(SQL_Index).Cells("緯度").Value.ToString()
-                Dim dgvLon As Double = 清單_dgv.Rows(SQL_Index).Cells("經度").Value.ToString()
+            For RowIndex As Integer = 0 To 清單_dgv.Rows.Count - 1
+                Dim dgvLat As Double = 清單_dgv.Rows(RowIndex).Cells("緯度").Value.ToString()
+                Dim dgvLon As Double = 清單_dgv.Rows(RowIndex).Cells("經度").Value.ToString()
                 Dim distance As Double = CalculateDistance(clickedLat, clickedLon, dgvLat, dgvLon)
-                清單_dgv.Rows(SQL_Index).Cells("考勤距離").Value = "地點: " & Format(distance, "#,##0.00") & " 米"
-                If CDbl(清單_dgv.Rows(SQL_Index).Cells("容許誤差").Value) >= distance Then
-                    清單_dgv.Rows(SQL_Index).Cells("判斷狀態").Value = "正常"
+                清單_dgv.Rows(RowIndex).Cells("考勤距離").Value = "地點: " & Format(distance, "#,##0.00") & " 米"
+                If CDbl(清單_dgv.Rows(RowIndex).Cells("容許誤差").Value) >= distance Then
+                    清單_dgv.Rows(RowIndex).Cells("判斷狀態").Value = "正常"
                     allOutOfRange = False
                 Else
-                    清單_dgv.Rows(SQL_Index).Cells("判斷狀態").Value = "異常"
+                    清單_dgv.Rows(RowIndex).Cells("判斷狀態").Value = "異常"
                 End If
             Next
             If allOutOfRange = False Then
