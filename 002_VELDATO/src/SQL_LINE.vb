@@ -284,7 +284,6 @@ Module SQL_LINE
         LINE_需通知清單_dgv = LINE_需通知清單_ds.Tables(0)
         conn.Close()
 
-        Dim LINE通知格式 As String
         Dim LINE變數位置 As String
         Dim LINE內容1 As String
         Dim LINE內容2 As String
@@ -323,7 +322,6 @@ Module SQL_LINE
             ' With no template row for this code, nobody in the list is notified.
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Continue For
 
-            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
             LINE變數位置 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
             LINE內容1 = LINE_通知內容清單_dgv.Rows(0)(2).ToString
             LINE內容2 = LINE_通知內容清單_dgv.Rows(0)(3).ToString
@@ -436,7 +434,6 @@ Module SQL_LINE
         LINE_需通知清單_dgv = LINE_需通知清單_ds.Tables(0)
         conn.Close()
 
-        Dim LINE通知格式 As String
         Dim LINE變數位置 As String
         Dim LINE內容1 As String
         Dim LINE內容2 As String
@@ -468,7 +465,6 @@ Module SQL_LINE
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Continue For
 
-            LINE通知格式 = LINE_通知內容清單_dgv.Rows(0)(0).ToString
             LINE變數位置 = LINE_通知內容清單_dgv.Rows(0)(1).ToString
             LINE內容1 = LINE_通知內容清單_dgv.Rows(0)(2).ToString
             LINE內容2 = LINE_通知內容清單_dgv.Rows(0)(3).ToString

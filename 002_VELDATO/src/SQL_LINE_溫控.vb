@@ -214,7 +214,6 @@ Module SQL_LINE_溫控
     End Sub
 
     Friend Sub LINE_新通知模塊()
-        Dim 通知格式 As String
         Dim 變數位置 As String
         Dim 通知內容1 As String
         Dim 通知內容2 As String
@@ -260,7 +259,6 @@ Module SQL_LINE_溫控
             conn.Close()
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Exit For
-            通知格式 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
             變數位置 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
             通知內容1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
             通知內容2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
@@ -358,7 +356,6 @@ Module SQL_LINE_溫控
         Return 亂數
     End Function
     Friend Sub LINE_通知模塊()
-        Dim 通知格式 As String
         Dim 變數位置 As String
         Dim 通知內容1 As String
         Dim 通知內容2 As String
@@ -400,7 +397,6 @@ Module SQL_LINE_溫控
             conn.Close()
 
             If LINE_通知內容清單_dgv.Rows.Count = 0 Then Exit For
-            通知格式 = LINE_通知內容清單_dgv.Rows(0).Item(0).ToString
             變數位置 = LINE_通知內容清單_dgv.Rows(0).Item(1).ToString
             通知內容1 = LINE_通知內容清單_dgv.Rows(0).Item(2).ToString
             通知內容2 = LINE_通知內容清單_dgv.Rows(0).Item(3).ToString
